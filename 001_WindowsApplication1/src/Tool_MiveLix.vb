@@ -1,0 +1,76 @@
+Imports System.IO
+Module Tool_MiveLix
+    ''' <summary>
+    ''' Returns the Put_-th field, counted from 1, of Text_; if the delimiters run out first, the
+    ''' rest of the text is returned.
+    ''' </summary>
+    Public Function Exploid(ByVal Simb_ As String, ByVal Text_ As String, ByVal Put_ As Integer) As String
+        Dim H, Ff As Integer
+        Put_ = Put_ - 1
+        For H = 1 To Put_
+            If InStr(Text_, Simb_) = 0 Then GoTo DF
+            Text_ = Mid$(Text_, InStr(Text_, Simb_))
+            Text_ = Mid$(Text_, Len(Simb_) + 1)
+        Next
+        If InStr(Text_, Simb_) = 0 Then
+        Else
+            Text_ = Microsoft.VisualBasic.Left(Text_, InStr(Text_, Simb_) - 1)
+        End If
+DF:
+        Exploid = Text_
+    End Function
+    ''' <summary>
+    ''' Counts the fields as matches plus one, so text without Simb_ gives 1; at most 1000 matches
+    ''' are counted.
+    ''' </summary>
+    Public Function Exploid_Put(ByVal Simb_ As String, ByVal Text_ As String) As Integer
+        Dim H, Ff As Integer
+        Exploid_Put = 0
+        For H = 1 To 1000
+            If InStr(Text_, Simb_) = 0 Then GoTo DF
+            Text_ = Mid$(Text_, InStr(Text_, Simb_) + Len(Simb_) + 1)
+            Exploid_Put = Exploid_Put + 1
+        Next
+DF:
+        Exploid_Put = Exploid_Put + 1
+    End Function
+    ''' <summary>
+    ''' Both ByRef arguments change: Path gains a trailing backslash and Command_Renamed is
+    ''' consumed.
+    ''' </summary>
+    Public Function Create_DB(ByRef Command_Renamed As String, ByRef Path As String, ByVal lo As String, ByVal pa As String) As String
+        Dim Name_db, Exploid As String
+        Dim Np As Integer
+        If Command_Renamed = "" Then
+            Create_DB = ""
+        Else
+            Path = Replace(Path, "/", "\")
+            If Not Mid(Path, Len(Path)) = "\" Then Path = Path & "\"
+            If Not MiveLix_IV.DirectoryE(Path) Then
+                MsgBox("Не верно указан путь, где должен быть создана база данных. Пример: C:\db\", MsgBoxStyle.Exclamation, "")
+                Create_DB = ""
+            Else
+                Exploid = ""
+                For Np = 1 To 1000
+                    If InStr(Command_Renamed, ",") = 0 Then
+                        ' The last name closes the list with the "endbilding" marker. Example:
+                        ' "id, name" becomes "id","name","endbilding" once spaces are removed.
+                        Exploid = Exploid & """" & Command_Renamed & """" + "," + """endbilding"""
+                        GoTo DF
+                    End If
+
+                    Exploid = Exploid & """" & Mid(Command_Renamed, 1, InStr(Command_Renamed, ",") - 1) + ""","
+                    Command_Renamed = Microsoft.VisualBasic.Right(Command_Renamed, Len(Command_Renamed) - InStr(Command_Renamed, ","))
+                Next
+DF:
+                Name_db = Replace(Replace(Now, ".", ""), ":", "") + ".txt"
+                FileOpen(13, Path + Name_db, OpenMode.Append)
+                Exploid = Replace(Exploid, " ", "")
+                PrintLine(13, Exploid)
+                FileClose(13)
+                Create_DB = MiveLix_IV.Building_db(Path, Name_db, lo, pa)
+                Kill((Path + Name_db))
+            End If
+        End If
+    End Function
+End Module

@@ -1,0 +1,61 @@
+Imports WindowsApplication1.MiveLix
+Partial Public Class Form3
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LinkLabel11 As System.Windows.Forms.LinkLabel
+    Dim UserName As String
+    Private Sub Label30_Click(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub Label30_TextChanged(sender As Object, e As EventArgs)
+
+    End Sub
+
+    Private Sub LinkLabel11_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+        Activ("player_t")
+
+        Dim a() As Integer
+        Dim i, j, k2, h As Integer
+        Dim fk As String
+        fk = ""
+        k2 = FindCell(fk, 1, UserName, 0)
+        ' A result of 0 or -1 means no record for UserName, and then nothing is written.
+        If k2 = 0 Or k2 = -1 Then
+            LogError("Нет такого выражения ошибка #51d3 a=" & UserName)
+        Else
+            fk = ""
+            h = CInt(ReadTab(fk, 2, k2, 7))
+
+            ReDim a(10)
+
+            ' Each pass adds field i of the first "*" part of columns 16 to 21, so six slots
+            ' holding "1:2" give a(1)=6 and a(2)=12; CInt rounds the sum.
+            For i = 1 To 10
+                a(i) = CInt(CDbl(Exploid(":", Exploid("*", ReadTab("", 2, k2, 16), 1), i)) + CDbl(Exploid(":", Exploid("*", ReadTab("", 2, k2, 17), 1), i)) + CDbl(Exploid(":", Exploid("*", ReadTab("", 2, k2, 18), 1), i)) + CDbl(Exploid(":", Exploid("*", ReadTab("", 2, k2, 19), 1), i)) + CDbl(Exploid(":", Exploid("*", ReadTab("", 2, k2, 20), 1), i)) + CDbl(Exploid(":", Exploid("*", ReadTab("", 2, k2, 21), 1), i)))
+            Next
+            j = ReadTab("", 2, k2, 14)
+            EditTab("", 2, k2, 6, CStr(h + a(1)))
+            EditTab("", 2, k2, 13, CStr(j + a(2)))
+
+            For i = 1 To 50
+                Beep()
+            Next
+            LinkLabel11.Visible = False
+        End If
+        ' Runs on both branches, so the connection opened by Activ is always closed.
+        OffConnect()
+        Refreh_Player()
+    End Sub
+    Private Sub Label35_Click(sender As Object, e As EventArgs)
+
+        Me.Close()
+
+    End Sub
+
+    Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+
+    End Sub
+
+
+End Class
