@@ -90,7 +90,7 @@ ShowPains:
                 ' Dir returns "" when the file is missing. The box then keeps whatever image it
                 ' had before but is still shown.
                 If Not Dir(CurDir() & "\Add-On Terminal\img\status\" & PainYou(i) & ".jpg") = "" Then
-                    pc.BackgroundImage = Image.FromFile(CurDir() & "\Add-On Terminal\img\status\" & PainYou(i) & ".jpg")
+                    pc.BackgroundImage = Image.FromFile(CurDir() & "/Add-On Terminal/img/status/" & PainYou(i) & ".jpg")
                 End If
                 pc.Visible = True
             End If
@@ -103,7 +103,7 @@ ShowPains:
                 pc.Visible = False
             Else
                 If Not Dir(CurDir() & "\Add-On Terminal\img\status\" & PainCom(i) & ".jpg") = "" Then
-                    pc.BackgroundImage = Image.FromFile(CurDir() & "\Add-On Terminal\img\status\" & PainCom(i) & ".jpg")
+                    pc.BackgroundImage = Image.FromFile(CurDir() & "/Add-On Terminal/img/status/" & PainCom(i) & ".jpg")
                 End If
                 pc.Visible = True
             End If
@@ -305,7 +305,7 @@ ShowPains:
             ' is missing, the .png is loaded instead, and Image.FromFile raises if that file is
             ' missing too.
             If Dir(CurDir() & "\Add-On Terminal\img\MP\" & Exploid("_", TTT(i), 1) & ".ico") = "" Then
-                Pc.BackgroundImage = Image.FromFile(CurDir() & "\Add-On Terminal\img\MP\" & Exploid("_", TTT(i), 1) & ".png")
+                Pc.BackgroundImage = Image.FromFile(CurDir() & "/Add-On Terminal/img/MP/" & Exploid("_", TTT(i), 1) & ".png")
             End If
 
             Pc.Visible = True

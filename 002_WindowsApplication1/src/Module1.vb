@@ -58,7 +58,7 @@ Module Module1
             Form2.Label18.Text = a '---------- npc тибетикес
             Form2.Label19.Text = MiveLix.ReadCell("", 2, FINDER) '--------- номер агента
             Try
-                Form2.PictureBox1.BackgroundImage = Image.FromFile(CurDir() & "\Add-On Terminal\img\face\" & MiveLix.ReadCell("foto", 2, FINDER))
+                Form2.PictureBox1.BackgroundImage = Image.FromFile(CurDir() & "/Add-On Terminal/img/face/" & MiveLix.ReadCell("foto", 2, FINDER))
             Catch
                 LogError("Нет изображения #56" & CurDir() & "\Add-On Terminal\img\face\" & MiveLix.ReadCell("foto", 2, FINDER))
                 ' The jump skips the remaining fields but still reaches OffConnect.
@@ -88,7 +88,7 @@ Module Module1
             End If
             ''''''''------------------- изменение статуса лаборатории
             Try
-                Form2.PictureBox2.BackgroundImage = Image.FromFile(CurDir() & "\Add-On Terminal\img\" & fotoSTAT & ".png")
+                Form2.PictureBox2.BackgroundImage = Image.FromFile(CurDir() & "/Add-On Terminal/img/" & fotoSTAT & ".png")
             Catch
                 LogError("Нет изображения #56001" & CurDir() & "\Add-On Terminal\img\" & fotoSTAT & ".png")
                 GoTo 100
