@@ -4,7 +4,7 @@ Imports System.IO
 ' data folder game/, which becomes the working directory (CurDir()).
 Public Module GameFolder
     Public Function Fresh() As String
-        Dim src As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../game"))
+        Dim src As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location), "../../../../../game"))
         Dim dst As String = Path.Combine(Path.GetTempPath(), "game_" & Guid.NewGuid().ToString("N"))
         My.Computer.FileSystem.CopyDirectory(src, dst)
         Directory.SetCurrentDirectory(dst)
