@@ -102,12 +102,18 @@ Public Module MiveLix_IV
         Cur = Nothing
     End Sub
 
+    ' Folder of the current database, "" when none is loaded (Form1.AddMail reopens it after its own).
+    Public Function CurrentDb() As String
+        Return If(Cur Is Nothing, "", Cur.Dir)
+    End Function
+
     Public Function DirectoryE(ByVal path As String) As Boolean
         Return FindDir(path) IsNot Nothing
     End Function
 
-    ' Status(7) = number of rows as text; other codes give "".
-    Public Function Status(ByVal code As Integer) As String
+    ' Status(7) = number of rows as text; other codes give "". Typed Object, so that callers' inferred
+    ' loops such as "For i = 1 To MiveLix_IV.Status(7)" in Form8_Load compile.
+    Public Function Status(ByVal code As Integer) As Object
         If Cur Is Nothing Then Return NotLoaded
         Return If(code = 7, CStr(Cur.Rows.Count), "")
     End Function
