@@ -271,7 +271,7 @@ stoper:
         Form1.activ(14)
         ListBox1.Items.Clear()
         ' Rows start at 1, so ListBox1 index i-1 always holds row i.
-        For i = 1 To MiveLix_IV.Status(7)
+        For i As Integer = 1 To MiveLix_IV.Status(7)
             ListBox1.Items.Add(MiveLix_IV.ReadCell("name", 0, i))
         Next
         RefrehSkill()

@@ -111,9 +111,8 @@ Public Module MiveLix_IV
         Return FindDir(path) IsNot Nothing
     End Function
 
-    ' Status(7) = number of rows as text; other codes give "". Typed Object, so that callers' inferred
-    ' loops such as "For i = 1 To MiveLix_IV.Status(7)" in Form8_Load compile.
-    Public Function Status(ByVal code As Integer) As Object
+    ' Status(7) = number of rows as text; other codes give "".
+    Public Function Status(ByVal code As Integer) As String
         If Cur Is Nothing Then Return NotLoaded
         Return If(code = 7, CStr(Cur.Rows.Count), "")
     End Function
