@@ -187,7 +187,8 @@ Public Class Form1
         Next
     End Sub
 
-    ' The task bar: id "41С" shows "1С".
+    ' The task bar of open programs: an id is a slot digit and the caption ("41С" the server window,
+    ' "5<name>" a program run from page 5).
     Sub PM_ADD(ByVal id As String)
         If Not TaskBar.Items.ContainsKey(id) Then TaskBar.Items.Add(Mid(id, 2)).Name = id
     End Sub
@@ -196,14 +197,14 @@ Public Class Form1
         TaskBar.Items.RemoveByKey(id)
     End Sub
 
-    ' Page n of HTTPtxt in Web1; page 6's &12; to &18; list columns 1 to 7 of lib\soft.
+    ' Page n of HTTPtxt in Web1; page 6 lists lib\soft: &12; name and version, &13; to &18; columns 3 to 8.
     Sub Page(ByVal n As Integer)
         Dim p As String = HTTPtxt(n)
         If n = 6 Then
             activ(12)
             For k = 12 To 18
                 Dim s As String = ""
-                For r As Integer = 1 To Status(7) : s &= ReadCell("", k - 11, r) & "<br>" : Next
+                For r As Integer = 1 To Status(7) : s &= IIf(k = 12, ReadCell("", 1, r) & " ", "") & ReadCell("", k - 10, r) & "<br>" : Next
                 p = Replace(p, "&" & k & ";", s)
             Next
         End If
@@ -259,9 +260,9 @@ Public Class Form1
         ElseIf a.StartsWith("delfiles(") Then
             activ(2) : DelCell(n) : Page(2)
         ElseIf a.StartsWith("delprog(") Then
-            activ(4) : DelCell(n) : Page(5)
+            activ(4) : PM_DEL("5" & ReadCell("", 1, n)) : DelCell(n) : Page(5)
         ElseIf a.StartsWith("run(") Then
-            activ(4) : Page(Val(ReadCell("", 3, n)))
+            activ(4) : PM_ADD("5" & ReadCell("", 1, n))
         ElseIf a.StartsWith("personal ") Then
             Dim k As Integer = Array.IndexOf(New String() {"oborona", "ataka", "lider", "none"}, w(2))
             activ(10) : EditCell("", 7, Val(w(1)), Choose(k + 1, "оборона", "атака", "лидер", "")) : Page(7 + k)

@@ -46,6 +46,7 @@ Partial Class zastavca
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.Black
+        Me.ForeColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(500, 360)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Button2)
