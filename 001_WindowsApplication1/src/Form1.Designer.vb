@@ -23,6 +23,7 @@ Partial Class Form1
         Me.BrowserItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StaffItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatsItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ServerItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OsItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Panel9 = New System.Windows.Forms.Panel()
@@ -45,12 +46,13 @@ Partial Class Form1
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PagesMenu, Me.BrowserItem, Me.StaffItem, Me.StatsItem, Me.ServerItem, Me.OsItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PagesMenu, Me.BrowserItem, Me.StaffItem, Me.StatsItem, Me.SaveItem, Me.ServerItem, Me.OsItem})
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.PagesMenu.Text = "Сеть"
         Me.BrowserItem.Text = "Браузер"
         Me.StaffItem.Text = "Персонал"
         Me.StatsItem.Text = "Характеристики"
+        Me.SaveItem.Text = "Сохранить игру"
         Me.ServerItem.Text = "Сервер 1С"
         Me.OsItem.Text = "Установка ОС"
         '
@@ -163,6 +165,7 @@ Partial Class Form1
     Friend WithEvents BrowserItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StaffItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StatsItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ServerItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OsItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel9 As System.Windows.Forms.Panel

@@ -317,6 +317,12 @@ Public Class Form1
         Form8.Show()
     End Sub
 
+    ' Form8 without its tabs: its Button3 saves the game.
+    Private Sub SaveItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveItem.Click
+        Form8.TabControl1.Visible = False
+        Form8.Show()
+    End Sub
+
     Private Sub ServerItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ServerItem.Click
         Open1C()
     End Sub
