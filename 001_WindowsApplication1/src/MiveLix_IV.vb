@@ -102,6 +102,11 @@ Public Module MiveLix_IV
         Cur = Nothing
     End Sub
 
+    ' Folder of the current database, "" when none is loaded (Form1.AddMail reopens it after its own).
+    Public Function CurrentDb() As String
+        Return If(Cur Is Nothing, "", Cur.Dir)
+    End Function
+
     Public Function DirectoryE(ByVal path As String) As Boolean
         Return FindDir(path) IsNot Nothing
     End Function
