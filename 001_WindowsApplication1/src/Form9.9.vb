@@ -1,7 +1,7 @@
 Partial Public Class Form9
     Inherits System.Windows.Forms.Form
 
-    Dim Workers() As Integer
+    Dim Workers(20) As Integer
 
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
     Friend WithEvents worker As System.Windows.Forms.Timer

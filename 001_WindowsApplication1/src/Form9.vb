@@ -2,17 +2,17 @@ Imports System.IO
 Partial Public Class Form9
     Inherits System.Windows.Forms.Form
 
-    Dim Passwd() As String
+    Dim Passwd(100) As String
     Dim Server As String
     Dim RS As String
     Dim StaticX As String
-    Dim tmpa() As String
-    Dim AD() As String
-    Dim senc(,) As String
+    Dim tmpa(4) As String
+    Dim AD(3) As String
+    Dim senc(13, 1) As String
     Dim HDD As Integer
     Dim usedHdd As Integer
-    Dim Adir() As Integer
-    Dim Activa() As Integer
+    Dim Adir(14) As Integer
+    Dim Activa(2) As Integer
     Dim AsDs As Integer
     Dim Nal As Integer
 
