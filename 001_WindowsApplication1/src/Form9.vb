@@ -49,8 +49,8 @@ Partial Public Class Form9
         Next
 
         ' Stops at the first empty password, so the list is read as a run with no gaps starting at
-        ' index 1.
-        For i = 1 To 100
+        ' index 0, where addpasswd stores the first one.
+        For i = 0 To 100
             Passwd(i) = ReadCell("", 2, FindCell("", 1, "Passwd(" & i & ")"))
             If Passwd(i) = "" Then
                 Exit For
