@@ -383,7 +383,7 @@ Partial Public Class Form9
       ' The server reserves 35% of the disk; for example, 20000 reserves 7000.
       If HDD_rec("+" & HDD * 0.35) = False Then Exit Sub
       Dim program As String = CurDir() & "\gameplay\ad\srv.ini"
-      Dim freenumber
+      Dim freenumber As Integer
       ' Server is set here and is used later in directory names and mail addresses.
       Server = TextBox3.Text & Label9.Text
       ' The old file is deleted so that Append writes a fresh file instead of adding to the old
