@@ -320,8 +320,9 @@ Public Class Form1
         Open1C()
     End Sub
 
-    ' Opens the "1С" server window Form9 (its designer lands with issue 5: Form9.Show()).
+    ' Opens the "1С" server window Form9.
     Sub Open1C()
+        Form9.Show()
     End Sub
 
     Private Sub OsItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OsItem.Click
