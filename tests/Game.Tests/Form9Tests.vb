@@ -1,0 +1,343 @@
+Imports System.IO
+Imports System.Linq
+Imports System.Reflection
+Imports System.Windows.Forms
+
+' The "1С" server window Form9 of part 001: one test per job, then the rules the jobs rest on.
+' Handlers are called as their controls would call them; a shown MsgBox/InputBox is answered by Answers.
+Public Class Form9Tests
+    Implements IDisposable
+
+    Private ReadOnly forms As New List(Of Form9)
+    Private Const Ini As String = "[host]-myhost+1c|[login]-admin1|[passwd]-secret12|[os]-FreeBSD 5.4|[1]-Intel P4 2000\128mb x1 = Всего возможно подключить 2 директории|[2]-HDD 30000 мегабайт|[3]-Стандартная лицензия|[4]-"
+
+    Public Sub New()
+        GameFolder.Fresh()
+        ' Our own bank account: login "neo", password "1234", number 7777-01, 5000$.
+        MiveLix_IV.Connect_db("888", "888", "gameplay\bank")
+        Dim r As Integer = MiveLix_IV.EditCell("", 1, 0, "neo")
+        MiveLix_IV.EditCell("", 2, r, "neo1234") : MiveLix_IV.EditCell("", 3, r, "7777-01") : MiveLix_IV.EditCell("", 4, r, "5000")
+        ' A hired worker, trinity of level 3.
+        MiveLix_IV.Connect_db("0", "", "gameplay\player")
+        r = MiveLix_IV.EditCell("", 1, 0, "trinity")
+        MiveLix_IV.EditCell("level", 0, r, "3") : MiveLix_IV.EditCell("", 6, r, "1")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form9 In forms : f.Dispose() : Next
+    End Sub
+
+    ' Opens the window as the desktop does, with its timers left to the test; printer "" writes no srv.ini.
+    Private Function Open(Optional ByVal printer As String = Nothing) As Form9
+        If printer IsNot Nothing Then
+            Directory.CreateDirectory("gameplay/ad")
+            File.WriteAllText("gameplay/ad/srv.ini", Replace(Ini, "|", vbCrLf) & printer & vbCrLf)
+        End If
+        Dim f As New Form9
+        forms.Add(f)
+        f.Show()
+        f.dir_TIMER.Stop() : f.Fortuna.Stop()
+        Return f
+    End Function
+
+    Private Shared Sub Fire(ByVal f As Form9, ByVal handler As String)
+        Dim m As MethodInfo = GetType(Form9).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        Dim t As Type = m.GetParameters()(1).ParameterType
+        Dim e As Object = EventArgs.Empty
+        If t Is GetType(MouseEventArgs) Then e = New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)
+        If t Is GetType(LinkLabelLinkClickedEventArgs) Then e = New LinkLabelLinkClickedEventArgs(Nothing)
+        m.Invoke(f, New Object() {f, e})
+    End Sub
+
+    Private Shared Function Field(ByVal f As Form9, ByVal name As String) As Object
+        Return GetType(Form9).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+    End Function
+
+    Private Shared Sub SetField(ByVal f As Form9, ByVal name As String, ByVal v As Object)
+        GetType(Form9).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, v)
+    End Sub
+
+    ' Rows of a database folder: column 1 of each row, or column c of the row named name.
+    Private Shared Function Cell(ByVal db As String, ByVal name As String, ByVal c As Integer) As String
+        MiveLix_IV.Connect_db("888", "888", "gameplay\" & db)
+        Return MiveLix_IV.ReadCell("", c, MiveLix_IV.FindCellIT("", 1, name, 0))
+    End Function
+
+    Private Shared Function Balance() As Integer
+        MiveLix_IV.Connect_db("888", "888", "gameplay\bank")
+        Return CInt(MiveLix_IV.ReadCell("", 4, MiveLix_IV.FindCellIT("", 3, "7777-01", 0)))
+    End Function
+
+    Private Shared Sub Stock(ByVal name As String, ByVal count As String)
+        MiveLix_IV.Connect_db("888", "888", "gameplay\sk")
+        Dim r As Integer = MiveLix_IV.EditCell("", 1, 0, name)
+        MiveLix_IV.EditCell("", 2, r, count) : MiveLix_IV.EditCell("", 3, r, "10")
+    End Sub
+
+    ' A directory row as Button6 writes it: params 1-13 in column 2, "0" in column 4.
+    Private Shared Function AddDir(ByVal name As String, ByVal ParamArray param() As String) As Integer
+        MiveLix_IV.Connect_db("888", "888", "gameplay\ad")
+        Dim r As Integer = MiveLix_IV.EditCell("", 1, 0, name)
+        For Each p As String In param : MiveLix_IV.EditTab("", 2, r, 0, p) : Next
+        MiveLix_IV.EditCell("", 4, r, "0")
+        Return r
+    End Function
+
+    ' --------------------------------------------------------------------------------- jobs
+
+    <Fact>
+    Public Sub DesktopItemOpensTheWindowOnTheTaskBar()
+        Dim desk As Form1 = WindowsApplication1.My.MyProject.Forms.Form1
+        desk.ServerItem.PerformClick()
+        Dim f As Form9 = WindowsApplication1.My.MyProject.Forms.Form9
+        forms.Add(f)
+        Assert.True(f.Visible)
+        Assert.True(desk.TaskBar.Items.ContainsKey("41С"))
+        f.Close()
+        Assert.False(desk.TaskBar.Items.ContainsKey("41С"))
+    End Sub
+
+    <Fact>
+    Public Sub ServerIsBuiltFromWarehousePartsAndSavedToSrvIni()
+        Dim f As Form9 = Open()
+        Stock("  Intel P4 2000\128mb x1 = Всего возможно подключить 2 директории", "1")
+        Stock(" HDD 30000 мегабайт ", "2")
+        Stock(" Стандартная лицензия", "1")
+        Fire(f, "Button3_Click") : Fire(f, "LinkLabel1_LinkClicked")
+        Assert.True(f.Panel1.Visible)
+        f.TextBox3.Text = "myhost" : f.TextBox4.Text = "admin1" : f.TextBox5.Text = "secret12" : f.ComboBox2.Text = "FreeBSD 5.4"
+        For Each c As ComboBox In {f.ComboBox7, f.ComboBox8, f.ComboBox9, f.ComboBox10}
+            Fire(f, c.Name & "_MouseClick")
+            c.SelectedIndex = 0
+        Next
+        Assert.Equal("Без принтера", f.ComboBox10.Text)
+        Using a As New Answers("", "yes")
+            Fire(f, "Button12_Click")
+            Assert.Equal("Сервер работает на 100%", f.Label17.Text)
+            Fire(f, "Button8_Click")
+            Assert.Contains("Без принтера", a.Said(0))
+        End Using
+        Assert.False(f.Panel1.Visible)
+        Assert.Equal("", Cell("sk", "  Intel P4 2000\128mb x1 = Всего возможно подключить 2 директории", 2))
+        Assert.Equal("1", Cell("sk", " HDD 30000 мегабайт ", 2))
+        Dim ini() As String = File.ReadAllLines("gameplay/ad/srv.ini").Select(Function(l) l.Trim()).ToArray()
+        Assert.Equal({"[host]-myhost+1c", "[login]-admin1", "[passwd]-secret12", "[os]-FreeBSD 5.4"}, ini.Take(4))
+        Assert.Equal("[2]- HDD 30000 мегабайт", ini(5))
+        Assert.Equal("[4]-Без принтера", ini(7))
+    End Sub
+
+    <Fact>
+    Public Sub HardwareIsBoughtFromTheChosenBankAccount()
+        Dim f As Form9 = Open()
+        Fire(f, "Button2_Click") : Fire(f, "LinkLabel1_LinkClicked")
+        f.ListBox1.SelectedItem = "100$ HDD 30000 мегабайт "
+        Using a As New Answers("2", "")
+            Fire(f, "ToolStripMenuItem1_Click")
+        End Using
+        ' No account chosen yet: the accounts are listed and one is picked with its login and password.
+        f.ListBox1.SelectedItem = "7777-01"
+        Fire(f, "ListBox1_MouseClick")
+        Assert.True(f.Panel2.Visible)
+        f.TextBox10.Text = "neo" : f.TextBox11.Text = "1234"
+        Fire(f, "Button10_Click")
+        Fire(f, "LinkLabel1_LinkClicked")
+        f.ListBox1.SelectedItem = "100$ HDD 30000 мегабайт "
+        Using a As New Answers("2", "")
+            Fire(f, "ToolStripMenuItem1_Click")
+            Assert.Equal("Куплено !", a.Said.Last())
+        End Using
+        Assert.Equal(4800, Balance())
+        Assert.Equal("2", Cell("sk", " HDD 30000 мегабайт ", 2))
+    End Sub
+
+    ' Creates the directory "trinity.myhost" of hired worker trinity for job 12 with an FTP, a MySQL
+    ' database and a mail box of its own, through the editor's tabs.
+    Private Sub MakeDirectory(ByVal f As Form9)
+        Fire(f, "LinkLabel5_LinkClicked")
+        f.ComboBox1.SelectedItem = "trinity"
+        f.TextBox1.Text = "trinity1" : f.TextBox2.Text = "pass123456"
+        f.ComboBox5.SelectedIndex = 11
+        f.RadioButton2.Checked = True : f.CheckBox6.Checked = True : f.NumericUpDown2.Value = 1000
+        f.TextBox7.Text = "files" : f.TextBox8.Text = "ftpuser1" : f.TextBox9.Text = "ftppassword1"
+        f.CheckBox3.Checked = True : f.NumericUpDown1.Value = 5000
+        Using a As New Answers("no", "shop", "sqluser", "sqlpass", "no", "boss", "mailpass")
+            Fire(f, "LinkLabel6_LinkClicked")
+            Fire(f, "Label13_Click")
+            Fire(f, "LinkLabel11_LinkClicked")
+        End Using
+        ' Each resource is linked to the directory through the login prompt.
+        For Each link As Object() In {New Object() {f.ComboBox3, "files", "LinkLabel14", "ftpuser1", "ftppassword1"},
+                                      New Object() {f.ListBox2, "shop", "LinkLabel16", "sqluser", "sqlpass"},
+                                      New Object() {f.ListBox4, "boss@myhost", "LinkLabel15", "boss@myhost", "mailpass"}}
+            link(0).SelectedItem = link(1)
+            Fire(f, link(2) & "_LinkClicked")
+            f.TextBox10.Text = link(3) : f.TextBox11.Text = link(4)
+            Fire(f, "Button10_Click")
+        Next
+        Using a As New Answers("no")
+            Fire(f, "Button6_Click")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DirectoryOfAHiredWorkerGetsFtpMySqlAndMail()
+        Dim f As Form9 = Open("Без принтера")
+        Fire(f, "Button1_Click")
+        MakeDirectory(f)
+        Assert.Equal("trinity.myhost", f.Label6.Text)
+        Assert.False(f.TabControl1.Visible)
+        MiveLix_IV.Connect_db("888", "888", "gameplay\ad")
+        Dim r As Integer = MiveLix_IV.FindCellIT("", 1, "trinity.myhost", 0)
+        Assert.Equal({"trinity1", "pass123456", "False", "False", "trinity", "site-True-False-False-False-False-False-1000", "", "", "", "12", "mysql-shop", "ftp-files", "mail-boss@myhost"},
+                     Enumerable.Range(1, 13).Select(Function(i) MiveLix_IV.ReadTab("", 2, r, i)))
+        ' Test_Run has judged it: nothing blocks job 12, the small mail box only slows it.
+        Assert.Equal(0, MiveLix_IV.FindTab("", 3, r, "(!)", 0))
+        Assert.NotEqual(0, MiveLix_IV.FindTab("", 3, r, "(-) Мало места для почты", 0))
+        Assert.Equal("ftpuser1", Cell("set", "ftp-files", 2).Split("|"c)(0))
+        Assert.Equal(5000 + 100 + 10 + 1000 + 100, Field(f, "usedHdd"))
+    End Sub
+
+    <Fact>
+    Public Sub StartedJobIsFinishedByTheTimerAndPaysTheAccount()
+        Dim f As Form9 = Open("Без принтера")
+        MakeDirectory(f)
+        SetField(f, "RS", "7777-01")
+        Fire(f, "Button14_Click")
+        Assert.Equal(1, f.ListView1.Items(0).StateImageIndex)
+        f.ListView1.Items(0).Focused = True
+        Fire(f, "Button15_Click")
+        Dim adir() As Integer = CType(Field(f, "Adir"), Integer())
+        Assert.True(adir(1) > 0)
+        Assert.Equal(2, f.ListView1.Items(0).StateImageIndex)
+        Dim ticks As Integer = 0
+        Do Until adir(1) = -1 Or ticks > 10000
+            Fire(f, "dir_TIMER_Tick") : ticks += 1
+        Loop
+        Assert.True(ticks > 650)
+        Assert.Equal(5100, Balance())
+    End Sub
+
+    <Fact>
+    Public Sub IncidentChargesTheAccountAndMailsTheAdmin()
+        Dim f As Form9 = Open("принтер Canon")
+        SetField(f, "RS", "7777-01")
+        f.PrinterBruken()
+        Assert.Equal(4800, Balance())
+        Assert.Equal("admin@myhost+1c", Cell("mail", "Сломался принтер", 3))
+    End Sub
+
+    <Fact>
+    Public Sub ClosedWindowIsHiddenAndItsStateComesBackOnReopen()
+        Dim f As Form9 = Open("Без принтера")
+        SetField(f, "RS", "7777-01")
+        Using New Answers("yes", "yes")
+            f.addpasswd("ftpuser1", "pass1")
+            f.addpasswd("sqluser", "pass2")
+        End Using
+        Assert.True(f.HDD_rec("+500"))
+        CType(Field(f, "Adir"), Integer())(2) = 77
+        f.Close()
+        Assert.False(f.Visible)
+        Assert.False(f.IsDisposed)
+        Dim g As Form9 = Open()
+        Assert.Equal("myhost+1c", g.Text)
+        Assert.Equal("7777-01", Field(g, "RS"))
+        Assert.Equal(500, Field(g, "usedHdd"))
+        Assert.Equal(77, CType(Field(g, "Adir"), Integer())(2))
+        Fire(g, "LinkLabel10_LinkClicked")
+        Assert.Equal({"   (Закрыть окно)", "ftpuser1:pass1", "sqluser:pass2"}, g.ListBox3.Items.Cast(Of String)())
+    End Sub
+
+    ' --------------------------------------------------------------------------------- rules
+
+    <Fact>
+    Public Sub HddRecBooksWithinTheDiskAndReleases()
+        Dim f As Form9 = Open("Без принтера")
+        Assert.True(f.HDD_rec("+25000"))
+        Using a As New Answers("")
+            Assert.False(f.HDD_rec("+6000"))
+            Assert.Equal({"Мало места на диске"}, a.Said)
+        End Using
+        Assert.True(f.HDD_rec("-20000"))
+        Assert.True(f.HDD_rec("+6000"))
+        Assert.False(f.HDD_rec("-True"))
+        Assert.Equal(11000, Field(f, "usedHdd"))
+    End Sub
+
+    <Fact>
+    Public Sub BlockingMessagesKeepTheJobFromStarting()
+        Dim f As Form9 = Open("Без принтера")
+        AddDir("smith.myhost", "smith1", "pass123456", "True", "False", "smith", "откл", "", "", "", "12", "", "", "")
+        Fire(f, "Button14_Click")
+        f.ListView1.Items(0).Focused = True
+        Fire(f, "Button15_Click")
+        Assert.Equal(-1, CType(Field(f, "Adir"), Integer())(1))
+        Assert.Equal(0, f.ListView1.Items(0).StateImageIndex)
+        f.ListView1.Items(0).Focused = True
+        Fire(f, "ListView1_MouseClick")
+        Assert.False(f.Button15.Visible)
+        Dim shown() As String = f.TreeView1.Nodes.Cast(Of TreeNode)().Where(Function(n) n.ForeColor = Drawing.Color.Red).Select(Function(n) n.Text).ToArray()
+        Assert.Equal({"Учётная запись отключена !", "мне для работы нужен FTP !!!", "Мне нужен SQL сервер - новая БД",
+                      "мне для работы нужен почтовый ящик !!!", "для работы требуется открыть сайт."}, shown)
+    End Sub
+
+    <Theory>
+    <InlineData(1, "", "готовый картон", 0)>
+    <InlineData(2, "", "", 400)>
+    <InlineData(3, "", "вирус 42", 0)>
+    <InlineData(5, "", "crack 42%", 0)>
+    <InlineData(6, "crack 42%", "", 4200)>
+    <InlineData(8, "", "хакерские программы 42", 0)>
+    <InlineData(9, "", "сканер уязвимостей 42", 0)>
+    <InlineData(10, "", "exploit 42", 0)>
+    <InlineData(12, "", "", 100)>
+    Public Sub FinishedJobDeliversWhatItsCodeMakes(ByVal code As Integer, ByVal material As String, ByVal product As String, ByVal pay As Integer)
+        Dim f As Form9 = Open()
+        SetField(f, "RS", "7777-01")
+        If material <> "" Then Stock(material, "2")
+        Dim r As Integer = AddDir("neo.myhost", "neo", "pass", "False", "False", "neo", "откл", "", material, "", CStr(code))
+        MiveLix_IV.EditTab("", 3, r, 1, "(#) 42")
+        CType(Field(f, "Adir"), Integer())(r) = 0
+        Fire(f, "dir_TIMER_Tick")
+        Assert.Equal(-1, CType(Field(f, "Adir"), Integer())(r))
+        If product <> "" Then Assert.Equal("1", Cell("sk", product, 2))
+        If material <> "" Then Assert.Equal("1", Cell("sk", material, 2))
+        Assert.Equal(5000 + pay, Balance())
+        If code = 3 Then Assert.Equal("virus=42", Cell("files", "вирус 42.exe", 3))
+    End Sub
+End Class
+
+' Answers the modal dialogs shown while it lives, in order: an InputBox gets the next text, a MsgBox
+' "no" or else Yes/OK. Said keeps each dialog's text.
+Friend Class Answers
+    Implements IDisposable
+    Private ReadOnly q As Queue(Of String)
+    Private ReadOnly t As New Timer With {.Interval = 20}
+    Public ReadOnly Said As New List(Of String)
+
+    Public Sub New(ByVal ParamArray answer() As String)
+        q = New Queue(Of String)(answer)
+        AddHandler t.Tick, AddressOf Tick
+        t.Start()
+    End Sub
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal Then Continue For
+            Dim a As String = If(q.Count > 0, q.Dequeue(), "")
+            Dim box As TextBox = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+            If box Is Nothing Then
+                Said.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+                f.DialogResult = If(a = "no", DialogResult.No, DialogResult.Yes)
+            Else
+                Said.Add(f.Controls.OfType(Of Label)().First().Text)
+                box.Text = a
+                f.DialogResult = DialogResult.OK
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        t.Dispose()
+    End Sub
+End Class
