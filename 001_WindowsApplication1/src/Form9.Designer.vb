@@ -170,6 +170,7 @@ Partial Class Form9
         '
         'ContextMenuStrip1
         '
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ПроверитьСчётToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         '
         'ToolStripMenuItem1
@@ -184,6 +185,7 @@ Partial Class Form9
         '
         'Killdir
         '
+        Me.Killdir.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ОткрытьДиректориюToolStripMenuItem, Me.ToolStripMenuItem22})
         Me.Killdir.Name = "Killdir"
         '
         'ОткрытьДиректориюToolStripMenuItem

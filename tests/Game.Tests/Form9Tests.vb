@@ -131,8 +131,10 @@ Public Class Form9Tests
         Dim f As Form9 = Open()
         Fire(f, "Button2_Click") : Fire(f, "LinkLabel1_LinkClicked")
         f.ListBox1.SelectedItem = "100$ HDD 30000 мегабайт "
+        Fire(f, "ListBox1_MouseClick")
+        Assert.True(f.ContextMenuStrip1.Visible)
         Using a As New Answers("2", "")
-            Fire(f, "ToolStripMenuItem1_Click")
+            f.ContextMenuStrip1.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Купить").PerformClick()
         End Using
         ' No account chosen yet: the accounts are listed and one is picked with its login and password.
         f.ListBox1.SelectedItem = "7777-01"
