@@ -45,4 +45,18 @@ Partial Public Class Form9
         EditCell("", 2, EditCell("", 1, 0, "usedHdd"), usedHdd)
         EditCell("", 2, EditCell("", 1, 0, "RS"), RS)
     End Sub
+
+    ''' <summary>
+    ''' "Назначить директорию" (the staff section's second link) opens the directory editor for a new
+    ''' directory, as Button10 opens it for an existing one.
+    ''' </summary>
+    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+        If LinkLabel2.Text <> "Назначить директорию" Then Exit Sub
+        If Server = "" Then MsgBox("Сервер не установлен !", MsgBoxStyle.Exclamation) : Exit Sub
+        refreh()
+        TabControl1.Visible = True
+        Button6.Visible = True
+        Button7.Visible = True
+        refreh_it()
+    End Sub
 End Class

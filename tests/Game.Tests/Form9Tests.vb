@@ -155,6 +155,8 @@ Public Class Form9Tests
     ' Creates the directory "trinity.myhost" of hired worker trinity for job 12 with an FTP, a MySQL
     ' database and a mail box of its own, through the editor's tabs.
     Private Sub MakeDirectory(ByVal f As Form9)
+        Fire(f, "Button1_Click") : Fire(f, "LinkLabel2_LinkClicked")
+        Assert.True(f.TabControl1.Visible)
         Fire(f, "LinkLabel5_LinkClicked")
         f.ComboBox1.SelectedItem = "trinity"
         f.TextBox1.Text = "trinity1" : f.TextBox2.Text = "pass123456"
@@ -184,7 +186,6 @@ Public Class Form9Tests
     <Fact>
     Public Sub DirectoryOfAHiredWorkerGetsFtpMySqlAndMail()
         Dim f As Form9 = Open("Без принтера")
-        Fire(f, "Button1_Click")
         MakeDirectory(f)
         Assert.Equal("trinity.myhost", f.Label6.Text)
         Assert.False(f.TabControl1.Visible)
