@@ -576,14 +576,14 @@ Partial Class Form9
         'RadioButton4
         '
         Me.RadioButton4.AutoSize = True
-        Me.RadioButton4.Location = New System.Drawing.Point(380, 205)
+        Me.RadioButton4.Location = New System.Drawing.Point(300, 228)
         Me.RadioButton4.Name = "RadioButton4"
         Me.RadioButton4.Text = "Червь"
         '
         'RadioButton5
         '
         Me.RadioButton5.AutoSize = True
-        Me.RadioButton5.Location = New System.Drawing.Point(460, 205)
+        Me.RadioButton5.Location = New System.Drawing.Point(300, 251)
         Me.RadioButton5.Name = "RadioButton5"
         Me.RadioButton5.Text = "Злобный вирус"
         '
@@ -596,7 +596,7 @@ Partial Class Form9
         '
         'Label48
         '
-        Me.Label48.Location = New System.Drawing.Point(300, 235)
+        Me.Label48.Location = New System.Drawing.Point(300, 280)
         Me.Label48.Name = "Label48"
         Me.Label48.Size = New System.Drawing.Size(320, 60)
         Me.Label48.Text = ""
@@ -604,7 +604,7 @@ Partial Class Form9
         'LinkLabel18
         '
         Me.LinkLabel18.AutoSize = True
-        Me.LinkLabel18.Location = New System.Drawing.Point(300, 305)
+        Me.LinkLabel18.Location = New System.Drawing.Point(300, 345)
         Me.LinkLabel18.Name = "LinkLabel18"
         Me.LinkLabel18.Text = "www.vbstreets.ru"
         '
