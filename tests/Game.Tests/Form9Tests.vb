@@ -8,7 +8,7 @@ Imports System.Windows.Forms
 Public Class Form9Tests
     Implements IDisposable
 
-    Private ReadOnly forms As New List(Of Form9)
+    Private ReadOnly opened As New List(Of Form9)
     Private Const Ini As String = "[host]-myhost+1c|[login]-admin1|[passwd]-secret12|[os]-FreeBSD 5.4|[1]-Intel P4 2000\128mb x1 = Всего возможно подключить 2 директории|[2]-HDD 30000 мегабайт|[3]-Стандартная лицензия|[4]-"
 
     Public Sub New()
@@ -24,7 +24,7 @@ Public Class Form9Tests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form9 In forms : f.Dispose() : Next
+        For Each f As Form9 In opened : f.Dispose() : Next
     End Sub
 
     ' Opens the window as the desktop does, with its timers left to the test; printer "" writes no srv.ini.
@@ -34,7 +34,7 @@ Public Class Form9Tests
             File.WriteAllText("gameplay/ad/srv.ini", Replace(Ini, "|", vbCrLf) & printer & vbCrLf)
         End If
         Dim f As New Form9
-        forms.Add(f)
+        opened.Add(f)
         f.Show()
         f.dir_TIMER.Stop() : f.Fortuna.Stop()
         Return f
@@ -87,10 +87,10 @@ Public Class Form9Tests
 
     <Fact>
     Public Sub DesktopItemOpensTheWindowOnTheTaskBar()
-        Dim desk As Form1 = WindowsApplication1.My.MyProject.Forms.Form1
+        Dim desk As Form1 = Forms().Form1
         desk.ServerItem.PerformClick()
-        Dim f As Form9 = WindowsApplication1.My.MyProject.Forms.Form9
-        forms.Add(f)
+        Dim f As Form9 = Forms().Form9
+        opened.Add(f)
         Assert.True(f.Visible)
         Assert.True(desk.TaskBar.Items.ContainsKey("41С"))
         f.Close()
