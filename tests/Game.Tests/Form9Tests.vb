@@ -27,7 +27,7 @@ Public Class Form9Tests
         For Each f As Form9 In opened : f.Dispose() : Next
     End Sub
 
-    ' Opens the window as the desktop does, with its timers left to the test; printer "" writes no srv.ini.
+    ' Opens the window with its timers left to the test; given a printer, a server's srv.ini is written first.
     Private Function Open(Optional ByVal printer As String = Nothing) As Form9
         If printer IsNot Nothing Then
             Directory.CreateDirectory("gameplay/ad")
@@ -57,7 +57,7 @@ Public Class Form9Tests
         GetType(Form9).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, v)
     End Sub
 
-    ' Rows of a database folder: column 1 of each row, or column c of the row named name.
+    ' Column c of the row named name in the database gameplay\db.
     Private Shared Function Cell(ByVal db As String, ByVal name As String, ByVal c As Integer) As String
         MiveLix_IV.Connect_db("888", "888", "gameplay\" & db)
         Return MiveLix_IV.ReadCell("", c, MiveLix_IV.FindCellIT("", 1, name, 0))
