@@ -4,6 +4,9 @@ Partial Public Class Form3
 
     Friend WithEvents LinkLabel11 As System.Windows.Forms.LinkLabel
     Dim UserName As String
+    Dim EqTmp, TmpDim As String, SKD_Step As Integer
+    ' What an emptied slot holds: seven zero stats.
+    Dim Tmps As String = "0:0:0:0:0:0:0"
     Private Sub Label30_Click(sender As Object, e As EventArgs)
 
     End Sub
@@ -12,7 +15,7 @@ Partial Public Class Form3
 
     End Sub
 
-    Private Sub LinkLabel11_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel11_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel11.LinkClicked
         Activ("player_t")
 
         Dim a() As Integer
@@ -47,7 +50,7 @@ Partial Public Class Form3
         OffConnect()
         Refreh_Player()
     End Sub
-    Private Sub Label35_Click(sender As Object, e As EventArgs)
+    Private Sub Label35_Click(sender As Object, e As EventArgs) Handles Label35.Click
 
         Me.Close()
 
@@ -55,6 +58,27 @@ Partial Public Class Form3
 
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
 
+    End Sub
+
+    ' Lists the team (player_t column 1); nobody is chosen afterwards.
+    Sub Refreh_Player() Handles MyBase.Load
+        ListBox1.Items.Clear()
+        Panel5.Visible = False
+        Activ("player_t")
+        For i As Integer = 1 To MiveLix.Status(7)
+            ListBox1.Items.Add(MiveLix.ReadCell("", 1, i))
+        Next
+        MiveLix.OffConnect()
+    End Sub
+
+    Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
+        If ListBox1.SelectedIndex < 0 Then Exit Sub
+        UserName = ListBox1.Text
+        SLK(1)
+    End Sub
+
+    Private Sub Slot_Click(sender As Object, e As EventArgs) Handles Button7.Click, Button8.Click, Button9.Click, Button11.Click, Button10.Click
+        SLK(Array.IndexOf({Button7, Button8, Button9, Button11, Button10}, sender) + 1)
     End Sub
 
 

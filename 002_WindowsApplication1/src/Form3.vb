@@ -287,7 +287,7 @@ fin:    MiveLix.OffConnect()
 
     End Sub
 
-    Private Sub PictureBox2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox2_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox2.Click
         If UserName = "" Then Exit Sub
         Dim Del As MsgBoxResult
 
@@ -500,7 +500,7 @@ fin:    MiveLix.OffConnect()
     ''' <summary>
     ''' Slot 1 is the attack slot in SLK's mapping.
     ''' </summary>
-    Private Sub PictureBox3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox3_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox3.Click
         Call SLK(1)
     End Sub
 
