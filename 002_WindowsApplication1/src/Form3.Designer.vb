@@ -63,7 +63,7 @@ Partial Class Form3
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel1.Location = New System.Drawing.Point(0, 0)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(660, 20)
+        Me.Panel1.Size = New System.Drawing.Size(756, 20)
         Me.Panel1.TabIndex = 0
         '
         'Label35
@@ -74,7 +74,7 @@ Partial Class Form3
         Me.Label35.Cursor = System.Windows.Forms.Cursors.Hand
         Me.Label35.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
         Me.Label35.ForeColor = System.Drawing.Color.White
-        Me.Label35.Location = New System.Drawing.Point(638, 3)
+        Me.Label35.Location = New System.Drawing.Point(734, 3)
         Me.Label35.Name = "Label35"
         Me.Label35.Size = New System.Drawing.Size(14, 13)
         Me.Label35.TabIndex = 0
@@ -128,7 +128,7 @@ Partial Class Form3
         Me.Panel5.Controls.Add(Me.La7)
         Me.Panel5.Location = New System.Drawing.Point(144, 24)
         Me.Panel5.Name = "Panel5"
-        Me.Panel5.Size = New System.Drawing.Size(508, 384)
+        Me.Panel5.Size = New System.Drawing.Size(604, 384)
         Me.Panel5.TabIndex = 3
         Me.Panel5.Visible = False
         '
@@ -157,39 +157,39 @@ Partial Class Form3
         '
         Me.Button7.Location = New System.Drawing.Point(40, 28)
         Me.Button7.Name = "Button7"
-        Me.Button7.Size = New System.Drawing.Size(90, 24)
+        Me.Button7.Size = New System.Drawing.Size(110, 24)
         Me.Button7.TabIndex = 2
         Me.Button7.Text = "атакующее"
         '
         'Button8
         '
-        Me.Button8.Location = New System.Drawing.Point(132, 28)
+        Me.Button8.Location = New System.Drawing.Point(152, 28)
         Me.Button8.Name = "Button8"
-        Me.Button8.Size = New System.Drawing.Size(90, 24)
+        Me.Button8.Size = New System.Drawing.Size(110, 24)
         Me.Button8.TabIndex = 3
         Me.Button8.Text = "дополнительное"
         '
         'Button9
         '
-        Me.Button9.Location = New System.Drawing.Point(224, 28)
+        Me.Button9.Location = New System.Drawing.Point(264, 28)
         Me.Button9.Name = "Button9"
-        Me.Button9.Size = New System.Drawing.Size(90, 24)
+        Me.Button9.Size = New System.Drawing.Size(110, 24)
         Me.Button9.TabIndex = 4
         Me.Button9.Text = "двигательное"
         '
         'Button11
         '
-        Me.Button11.Location = New System.Drawing.Point(316, 28)
+        Me.Button11.Location = New System.Drawing.Point(376, 28)
         Me.Button11.Name = "Button11"
-        Me.Button11.Size = New System.Drawing.Size(90, 24)
+        Me.Button11.Size = New System.Drawing.Size(110, 24)
         Me.Button11.TabIndex = 5
         Me.Button11.Text = "доп силовые"
         '
         'Button10
         '
-        Me.Button10.Location = New System.Drawing.Point(408, 28)
+        Me.Button10.Location = New System.Drawing.Point(488, 28)
         Me.Button10.Name = "Button10"
-        Me.Button10.Size = New System.Drawing.Size(90, 24)
+        Me.Button10.Size = New System.Drawing.Size(110, 24)
         Me.Button10.TabIndex = 6
         Me.Button10.Text = "защитный"
         '
@@ -199,14 +199,14 @@ Partial Class Form3
         Me.ListBox2.FormattingEnabled = True
         Me.ListBox2.Location = New System.Drawing.Point(4, 60)
         Me.ListBox2.Name = "ListBox2"
-        Me.ListBox2.Size = New System.Drawing.Size(500, 160)
+        Me.ListBox2.Size = New System.Drawing.Size(596, 160)
         Me.ListBox2.TabIndex = 7
         '
         'ProgressBar1
         '
         Me.ProgressBar1.Location = New System.Drawing.Point(4, 222)
         Me.ProgressBar1.Name = "ProgressBar1"
-        Me.ProgressBar1.Size = New System.Drawing.Size(500, 8)
+        Me.ProgressBar1.Size = New System.Drawing.Size(596, 8)
         Me.ProgressBar1.TabIndex = 8
         Me.ProgressBar1.Visible = False
         '
@@ -223,7 +223,7 @@ Partial Class Form3
         'LinkLabel9
         '
         Me.LinkLabel9.AutoSize = True
-        Me.LinkLabel9.Location = New System.Drawing.Point(100, 234)
+        Me.LinkLabel9.Location = New System.Drawing.Point(110, 234)
         Me.LinkLabel9.Name = "LinkLabel9"
         Me.LinkLabel9.Size = New System.Drawing.Size(50, 13)
         Me.LinkLabel9.TabIndex = 10
@@ -233,7 +233,7 @@ Partial Class Form3
         'LinkLabel11
         '
         Me.LinkLabel11.AutoSize = True
-        Me.LinkLabel11.Location = New System.Drawing.Point(180, 234)
+        Me.LinkLabel11.Location = New System.Drawing.Point(200, 234)
         Me.LinkLabel11.Name = "LinkLabel11"
         Me.LinkLabel11.Size = New System.Drawing.Size(140, 13)
         Me.LinkLabel11.TabIndex = 11
@@ -245,7 +245,7 @@ Partial Class Form3
         Me.Label33.ForeColor = System.Drawing.Color.Maroon
         Me.Label33.Location = New System.Drawing.Point(4, 254)
         Me.Label33.Name = "Label33"
-        Me.Label33.Size = New System.Drawing.Size(500, 28)
+        Me.Label33.Size = New System.Drawing.Size(596, 28)
         Me.Label33.TabIndex = 12
         '
         'Label34
@@ -315,10 +315,9 @@ Partial Class Form3
         '
         'Form3
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.LightGray
-        Me.ClientSize = New System.Drawing.Size(660, 412)
+        Me.ClientSize = New System.Drawing.Size(756, 412)
         Me.Controls.Add(Me.Panel5)
         Me.Controls.Add(Me.PictureBox2)
         Me.Controls.Add(Me.ListBox1)
