@@ -60,7 +60,7 @@ Partial Public Class Form3
 
     End Sub
 
-    ' Lists the team (player_t column 1); nobody is chosen afterwards.
+    ' Lists the team (player_t column 1) when the window opens and after a change; nobody is chosen afterwards.
     Sub Refreh_Player() Handles MyBase.Load
         ListBox1.Items.Clear()
         Panel5.Visible = False
