@@ -12,7 +12,7 @@ Public Class DataTests
             {"lib\expl\", "12345", "null", "4"}, {"lib\websoft\", "null", "", "2"},
             {"gameplay\bank", "888", "888", "3"}, {"gameplay\player\", "0", "", "4"},
             {"lib\soft\", "you", " lox", "2"}, {"gameplay\listexpl\", "888", "888", "1"},
-            {"lib\skill\", "1111", "0101", "5"}, {"gameplay\listbd\", "888", "888", "1"},
+            {"lib\skill\", "1111", "0101", "20"}, {"gameplay\listbd\", "888", "888", "1"},
             {"gameplay\news", "888", "888", "2"}, {"gameplay\mission", "888", "888", "2"},
             {"gameplay\dossier", "888", "888", "3"}, {"gameplay\ddos", "888", "888", "1"}}
         For i As Integer = 0 To dbs.GetLength(0) - 1
