@@ -1,11 +1,11 @@
 Partial Public Class Form7
     Inherits System.Windows.Forms.Form
 
-    Dim TTT() As String
-    Dim PainYou() As String
-    Dim PainCom() As String
-    Dim gam() As String
-    Dim com() As String
+    Dim TTT(29) As String
+    Dim PainYou(8) As String
+    Dim PainCom(8) As String
+    Dim gam(10) As String
+    Dim com(10) As String
     Dim bilko As Boolean
     Dim ATKUP_YOU As Integer
     Dim ATKUP_com As Integer
