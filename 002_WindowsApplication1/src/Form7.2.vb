@@ -5,7 +5,7 @@ Partial Public Class Form7
     Dim PainYou(8) As String
     Dim PainCom(8) As String
     Dim gam(10) As String
-    Dim com(10) As String
+    Dim com(9) As String
     Dim bilko As Boolean
     Dim ATKUP_YOU As Integer
     Dim ATKUP_com As Integer
