@@ -110,7 +110,7 @@ Q5:     For g As Integer = 1 To 5 ' u
             End If
         Next
         If gam(1) = potik_u Then
-            potik_u = -10
+            potik_u -= 10
         End If
         message_you = "Пропустил оборонительную атаку " & (gam(1) - potik_u) & "~"
         gam(1) = potik_u
