@@ -111,6 +111,7 @@ Partial Class Form7
         '
         'PictureBox01
         '
+        Me.PictureBox01.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox01.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox01.Location = New System.Drawing.Point(12, 146)
         Me.PictureBox01.Name = "PictureBox01"
@@ -119,6 +120,7 @@ Partial Class Form7
         '
         'PictureBox02
         '
+        Me.PictureBox02.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox02.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox02.Location = New System.Drawing.Point(40, 146)
         Me.PictureBox02.Name = "PictureBox02"
@@ -127,6 +129,7 @@ Partial Class Form7
         '
         'PictureBox03
         '
+        Me.PictureBox03.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox03.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox03.Location = New System.Drawing.Point(68, 146)
         Me.PictureBox03.Name = "PictureBox03"
@@ -135,6 +138,7 @@ Partial Class Form7
         '
         'PictureBox04
         '
+        Me.PictureBox04.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox04.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox04.Location = New System.Drawing.Point(96, 146)
         Me.PictureBox04.Name = "PictureBox04"
@@ -143,6 +147,7 @@ Partial Class Form7
         '
         'PictureBox05
         '
+        Me.PictureBox05.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox05.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox05.Location = New System.Drawing.Point(124, 146)
         Me.PictureBox05.Name = "PictureBox05"
@@ -151,6 +156,7 @@ Partial Class Form7
         '
         'PictureBox06
         '
+        Me.PictureBox06.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox06.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox06.Location = New System.Drawing.Point(152, 146)
         Me.PictureBox06.Name = "PictureBox06"
@@ -159,6 +165,7 @@ Partial Class Form7
         '
         'PictureBox07
         '
+        Me.PictureBox07.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox07.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox07.Location = New System.Drawing.Point(180, 146)
         Me.PictureBox07.Name = "PictureBox07"
@@ -167,6 +174,7 @@ Partial Class Form7
         '
         'PictureBox08
         '
+        Me.PictureBox08.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox08.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox08.Location = New System.Drawing.Point(208, 146)
         Me.PictureBox08.Name = "PictureBox08"
@@ -175,6 +183,7 @@ Partial Class Form7
         '
         'PictureBox001
         '
+        Me.PictureBox001.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox001.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox001.Location = New System.Drawing.Point(318, 146)
         Me.PictureBox001.Name = "PictureBox001"
@@ -183,6 +192,7 @@ Partial Class Form7
         '
         'PictureBox002
         '
+        Me.PictureBox002.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox002.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox002.Location = New System.Drawing.Point(346, 146)
         Me.PictureBox002.Name = "PictureBox002"
@@ -191,6 +201,7 @@ Partial Class Form7
         '
         'PictureBox003
         '
+        Me.PictureBox003.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox003.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox003.Location = New System.Drawing.Point(374, 146)
         Me.PictureBox003.Name = "PictureBox003"
@@ -199,6 +210,7 @@ Partial Class Form7
         '
         'PictureBox004
         '
+        Me.PictureBox004.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox004.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox004.Location = New System.Drawing.Point(402, 146)
         Me.PictureBox004.Name = "PictureBox004"
@@ -207,6 +219,7 @@ Partial Class Form7
         '
         'PictureBox005
         '
+        Me.PictureBox005.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox005.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox005.Location = New System.Drawing.Point(430, 146)
         Me.PictureBox005.Name = "PictureBox005"
@@ -215,6 +228,7 @@ Partial Class Form7
         '
         'PictureBox006
         '
+        Me.PictureBox006.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox006.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox006.Location = New System.Drawing.Point(458, 146)
         Me.PictureBox006.Name = "PictureBox006"
@@ -223,6 +237,7 @@ Partial Class Form7
         '
         'PictureBox007
         '
+        Me.PictureBox007.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox007.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox007.Location = New System.Drawing.Point(486, 146)
         Me.PictureBox007.Name = "PictureBox007"
@@ -231,6 +246,7 @@ Partial Class Form7
         '
         'PictureBox008
         '
+        Me.PictureBox008.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox008.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox008.Location = New System.Drawing.Point(514, 146)
         Me.PictureBox008.Name = "PictureBox008"
@@ -446,6 +462,7 @@ Partial Class Form7
         '
         'PictureBox4
         '
+        Me.PictureBox4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox4.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox4.Name = "PictureBox4"
         Me.PictureBox4.Size = New System.Drawing.Size(32, 32)
@@ -453,6 +470,7 @@ Partial Class Form7
         '
         'PictureBox5
         '
+        Me.PictureBox5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox5.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox5.Name = "PictureBox5"
         Me.PictureBox5.Size = New System.Drawing.Size(32, 32)
@@ -460,6 +478,7 @@ Partial Class Form7
         '
         'PictureBox6
         '
+        Me.PictureBox6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox6.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox6.Name = "PictureBox6"
         Me.PictureBox6.Size = New System.Drawing.Size(32, 32)
@@ -467,6 +486,7 @@ Partial Class Form7
         '
         'PictureBox7
         '
+        Me.PictureBox7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox7.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox7.Name = "PictureBox7"
         Me.PictureBox7.Size = New System.Drawing.Size(32, 32)
@@ -474,6 +494,7 @@ Partial Class Form7
         '
         'PictureBox8
         '
+        Me.PictureBox8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox8.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox8.Name = "PictureBox8"
         Me.PictureBox8.Size = New System.Drawing.Size(32, 32)
@@ -481,6 +502,7 @@ Partial Class Form7
         '
         'PictureBox9
         '
+        Me.PictureBox9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox9.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox9.Name = "PictureBox9"
         Me.PictureBox9.Size = New System.Drawing.Size(32, 32)
@@ -488,6 +510,7 @@ Partial Class Form7
         '
         'PictureBox10
         '
+        Me.PictureBox10.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox10.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox10.Name = "PictureBox10"
         Me.PictureBox10.Size = New System.Drawing.Size(32, 32)
@@ -495,6 +518,7 @@ Partial Class Form7
         '
         'PictureBox11
         '
+        Me.PictureBox11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox11.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox11.Name = "PictureBox11"
         Me.PictureBox11.Size = New System.Drawing.Size(32, 32)
@@ -502,6 +526,7 @@ Partial Class Form7
         '
         'PictureBox12
         '
+        Me.PictureBox12.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox12.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox12.Name = "PictureBox12"
         Me.PictureBox12.Size = New System.Drawing.Size(32, 32)
@@ -509,6 +534,7 @@ Partial Class Form7
         '
         'PictureBox13
         '
+        Me.PictureBox13.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox13.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox13.Name = "PictureBox13"
         Me.PictureBox13.Size = New System.Drawing.Size(32, 32)
@@ -516,6 +542,7 @@ Partial Class Form7
         '
         'PictureBox14
         '
+        Me.PictureBox14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox14.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox14.Name = "PictureBox14"
         Me.PictureBox14.Size = New System.Drawing.Size(32, 32)
@@ -523,6 +550,7 @@ Partial Class Form7
         '
         'PictureBox15
         '
+        Me.PictureBox15.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox15.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox15.Name = "PictureBox15"
         Me.PictureBox15.Size = New System.Drawing.Size(32, 32)
@@ -530,6 +558,7 @@ Partial Class Form7
         '
         'PictureBox16
         '
+        Me.PictureBox16.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox16.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox16.Name = "PictureBox16"
         Me.PictureBox16.Size = New System.Drawing.Size(32, 32)
@@ -537,6 +566,7 @@ Partial Class Form7
         '
         'PictureBox17
         '
+        Me.PictureBox17.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox17.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox17.Name = "PictureBox17"
         Me.PictureBox17.Size = New System.Drawing.Size(32, 32)
@@ -544,6 +574,7 @@ Partial Class Form7
         '
         'PictureBox18
         '
+        Me.PictureBox18.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox18.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox18.Name = "PictureBox18"
         Me.PictureBox18.Size = New System.Drawing.Size(32, 32)
@@ -551,6 +582,7 @@ Partial Class Form7
         '
         'PictureBox19
         '
+        Me.PictureBox19.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox19.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox19.Name = "PictureBox19"
         Me.PictureBox19.Size = New System.Drawing.Size(32, 32)
@@ -558,6 +590,7 @@ Partial Class Form7
         '
         'PictureBox20
         '
+        Me.PictureBox20.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox20.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox20.Name = "PictureBox20"
         Me.PictureBox20.Size = New System.Drawing.Size(32, 32)
@@ -565,6 +598,7 @@ Partial Class Form7
         '
         'PictureBox21
         '
+        Me.PictureBox21.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox21.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox21.Name = "PictureBox21"
         Me.PictureBox21.Size = New System.Drawing.Size(32, 32)
@@ -572,6 +606,7 @@ Partial Class Form7
         '
         'PictureBox22
         '
+        Me.PictureBox22.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox22.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox22.Name = "PictureBox22"
         Me.PictureBox22.Size = New System.Drawing.Size(32, 32)
@@ -579,6 +614,7 @@ Partial Class Form7
         '
         'PictureBox23
         '
+        Me.PictureBox23.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox23.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox23.Name = "PictureBox23"
         Me.PictureBox23.Size = New System.Drawing.Size(32, 32)
@@ -586,6 +622,7 @@ Partial Class Form7
         '
         'PictureBox24
         '
+        Me.PictureBox24.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox24.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox24.Name = "PictureBox24"
         Me.PictureBox24.Size = New System.Drawing.Size(32, 32)
@@ -593,6 +630,7 @@ Partial Class Form7
         '
         'PictureBox25
         '
+        Me.PictureBox25.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox25.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox25.Name = "PictureBox25"
         Me.PictureBox25.Size = New System.Drawing.Size(32, 32)
@@ -600,6 +638,7 @@ Partial Class Form7
         '
         'PictureBox26
         '
+        Me.PictureBox26.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox26.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox26.Name = "PictureBox26"
         Me.PictureBox26.Size = New System.Drawing.Size(32, 32)
@@ -607,6 +646,7 @@ Partial Class Form7
         '
         'PictureBox27
         '
+        Me.PictureBox27.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox27.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox27.Name = "PictureBox27"
         Me.PictureBox27.Size = New System.Drawing.Size(32, 32)
@@ -614,6 +654,7 @@ Partial Class Form7
         '
         'PictureBox28
         '
+        Me.PictureBox28.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox28.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox28.Name = "PictureBox28"
         Me.PictureBox28.Size = New System.Drawing.Size(32, 32)
@@ -621,6 +662,7 @@ Partial Class Form7
         '
         'PictureBox29
         '
+        Me.PictureBox29.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox29.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox29.Name = "PictureBox29"
         Me.PictureBox29.Size = New System.Drawing.Size(32, 32)
@@ -628,6 +670,7 @@ Partial Class Form7
         '
         'PictureBox30
         '
+        Me.PictureBox30.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox30.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox30.Name = "PictureBox30"
         Me.PictureBox30.Size = New System.Drawing.Size(32, 32)
@@ -635,6 +678,7 @@ Partial Class Form7
         '
         'PictureBox31
         '
+        Me.PictureBox31.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox31.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox31.Name = "PictureBox31"
         Me.PictureBox31.Size = New System.Drawing.Size(32, 32)
@@ -642,6 +686,7 @@ Partial Class Form7
         '
         'PictureBox32
         '
+        Me.PictureBox32.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox32.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox32.Name = "PictureBox32"
         Me.PictureBox32.Size = New System.Drawing.Size(32, 32)
@@ -649,6 +694,7 @@ Partial Class Form7
         '
         'PictureBox33
         '
+        Me.PictureBox33.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox33.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox33.Name = "PictureBox33"
         Me.PictureBox33.Size = New System.Drawing.Size(32, 32)
@@ -656,6 +702,7 @@ Partial Class Form7
         '
         'PictureBox34
         '
+        Me.PictureBox34.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PictureBox34.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.PictureBox34.Name = "PictureBox34"
         Me.PictureBox34.Size = New System.Drawing.Size(32, 32)
