@@ -1,4 +1,4 @@
-' The sector Form8: an agent's card (Module1.piopleSTAT on Form2) and the outcome of a fight.
+' The sector Form8: an agent's card (Module1.piopleSTAT on Form2). Its fights are in Form7Tests.
 Public Class SectorTests
     Implements IDisposable
     Private ReadOnly sector As Form8
@@ -23,19 +23,5 @@ Public Class SectorTests
         Assert.NotNull(card.PictureBox1.BackgroundImage)
         Assert.NotNull(card.PictureBox2.BackgroundImage)
         card.Close()
-    End Sub
-
-    ' Form7 reports a win with Level_UP and Clear_Sector, a loss with Loser.
-    <Fact>
-    Public Sub WinAndLossAreRecorded()
-        sector.ListBox1.SelectedIndex = 0
-        sector.Level_UP("Zero", "6", "73", "6")
-        sector.Clear_Sector()
-        sector.Loser("Ghost", 120)
-        Activ("player_t")
-        Assert.Equal({"6", "73", "38"}, {MiveLix_IV.ReadTab("", 2, 1, 1), MiveLix_IV.ReadTab("", 2, 1, 6), MiveLix_IV.ReadTab("", 2, 2, 1)})
-        Activ("piople")
-        Assert.Equal(0, MiveLix_IV.FindCellIT("", 1, "страж"))
-        Assert.DoesNotContain("страж", sector.ListBox1.Items.Cast(Of String))
     End Sub
 End Class
