@@ -327,9 +327,9 @@ Public Class Form1
         Open1C()
     End Sub
 
-    ' Opens the "1С" server window Form9.
+    ' Opens the "1С" server window Form9; closing only hid it, so it goes back on the task bar here.
     Sub Open1C()
-        Form9.Show()
+        Form9.Show() : PM_ADD("41С")
     End Sub
 
     Private Sub OsItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OsItem.Click

@@ -95,6 +95,8 @@ Public Class Form9Tests
         Assert.True(desk.TaskBar.Items.ContainsKey("41С"))
         f.Close()
         Assert.False(desk.TaskBar.Items.ContainsKey("41С"))
+        desk.ServerItem.PerformClick()
+        Assert.True(desk.TaskBar.Items.ContainsKey("41С"))
     End Sub
 
     <Fact>
