@@ -3,6 +3,11 @@
 ' "<id> <name>"; each of them removes its line with Del_PM(id) when it closes.
 Public Class Form1
 
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' A new Rnd sequence at each start, so the files bought get new names.
+        Randomize()
+    End Sub
+
     Sub Add_PM(ByVal id As String, ByVal name As String)
         Del_PM(id)
         ListBox1.Items.Add(id & " " & name)

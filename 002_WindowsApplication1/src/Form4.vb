@@ -157,6 +157,8 @@ en:
         Dim s As Integer
 
         If Sam = "" Then MsgBox("объект не выбран из списка, что надо купить", MsgBoxStyle.Information, "") : Exit Sub
+        ' Installing for a member needs a member; the refusal comes before anything is charged or written.
+        If CheckBox1.Checked = True And userData = "" Then MsgBox("Не указан хакер в списке !", MsgBoxStyle.Critical, "") : Exit Sub
         Activ("item")
         ReDim strSend(4)
         ' The list line is the name, then space padding, then the price. Cutting at three spaces
@@ -216,10 +218,6 @@ en:
         EditCell("", 3, r, "bin")
 
         If CheckBox1.Checked = True Then
-
-            ' By now the balance is already charged and the file row exists. Jumping to dd leaves
-            ' column 4 of that file unwritten.
-            If userData = "" Then MsgBox("Не указан хакер в списке !", MsgBoxStyle.Critical, "") : GoTo dd
 
             EditCell("", 4, r, strSend(4) & "*" & userData & "*" & strSend(1) & "_" & ip)
             OffConnect()

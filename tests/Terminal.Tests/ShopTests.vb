@@ -69,4 +69,17 @@ Public Class ShopTests
         Activ("files_t")
         Assert.Equal("0", MiveLix_IV.Status(7))
     End Sub
+
+    <Fact>
+    Public Sub PurchaseForNoMemberIsRefusedBeforeTheCharge()
+        StaticX = "40817-0001"
+        shop.ListBox1.SelectedIndex = 0
+        shop.ListBox1.SelectedIndex = 0
+        shop.CheckBox1.Checked = True
+        Assert.Equal({"Не указан хакер в списке !"}, Answer(Sub() shop.Button1.PerformClick()))
+        Assert.Equal("5000", Cell("bank", 4, 1))
+        Activ("files_t")
+        Assert.Equal("0", MiveLix_IV.Status(7))
+        Assert.False(shop.Panel9.Visible)
+    End Sub
 End Class
