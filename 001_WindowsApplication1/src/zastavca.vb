@@ -8,6 +8,7 @@ Public Class zastavca
             If dedug = False Then mp3.Play()
         Catch
         End Try
+        Randomize()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
@@ -24,6 +25,8 @@ Public Class zastavca
         Form8.Refreh_Save()
         Form8.Button3.Visible = False
         Form8.ShowDialog(Me)
+        ' The dialog's buttons are left hidden; the desktop gets a fresh Form8.
+        My.Forms.Form8 = Nothing
         If Form1.Visible Then Hide()
     End Sub
 

@@ -47,6 +47,42 @@ Public Class CharacterTests
         f.Close()
     End Sub
 
+    ' Opens the start screen's load dialog and hands it to pick; returns how many saves it listed.
+    Private Function LoadDialog(ByVal start As zastavca, ByVal pick As Action(Of Form8)) As Integer
+        Dim n As Integer = -1, t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim d As Form8 = Application.OpenForms.OfType(Of Form8)().FirstOrDefault(Function(x) x.Modal)
+                               If d Is Nothing OrElse n >= 0 Then Return
+                               n = d.ListBox3.Items.Count
+                               pick(d)
+                           End Sub
+        t.Start()
+        Click(start.Button2)
+        t.Dispose()
+        Return n
+    End Function
+
+    <Fact>
+    Public Sub GameLoadedFromTheStartScreenIsSavedAgain()
+        desk.Map()
+        Click(f.Button3)
+        f.Close()
+        Dim start As zastavca = Forms().zastavca
+        Assert.Equal(1, LoadDialog(start, Sub(d) Click(d.Button5)))
+        Assert.Equal(1, LoadDialog(start, Sub(d)
+                                              d.ListBox3.SelectedItem = "Neo"
+                                              Click(d.Button4)
+                                          End Sub))
+        Dim saved As String = "saves/" & MiveLix_IV.MD0("Neo") & "/user/config.dat"
+        File.Delete(saved)
+        Click(desk.SaveItem)
+        Assert.True(Forms().Form8.Button3.Visible)
+        Click(Forms().Form8.Button3)
+        Assert.True(File.Exists(saved))
+        Forms().Form8.Close()
+        Forms().zastavca = Nothing : Forms().Form1 = Nothing
+    End Sub
+
     <Fact>
     Public Sub SavedGameLoadsBack()
         desk.Map()

@@ -31,6 +31,7 @@ Public Class DesktopTests
         Assert.Contains("<td bgcolor=#FF0000><table  style='border-collapse:collapse'><tr><td><a href='#line3'>", desk.Web1.DocumentText)
         Assert.Contains("line\02.gif' width='111' height='111'></div></a></td></tr><tr><td><span style='color:white; font-family:'Courier New''><big>www.microsoft.ru", Module1.HTTPtxt(4))
         desk.Page(6)
+        Assert.Contains("<b>Версия</b>", desk.Web1.DocumentText)
         Assert.Contains("Nmap 3.5<br>John the Ripper 1.6<br>", desk.Web1.DocumentText)
         Assert.DoesNotContain("&18;", desk.Web1.DocumentText)
         desk.ComboBox1.Text = "http://www.vbstreets.ru/forum"
@@ -158,6 +159,15 @@ Public Class DesktopTests
         Assert.Equal("Новая хак группа ultradevel", Cell(17, 1, 3))
         Assert.Equal("соперник", Cell(5, 2, 2, 1))
         Assert.Contains("<td bgcolor=#FF0000><table  style='border-collapse:collapse'><tr><td><a href='#line2'>", Module1.HTTPtxt(4))
+    End Sub
+
+    <Fact>
+    Public Sub NeutralServerStaysNeutralOnANewMap()
+        desk.Map()
+        Module1.IsNetral(3)
+        Assert.Equal("нейтральный", Cell(5, 2, 3, 1))
+        desk.Map()
+        Assert.Contains("<td bgcolor=#3905ED><table  style='border-collapse:collapse'><tr><td><a href='#line3'>", desk.Web1.DocumentText)
     End Sub
 
     <Fact>
