@@ -55,7 +55,7 @@ Partial Public Class Form9
                 material = "материалы для производства катона"
                 ' A match in either column 8 or column 9 is enough. test_material then supplies
                 ' the line stored for it.
-                If LTrim(ReadTab("", 2, dir_, 8) = material) Or LTrim(ReadTab(prot, 2, dir_, 9)) = material Then
+                If LTrim(ReadTab("", 2, dir_, 8)) = material Or LTrim(ReadTab(prot, 2, dir_, 9)) = material Then
                     test += 1 : result(test) = test_material(material)
                 Else
                     test += 1 : result(test) = "(!) Нет материала для производство картона"
@@ -201,7 +201,7 @@ Partial Public Class Form9
                     If deep(6) = "" Then test += 1 : result(test) = "(@) Мои веб страницы следует защитить более надёжным способом.  "
                     If CInt(deep(7)) < 100 Then test += 1 : result(test) = "(-) Мало места под веб сайт, требуется минимум 100 Мб"
                     material = "чистые cd"
-                    If LTrim(ReadTab("", 2, dir_, 8) = material) Or LTrim(ReadTab(prot, 2, dir_, 9)) = material Then
+                    If LTrim(ReadTab("", 2, dir_, 8)) = material Or LTrim(ReadTab(prot, 2, dir_, 9)) = material Then
                         test += 1 : result(test) = test_material(material)
                     Else
                         test += 1 : result(test) = "(!) мне нужны чистые диски"
@@ -272,7 +272,7 @@ Partial Public Class Form9
 
             ElseIf code = 6 Then 'cracker
                 material = "чистые cd"
-                If LTrim(ReadTab("", 2, dir_, 8) = material) Or LTrim(ReadTab(prot, 2, dir_, 9)) = material Then
+                If LTrim(ReadTab("", 2, dir_, 8)) = material Or LTrim(ReadTab(prot, 2, dir_, 9)) = material Then
                     test += 1 : result(test) = test_material(material)
                 Else
                     test += 1 : result(test) = "(!) мне нужны чистые диски"

@@ -374,9 +374,9 @@ Partial Public Class Form9
       array(7) = "[3]-" & ComboBox9.Text & vbCrLf
       array(8) = "[4]-" & ComboBox10.Text & vbCrLf
       Try
-        ' The size is the second space-separated word of ComboBox8 with "мегабайт" removed. Any
-        ' failure falls back to 20000.
-        HDD = Trim(Replace(Exploid(" ", ComboBox8.Text, 2), "мегабайт", ""))
+        ' The size is the second space-separated word of the trimmed ComboBox8 (a warehouse name
+        ' starts with a space) with "мегабайт" removed. Any failure falls back to 20000.
+        HDD = Trim(Replace(Exploid(" ", Trim(ComboBox8.Text), 2), "мегабайт", ""))
       Catch
         HDD = 20000
       End Try

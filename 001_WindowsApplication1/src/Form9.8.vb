@@ -98,7 +98,7 @@ Partial Public Class Form9
 
         For x = 1 To Status
 
-            For y = x To Status
+            For y = x + 1 To Status
 
                 If logins(x) = logins(y) Or passwords(x) = passwords(y) Then
                     hakerx = hakerx + 1
@@ -278,7 +278,7 @@ Partial Public Class Form9
             Dim Record() As String = Split(InputString(FileNr, LOF(FileNr)), vbCrLf)
             FileClose(FileNr)
             ' Record(7) is the eighth line of srv.ini. It is compared lower-cased.
-            res = StrConv(Replace(Trim(Record(7)), "[4]-", ""), 2)
+            res = StrConv(Trim(Replace(Record(7), "[4]-", "")), 2)
         Else
             Exit Sub
         End If
@@ -297,13 +297,13 @@ Partial Public Class Form9
             FileOpen(FileNr, FileNames, 1)
             Dim Record() As String = Split(InputString(FileNr, LOF(FileNr)), vbCrLf)
             FileClose(FileNr)
-            res = StrConv(Replace(Trim(Record(6)), "[3]-", ""), 2)
+            res = StrConv(Trim(Replace(Record(6), "[3]-", "")), 2)
         Else
             Exit Sub
         End If
         res1 = 0
         ' These strings are compared after lower-casing, so they must stay in lower case.
-        If res = "cтандартная лицензия" Then
+        If res = "стандартная лицензия" Then
             res1 = 1
         ElseIf res = "лицензия на создание вредных программ" Then
             res1 = 2

@@ -9,7 +9,7 @@ Public Class Form9Tests
     Implements IDisposable
 
     Private ReadOnly opened As New List(Of Form9)
-    Private Const Ini As String = "[host]-myhost+1c|[login]-admin1|[passwd]-secret12|[os]-FreeBSD 5.4|[1]-Intel P4 2000\128mb x1 = Всего возможно подключить 2 директории|[2]-HDD 30000 мегабайт|[3]-Стандартная лицензия|[4]-"
+    Private Const Ini As String = "[host]-myhost+1c|[login]-admin1|[passwd]-secret12|[os]-FreeBSD 5.4|[1]-Intel P4 2000\128mb x1 = Всего возможно подключить 2 директории|[2]- HDD 30000 мегабайт |[3]- стандартная лицензия|[4]-"
 
     Public Sub New()
         GameFolder.Fresh()
@@ -27,7 +27,8 @@ Public Class Form9Tests
         For Each f As Form9 In opened : f.Dispose() : Next
     End Sub
 
-    ' Opens the window with its timers left to the test; given a printer, a server's srv.ini is written first.
+    ' Opens the window with its timers left to the test; given a printer, a server's srv.ini is written
+    ' first, as Button8 writes it from bought parts (a warehouse name starts with a space).
     Private Function Open(Optional ByVal printer As String = Nothing) As Form9
         If printer IsNot Nothing Then
             Directory.CreateDirectory("gameplay/ad")
@@ -126,6 +127,7 @@ Public Class Form9Tests
         Assert.Equal({"[host]-myhost+1c", "[login]-admin1", "[passwd]-secret12", "[os]-FreeBSD 5.4"}, ini.Take(4))
         Assert.Equal("[2]- HDD 30000 мегабайт", ini(5))
         Assert.Equal("[4]-Без принтера", ini(7))
+        Assert.Equal(30000, Field(f, "HDD"))
     End Sub
 
     <Fact>
@@ -224,7 +226,7 @@ Public Class Form9Tests
 
     <Fact>
     Public Sub IncidentChargesTheAccountAndMailsTheAdmin()
-        Dim f As Form9 = Open("принтер Canon")
+        Dim f As Form9 = Open(" принтер Canon  ")
         SetField(f, "RS", "7777-01")
         f.PrinterBruken()
         Assert.Equal(4800, Balance())
@@ -253,7 +255,92 @@ Public Class Form9Tests
         Assert.Equal({"   (Закрыть окно)", "ftpuser1:pass1", "sqluser:pass2"}, g.ListBox3.Items.Cast(Of String)())
     End Sub
 
+    <Fact>
+    Public Sub LicenceAndConsumableAreListedBoughtAndTheLicenceOffered()
+        Dim f As Form9 = Open()
+        SetField(f, "RS", "7777-01")
+        Fire(f, "Button2_Click")
+        For Each buy As String() In {New String() {"LinkLabel2_LinkClicked", "Разрешение", "500$ стандартная лицензия"},
+                                     New String() {"LinkLabel3_LinkClicked", "Расходный материал", "50$ чистые cd"}}
+            Fire(f, buy(0))
+            Assert.Equal(buy(1), f.Label1.Text)
+            f.ListBox1.SelectedItem = buy(2)
+            Fire(f, "ListBox1_MouseClick")
+            Using a As New Answers("1", "")
+                f.ContextMenuStrip1.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Купить").PerformClick()
+            End Using
+        Next
+        Assert.Equal(4450, Balance())
+        Assert.Equal("1", Cell("sk", " чистые cd", 2))
+        Fire(f, "ComboBox9_MouseClick")
+        Assert.Equal({" стандартная лицензия"}, f.ComboBox9.Items.Cast(Of String)())
+    End Sub
+
+    <Fact>
+    Public Sub ServerLinksListTheDirectoriesAndTheDiskSpace()
+        Dim f As Form9 = Open("Без принтера")
+        AddDir("smith.myhost", "smith1", "pass123456", "False")
+        Assert.True(f.HDD_rec("+500"))
+        Fire(f, "Button3_Click") : Fire(f, "LinkLabel2_LinkClicked")
+        Assert.True(f.ListView1.Visible)
+        Assert.Equal("smith.myhost", f.ListView1.Items(0).Text)
+        Fire(f, "LinkLabel3_LinkClicked")
+        Assert.False(f.ListView1.Visible)
+        Assert.Equal({"Используется: 500 Мб", "Размер диска: 30000 Мб"}, f.ListBox1.Items.Cast(Of String)())
+    End Sub
+
+    <Fact>
+    Public Sub QuickDialPickFillsTheLoginPrompt()
+        Dim f As Form9 = Open()
+        Using New Answers("yes")
+            f.addpasswd("ftpuser1", "pa:ss1")
+        End Using
+        f.Panel2.Visible = True
+        For Each pick As Integer In {0, 1}
+            Fire(f, "LinkLabel10_LinkClicked")
+            Assert.True(f.ListBox3.Visible)
+            f.ListBox3.SelectedIndex = pick
+            Fire(f, "ListBox3_MouseClick")
+            Assert.False(f.ListBox3.Visible)
+        Next
+        Assert.Equal("ftpuser1", f.TextBox10.Text)
+        Assert.Equal("pa:ss1", f.TextBox11.Text)
+    End Sub
+
     ' --------------------------------------------------------------------------------- rules
+
+    <Fact>
+    Public Sub MaterialInADirectorysFirstSlotIsFound()
+        Dim f As Form9 = Open("Без принтера")
+        Stock(" чистые cd", "2")
+        Dim r As Integer = AddDir("neo.myhost", "neo", "pass", "False", "False", "neo", "откл", "", " чистые cd", "", "6")
+        f.Test_Run(6, r)
+        MiveLix_IV.Connect_db("888", "888", "gameplay\ad")
+        Assert.Equal(0, MiveLix_IV.FindTab("", 3, r, "чистые диски", 0))
+    End Sub
+
+    <Fact>
+    Public Sub DolbuPassChargesOnlyForARepeatedLogin()
+        Dim f As Form9 = Open("Без принтера")
+        SetField(f, "RS", "7777-01")
+        AddDir("neo.myhost", "neo", "pass1", "False")
+        AddDir("smith.myhost", "smith", "pass2", "False")
+        f.Dolbu_Pass()
+        Assert.Equal(5000, Balance())
+        AddDir("trinity.myhost", "neo", "pass3", "False")
+        f.Dolbu_Pass()
+        Assert.Equal(4900, Balance())
+    End Sub
+
+    <Fact>
+    Public Sub PoliceTreatsABoughtStandardLicenceAsLevelOne()
+        Dim f As Form9 = Open("Без принтера")
+        SetField(f, "RS", "7777-01")
+        ' Seeded so that the roll is 3 of 3: at level 1 the bribe is (3 - 1) * 1000.
+        Rnd(-1) : Randomize(3)
+        f.Police()
+        Assert.Equal(3000, Balance())
+    End Sub
 
     <Fact>
     Public Sub HddRecBooksWithinTheDiskAndReleases()
