@@ -174,7 +174,10 @@ Public Class DesktopTests
     Public Sub StaffIsListedAndHiredUpToTheLimit()
         Click(desk.StaffItem)
         Assert.Equal(4, desk.ListView1.Items.Count)
+        ' Mono's ListView counts a selection only once it has a window handle.
+        desk.ListView1.Handle.ToInt64()
         desk.ListView1.Items(2).Selected = True
+        Assert.Equal(1, desk.ListView1.SelectedItems.Count)
         Click(desk.Button3)
         Assert.Equal("1", desk.ListView1.Items(2).SubItems(5).Text)
         desk.AllPersona = 3
