@@ -247,13 +247,13 @@ Public Class Form8
         Do Until Name = ""
             If (GetAttr(savesDir & Name) And FileAttribute.Directory) = FileAttribute.Directory Then
                 ' Names has 51 slots (0 to 50); the scan stops once they are full.
-                If N = 51 Then N = 50 : GoTo stoper
+                If N = 51 Then GoTo stoper
                 Names(N) = Name : N += 1
             End If
             Name = Dir()
         Loop
 stoper:
-        For i = 0 To N
+        For i = 0 To N - 1
             Call MiveLix_IV.Connect_db("888", "888", savesDir & Names(i) & "\user\")
             ' Saves whose database does not load are left out of the list.
             If ReadCell("", 1, 1) = "error: База данных не загружена !" Then Continue For

@@ -151,12 +151,13 @@ Partial Public Class Form9
                     test += 1 : result(test) = "(!) следует изучить маскировку вируса"
                 ElseIf senc(2, 1) = "2" Then
                     ' The two Replace calls chain. With level "2", "tnon" becomes "tmin" and then
-                    ' "tsps", and "tmin" becomes "tsps", so either starting level ends in "sps".
+                    ' "tsps", and "tmin" becomes "tsps", so either starting level ends in "sps";
+                    ' levels "3" and "4" end in "max" and "ove" the same way.
                     technical = Replace(technical, "non", "min") : technical = Replace(technical, "min", "sps")
                 ElseIf senc(2, 1) = "3" Then
-                    technical = Replace(technical, "sps", "max") : technical = Replace(technical, "max", "ove")
+                    technical = Replace(technical, "non", "min") : technical = Replace(technical, "min", "max")
                 ElseIf senc(2, 1) = "4" Then
-                    technical = Replace(technical, "max", "ove") : technical = Replace(technical, "sps", "ove")
+                    technical = Replace(technical, "non", "min") : technical = Replace(technical, "min", "ove")
                 End If
                 ' The "(#)" line is added even when a "(!)" line was raised above.
                 test += 1 : result(test) = "(#) " + technical
@@ -234,7 +235,7 @@ Partial Public Class Form9
                     If deep(3) = "False" Then test += 1 : result(test) = "(-) FTP забит доверху файлами, а удалить их я не могу !"
                     If CInt(deep(4)) < 6000 Then test += 1 : result(test) = "(?) FTP мал размер, для моих файлов, можно увеличить квоту до 6000 мб"
                 End If
-                If ReadTab("", 2, dir_, 11) = "" Then test += 1 : result(test) = "(!) Мне нужен SQL сервер - новая БД"
+                Call activ(17) : If ReadTab("", 2, dir_, 11) = "" Then test += 1 : result(test) = "(!) Мне нужен SQL сервер - новая БД"
                 Call activ(17) : extern = ReadTab("", 2, dir_, 13)
                 Call activ(18) : Q = FindCell("", 1, extern) 'Mail?
                 If Len(ReadTab("", 2, Q, 1)) < 6 Then test += 1 : result(test) = "(@) не безопасный логин или пароль y Mail"
@@ -332,9 +333,8 @@ Partial Public Class Form9
                 End If
                 test += 1 : result(test) = "(#) " + CStr(products)
                 Call activ(17) : extern = ReadTab("", 2, dir_, 6)
-                ' Only "откл" counts as a closed site for this job. An empty column 6 goes on to
-                ' the field checks.
-                If extern = "откл" Then 'esp.tmp1
+                ' "откл" and an empty column 6 both count as a closed site.
+                If extern = "откл" Or extern = "" Then 'esp.tmp1
                     test += 1 : result(test) = "(!) для работы требуется открыть сайт."
                 Else
                     deep(1) = Exploid("-", extern, 2) : deep(2) = Exploid("-", extern, 3) : deep(3) = Exploid("-", extern, 4) : deep(4) = Exploid("-", extern, 5)
@@ -444,6 +444,7 @@ Partial Public Class Form9
                     products += CInt(senc(7, 1)) * 10
                 End If
                 test += 1 : result(test) = "(#) " + CStr(products)
+                Call activ(17) : extern = ReadTab("", 2, dir_, 7)
                 If extern = "" Or extern = "Без принтера" Then test += 1 : result(test) = "(!) Мне нужен сетевой принтер !"
                 Call activ(17) : If ReadTab("", 2, dir_, 11) = "" Then test += 1 : result(test) = "(!) Мне нужен SQL сервер - новая БД"
 
@@ -584,8 +585,8 @@ Partial Public Class Form9
                     If deep(2) <> "anti-spam" Then test += 1 : result(test) = "(-) мой ящик полон спама !"
                 End If
                 Call activ(17) : extern = ReadTab("", 2, dir_, 6)
-                ' As in job 7, only "откл" counts as a closed site here.
-                If extern = "откл" Then         'esp.tmp1
+                ' As in job 7, "откл" and an empty column 6 count as a closed site here.
+                If extern = "откл" Or extern = "" Then         'esp.tmp1
                     test += 1 : result(test) = "(!) для работы требуется открыть сайт."
                 Else
                     deep(1) = Exploid("-", extern, 2) : deep(2) = Exploid("-", extern, 3) : deep(3) = Exploid("-", extern, 4) : deep(4) = Exploid("-", extern, 5)

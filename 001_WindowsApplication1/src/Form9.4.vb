@@ -72,12 +72,14 @@ Partial Public Class Form9
             ElseIf StaticX = "chekmail" Then
                 Dim row_company_it As Integer
                 activ(18)
-                row_company_it = FindCell("", 1, "mail-" & login, 0)
-                ' When no "mail-" row exists for this login, the password check is skipped and the
-                ' mail account is still linked below.
+                row_company_it = FindCellIT("", 1, "mail-" & ListBox4.Text, 0)
+                ' The mailbox chosen in ListBox4 is linked only when the login is its name and the
+                ' password is its own.
                 If row_company_it = 0 Or row_company_it = -1 Then
+                    TabControl1.Visible = True
+                    GoTo error_add
                 Else
-                    If pass = ReadTab("", 2, row_company_it, 1) Then
+                    If pass = ReadTab("", 2, row_company_it, 1) And login = ListBox4.Text Then
                     Else
                         TabControl1.Visible = True
                         GoTo error_add

@@ -107,9 +107,9 @@ Partial Public Class Form9
   Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
     Dim i As Integer
     activ(17)
-    ' The name is refused if a row "<name>.<Server>" already exists. Label6 then keeps its
-    ' previous value.
-    i = FindCell("", 1, ComboBox1.Text & "." & Server, 0)
+    ' The name is refused if a row with the name given to Label6 below already exists. Label6
+    ' then keeps its previous value.
+    i = FindCellIT("", 1, ComboBox1.Text & "." & Exploid("+", Server, 1), 0)
     If i = 0 Or i = -1 Then
     Else
       MsgBox("Нельзя назначить, так как директория уже существует. Смотри в настройках сервера, директории.", vbInformation, "")
@@ -196,17 +196,18 @@ Partial Public Class Form9
     array(5) = CheckBox4.Checked
     array(6) = CheckBox5.Checked
     array(7) = CInt(NumericUpDown1.Value.ToString)
-    ' The quota is charged as "+N"; for example, 50 gives "+50". The same amount is kept in
-    ' ValueA when the entry is selected and released on delete.
-    If HDD_rec("+" & CInt(NumericUpDown1.Value.ToString)) = False Then Exit Sub
-    addpasswd(array(2), array(3))
-    ' Index 0 is never filled or checked. Only items 1 to 7 must be non-empty.
+    ' Index 0 is never filled or checked. Only items 1 to 7 must be non-empty, and nothing
+    ' is charged or stored before they are.
     For i = 1 To 7
       If array(i) = "" Then
         MsgBox("Надо заполнить все поля", vbInformation)
         Exit Sub
       End If
     Next
+    ' The quota is charged as "+N"; for example, 50 gives "+50". The same amount is kept in
+    ' ValueA when the entry is selected and released on delete.
+    If HDD_rec("+" & CInt(NumericUpDown1.Value.ToString)) = False Then Exit Sub
+    addpasswd(array(2), array(3))
     i = EditCell("", 1, 0, "ftp-" & array(1))
     For f = 2 To 7
       EditTab("", 2, i, 100, array(f))
@@ -288,7 +289,7 @@ Partial Public Class Form9
       For i = 0 To y
         DelTab("", 3, o, y - i)
       Next
-      HDD_rec("-" & Exploid("-", ReadTab("", 2, o, 6), 7))
+      HDD_rec("-" & Exploid("-", ReadTab("", 2, o, 6), 8))
       HDD_rec("-" & 100)
     Else
       addpasswd(TextBox1.Text, TextBox2.Text)

@@ -48,16 +48,17 @@ Partial Public Class Form9
         ARRAY_IT(5) = CheckBox4.Checked
         ARRAY_IT(6) = CheckBox5.Checked
         ARRAY_IT(7) = CInt(NumericUpDown1.Value.ToString)
-        ' HDD_rec takes a signed amount. "-" frees the size recorded in ValueA and "+" books the
-        ' new size. A False result ends the save before any row is written.
-        If HDD_rec("-" & ValueA) = False Then Exit Sub
-        If HDD_rec("+" & CInt(NumericUpDown1.Value.ToString)) = False Then Exit Sub
-        addpasswd(ARRAY_IT(1), ARRAY_IT(2))
         For i = 1 To 7
             ' Items 4 to 6 hold "True" or "False" and item 7 holds a number, so only the three
-            ' text boxes can trigger this message.
+            ' text boxes can trigger this message, before any size or password is changed.
             If ARRAY_IT(i) = "" Then MsgBox("Надо заполнить все поля", MsgBoxStyle.Information) : Exit Sub
         Next i
+        ' HDD_rec takes a signed amount. "-" frees the size recorded in ValueA and "+" books the
+        ' new size; when the new size does not fit, the old one is booked again. A False result
+        ' ends the save before any row is written.
+        If HDD_rec("-" & ValueA) = False Then Exit Sub
+        If HDD_rec("+" & CInt(NumericUpDown1.Value.ToString)) = False Then HDD_rec("+" & ValueA) : Exit Sub
+        addpasswd(ARRAY_IT(2), ARRAY_IT(3))
         ' Cell 1 gets the "ftp-" name. Fields 2 to 7 go to table 2 columns 1 to 6, so the size in
         ' item 7 lands in column 6.
         EditCell("", 1, fixi, "ftp-" & ARRAY_IT(1))
@@ -99,24 +100,28 @@ Partial Public Class Form9
         s4 = FindCellIT("", 1, "mail-" & s2, 0)
         If s4 = 0 Or s4 = -1 Then Exit Sub
         activ(18)
-        ' The current size is freed here and the new size is booked after the prompt. Table 2
-        ' columns are 1 password, 2 size, 3 filtering and 4 type.
+        ' The current size is freed here and the new size is booked after the prompt; when that
+        ' does not fit, the old size is booked again. Table 2 columns are 1 password, 2 size, 3
+        ' filtering and 4 type.
         If HDD_rec("-" & ReadTab("", 2, s4, 2)) = False Then Exit Sub
-        ' The password is cut to 30 characters.
-        EditTab("", 2, s4, 1, Mid(InputBox("Изменить пароль ", "", ReadTab("", 2, s4, 1)), 1, 30))
+        ' The password is cut to 30 characters. Cancel (an empty answer) keeps the old one.
+        Dim pw As String = Mid(InputBox("Изменить пароль ", "", ReadTab("", 2, s4, 1)), 1, 30)
+        If pw <> "" Then EditTab("", 2, s4, 1, pw)
 SizeLoop:
         Try
             ' Assigning the InputBox text to an Integer throws on non-numeric input, and the
-            ' prompt repeats. Cancel returns an empty string, which also fails to convert, so this
-            ' loop only ends when a number is entered.
-            number = InputBox("Введите новый размер в MB 10 - 10000", "Размер ящика", ReadTab("", 2, s4, 2))
+            ' prompt repeats. Cancel returns an empty string: the freed size is booked again and
+            ' nothing more changes.
+            s2 = InputBox("Введите новый размер в MB 10 - 10000", "Размер ящика", ReadTab("", 2, s4, 2))
+            If s2 = "" Then HDD_rec("+" & ReadTab("", 2, s4, 2)) : Exit Sub
+            number = s2
         Catch
             MsgBox("Следует вводить только цифры", MsgBoxStyle.Critical, "Ошибка")
             GoTo SizeLoop
         End Try
         ' The allowed range is 10 to 10000 inclusive.
         If number < 10 Or number > 10000 Then MsgBox("Не меньше 10 и не больше 10000", MsgBoxStyle.Critical, "Ошибка") : GoTo SizeLoop
-        If HDD_rec("+" & number) = False Then Exit Sub
+        If HDD_rec("+" & number) = False Then HDD_rec("+" & ReadTab("", 2, s4, 2)) : Exit Sub
         activ(18)
         EditTab("", 2, s4, 2, number)
 METKA2:
@@ -251,7 +256,8 @@ METKA4:
         TreeView1.Nodes.Clear()
         number3 = -1
         ' Adir is indexed by the same row number as the table. 0 and -1 show Button15, and any
-        ' other value shows Button16.
+        ' other value shows Button16; the other one is hidden.
+        Button15.Visible = False : Button16.Visible = False
         If Adir(i) = 0 Or Adir(i) = -1 Then
             Button15.Visible = True
         Else
@@ -286,7 +292,7 @@ METKA4:
                 ElseIf Mid(s2, 1, 3) = "(`)" Then
                     TreeView1.Nodes.Item(number3).ForeColor = Color.Blue
                     TreeView1.Nodes.Item(number3).StateImageIndex = 3
-                ElseIf number3 = -1 Then
+                ElseIf number3 = -1 Or Mid(s2, 1, 3) = "(#)" Or Mid(s2, 1, 3) = "(u)" Then
                 Else
                     TreeView1.Nodes.Item(number3).StateImageIndex = 4
                 End If

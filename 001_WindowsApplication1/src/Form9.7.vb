@@ -455,7 +455,7 @@ Partial Public Class Form9
                             End If
                             activ(16)
                             cell = MiveLix_IV.FindCell("", 1, k, 0)
-                            If cell = 0 Then
+                            If cell = 0 Or cell = -1 Then
                             Else
                                 Money_ += CInt(Replace(MiveLix_IV.ReadCell("", 1, cell), "хакерские программы ", ""))
                                 Count_ += 1
@@ -471,11 +471,10 @@ Partial Public Class Form9
                                 End If
                             End If
 
-3:                          If Count_ = 0 Then Exit For
+3:                          If Count_ = 0 Then Exit Select
 
-                            ' If no ingredient was found, the Exit For above leaves the whole slot
-                            ' loop. Later slots are then neither counted down nor finished this
-                            ' tick, and this slot skips Activa_OFF and the column 4 reset. Worked
+                            ' If no ingredient was found, the Exit Select above ends the job unpaid;
+                            ' Activa_OFF and the column 4 reset still run. Worked
                             ' example: an exploit 5 and a scanner 3, with column 8 at 2, give
                             ' Money_ 8 and Count_ 3. The payment is then (8 + 30) × 10 + 2 × 5 =
                             ' 390.

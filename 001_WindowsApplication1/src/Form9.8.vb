@@ -61,7 +61,7 @@ Partial Public Class Form9
             loginLen = Len(MiveLix_IV.ReadTab("", 2, x, 1))
             passLen = Len(MiveLix_IV.ReadTab("", 2, x, 2))
 
-            If loginLen > 4 Or passLen > 4 Then
+            If loginLen <= 4 And passLen <= 4 Then
                 hakerx = hakerx + 1
             End If
 
@@ -100,7 +100,7 @@ Partial Public Class Form9
 
             For y = x + 1 To Status
 
-                If logins(x) = logins(y) Or passwords(x) = passwords(y) Then
+                If logins(x) <> "" And (logins(x) = logins(y) Or passwords(x) = passwords(y)) Then
                     hakerx = hakerx + 1
                 End If
 
@@ -225,7 +225,7 @@ Partial Public Class Form9
             Else
                 If MiveLix_IV.ReadTab("", 2, x, 3) = "True" Then
                 Else
-                    If MiveLix_IV.ReadTab("", 2, x, 11) = "" And uname = "" Then
+                    If uname = "" Then
 
                         uname = MiveLix_IV.ReadTab("", 2, x, 11)
                     Else
@@ -235,7 +235,7 @@ Partial Public Class Form9
                     End If
 
 
-                    If MiveLix_IV.ReadTab("", 2, x, 12) = "" And u3name = "" Then
+                    If u3name = "" Then
 
                         u3name = MiveLix_IV.ReadTab("", 2, x, 12)
                     Else
@@ -245,11 +245,11 @@ Partial Public Class Form9
                     End If
 
 
-                    If MiveLix_IV.ReadTab("", 2, x, 13) = "" And u4name = "" Then
+                    If u4name = "" Then
 
                         u4name = MiveLix_IV.ReadTab("", 2, x, 13)
                     Else
-                        If u3name = MiveLix_IV.ReadTab("", 2, x, 12) Then
+                        If u4name = MiveLix_IV.ReadTab("", 2, x, 13) Then
                             HakDir = 500
                         End If
                     End If

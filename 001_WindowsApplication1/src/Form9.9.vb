@@ -375,6 +375,7 @@ tmp_label:
         activ(17)
         Button15.Visible = False
         Button16.Visible = False
+        If Me.ListView1.FocusedItem Is Nothing Then Exit Sub
         Dim Dee As Integer = MiveLix_IV.FindCell("", 1, Me.ListView1.FocusedItem.Text, 0)
         If Dee = 0 Or Dee = -1 Then Exit Sub
         ' A row whose Adir is still 0 is refused here as well, not only one that is working.

@@ -447,9 +447,9 @@ Partial Public Class Form9
 
         Dim path As String = CurDir() & "\gameplay"
         ' Rebuilds the sk database when its folder exists but config.dat is missing. RmDir only
-        ' removes an empty folder.
+        ' removes an empty folder, so it runs only when no file is left in it.
         If Dir(path & "\sk\config.dat") = "" Then
-            RmDir(path & "\sk\")
+            If Dir(path & "\sk\*") = "" Then RmDir(path & "\sk\")
             Tool_MiveLix.Create_DB("createdb4=sk, createtable=name-100, createtable=kolvo-10, createtable=sum-10, info=heros" & CurDir(), path, "888", "888")
         End If
 
@@ -484,7 +484,7 @@ Partial Public Class Form9
         If Not DirectoryE(path & "\sk") Then
             Tool_MiveLix.Create_DB("createdb4=sk, createtable=name-100, createtable=kolvo-10, createtable=sum-10, info=heros" & CurDir(), path, "888", "888")
         ElseIf Dir(path & "\sk\config.dat") = "" Then 'На случай если папка есть а инфы нету автоматом востоновиться БД в папки
-            RmDir(path & "\sk\")
+            If Dir(path & "\sk\*") = "" Then RmDir(path & "\sk\")
             Tool_MiveLix.Create_DB("createdb4=sk, createtable=name-100, createtable=kolvo-10, createtable=sum-10, info=heros" & CurDir(), path, "888", "888")
         End If
 
@@ -497,11 +497,11 @@ Partial Public Class Form9
         Else
 
             Try
-                ' A new database is built at path & "..\" and only its config.dat is copied in, so
+                ' A new database is built at path & "\..\" and only its config.dat is copied in, so
                 ' the other files already in the ad folder stay. A failure here is logged and
                 ' loading continues.
-                Tool_MiveLix.Create_DB("createdb4=ad, createtable=name-30, createtable=param-memo, createtable=problem-memo, createtable=timer-10, createtable=loginpass-35, info=heros" & CurDir(), path & "..\", "888", "888")
-                FileCopy(path & "..\ad\config.dat", path & "\ad\config.dat")
+                Tool_MiveLix.Create_DB("createdb4=ad, createtable=name-30, createtable=param-memo, createtable=problem-memo, createtable=timer-10, createtable=loginpass-35, info=heros" & CurDir(), path & "\..\", "888", "888")
+                FileCopy(path & "\..\ad\config.dat", path & "\ad\config.dat")
             Catch
                 Module1.LogError("Ошибка при попытки востановления каталога AD !")
             End Try
@@ -515,8 +515,8 @@ Partial Public Class Form9
         Else
             Try
                 ' Same recovery as for ad: only config.dat is copied into the existing set folder.
-                Tool_MiveLix.Create_DB("createdb4=set, createtable=name-30, createtable=param-memo, createtable=loginpass-35, info=heros" & CurDir(), path & "..\", "888", "888")
-                FileCopy(path & "..\set\config.dat", path & "\set\config.dat")
+                Tool_MiveLix.Create_DB("createdb4=set, createtable=name-30, createtable=param-memo, createtable=loginpass-35, info=heros" & CurDir(), path & "\..\", "888", "888")
+                FileCopy(path & "\..\set\config.dat", path & "\set\config.dat")
             Catch
                 Module1.LogError("Ошибка при попытки востановления каталога SET !")
             End Try

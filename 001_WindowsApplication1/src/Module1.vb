@@ -332,8 +332,8 @@ Module Module1
                     db = Replace(db, "GGG", speacily)
                     db = Replace(db, "$$$", price)
                     cut = cut & db
-                    Form1.ProgressBar2.Visible = False
                 Next
+                Form1.ProgressBar2.Visible = False
                 ret = cut
             Case 13
                 '''''''''''''''''''''''''''''''''''''''''''' USER PARAM ''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -511,7 +511,7 @@ Module Module1
                 Kill(vuz_1)
                 FileOpen(s2, vuz_1, OpenMode.Append)
                 For v = 0 To geo.Length - 1
-                    PrintLine(s2, geo(v) & "Ъ")
+                    If geo(v) <> "" Then PrintLine(s2, geo(v) & "Ъ")
                 Next
                 PrintLine(s2, MD0(a) & "Ъ")
                 FileClose(s2)
@@ -610,7 +610,7 @@ Module Module1
         Dim user As String = ReadCell("", 1, 1)
         words(0) = "  " & words(0)
         For i = 0 To words.Length - 1
-            If words(i) = "" Then Continue For
+            If words(i) = "" Or InStr(words(i), "[") = 0 Then Continue For
             words(i) = Replace(words(i), ":-)", "<img border='0' src='file:///" & CurDir() & "/lib/scenario/sm/+icon_lol.gif' width='15' height='15'>")
             words(i) = Replace(words(i), ":|", "<img border='0' src='file:///" & CurDir() & "/lib/scenario/sm/icon_neutral.gif' width='15' height='15'>")
             words(i) = Replace(words(i), "8)", "<img border='0' src='file:///" & CurDir() & "/lib/scenario/sm/icon_cool.gif' width='15' height='15'>")

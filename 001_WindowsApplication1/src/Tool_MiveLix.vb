@@ -28,15 +28,15 @@ DF:
         Exploid_Put = 0
         For H = 1 To 1000
             If InStr(Text_, Simb_) = 0 Then GoTo DF
-            Text_ = Mid$(Text_, InStr(Text_, Simb_) + Len(Simb_) + 1)
+            Text_ = Mid$(Text_, InStr(Text_, Simb_) + Len(Simb_))
             Exploid_Put = Exploid_Put + 1
         Next
 DF:
         Exploid_Put = Exploid_Put + 1
     End Function
     ''' <summary>
-    ''' Both ByRef arguments change: Path gains a trailing backslash and Command_Renamed is
-    ''' consumed.
+    ''' Both ByRef arguments change: a non-empty Path gains a trailing backslash and
+    ''' Command_Renamed is consumed.
     ''' </summary>
     Public Function Create_DB(ByRef Command_Renamed As String, ByRef Path As String, ByVal lo As String, ByVal pa As String) As String
         Dim Name_db, Exploid As String
@@ -45,7 +45,7 @@ DF:
             Create_DB = ""
         Else
             Path = Replace(Path, "/", "\")
-            If Not Mid(Path, Len(Path)) = "\" Then Path = Path & "\"
+            If Path <> "" AndAlso Not Mid(Path, Len(Path)) = "\" Then Path = Path & "\"
             If Not MiveLix_IV.DirectoryE(Path) Then
                 MsgBox("Не верно указан путь, где должен быть создана база данных. Пример: C:\db\", MsgBoxStyle.Exclamation, "")
                 Create_DB = ""
@@ -63,7 +63,7 @@ DF:
                     Command_Renamed = Microsoft.VisualBasic.Right(Command_Renamed, Len(Command_Renamed) - InStr(Command_Renamed, ","))
                 Next
 DF:
-                Name_db = Replace(Replace(Now, ".", ""), ":", "") + ".txt"
+                Name_db = Replace(Replace(Replace(Now, ".", ""), ":", ""), "/", "") + ".txt"
                 FileOpen(13, Path + Name_db, OpenMode.Append)
                 Exploid = Replace(Exploid, " ", "")
                 PrintLine(13, Exploid)

@@ -62,6 +62,11 @@ Public Class DesktopTests
         End Using
         Module1.Chat("x")
         Assert.Contains("universal-crew мешает нам", desk.Web1.DocumentText)
+        ' A chat file that ends in a line break shows the same.
+        File.AppendAllText("lib/scenario/chat_max.dat", vbCrLf)
+        desk.Web1.DocumentText = ""
+        Module1.Chat("max")
+        Assert.Contains("universal-crew мешает нам", desk.Web1.DocumentText)
         Module1.Chat("none")
         Assert.Contains("Нет Чата", desk.Web1.DocumentText)
     End Sub

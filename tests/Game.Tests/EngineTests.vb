@@ -14,6 +14,26 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub CreateDbRefusesAnEmptyPathAndBuildsUnderAnyDateFormat()
+        Using a As New Answers("")
+            Assert.Equal("", Tool_MiveLix.Create_DB("createdb4=x,createtable=name-10", "", "888", "888"))
+            Assert.Contains("Не верно указан путь", a.Said.Single())
+        End Using
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Assert.Equal("ok", Tool_MiveLix.Create_DB("createdb4=us,createtable=name-10", root, "888", "888"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FieldsAreCountedAcrossAdjacentDelimiters()
+        Assert.Equal(3, Tool_MiveLix.Exploid_Put("-", "a--b"))
+    End Sub
+
+    <Fact>
     Public Sub CreatedDatabaseOpensEmpty()
         Assert.Equal("0", MiveLix_IV.Status(7))
         Assert.True(MiveLix_IV.DirectoryE(root & "\sk\"))

@@ -84,6 +84,19 @@ Public Class Form9Tests
         Return r
     End Function
 
+    ' A resource row of gameplay\set ("ftp-", "mysql-" or "mail-" name) with its items in column 2.
+    Private Shared Sub Resource(ByVal name As String, ByVal ParamArray param() As String)
+        MiveLix_IV.Connect_db("888", "888", "gameplay\set")
+        Dim r As Integer = MiveLix_IV.EditCell("", 1, 0, name)
+        For Each p As String In param : MiveLix_IV.EditTab("", 2, r, 0, p) : Next
+    End Sub
+
+    ' The messages Test_Run left in column 3 of directory row r.
+    Private Shared Function Said(ByVal r As Integer) As String
+        MiveLix_IV.Connect_db("888", "888", "gameplay\ad")
+        Return MiveLix_IV.ReadCell("", 3, r)
+    End Function
+
     ' --------------------------------------------------------------------------------- jobs
 
     <Fact>
@@ -202,6 +215,107 @@ Public Class Form9Tests
         Assert.NotEqual(0, MiveLix_IV.FindTab("", 3, r, "(-) Мало места для почты", 0))
         Assert.Equal("ftpuser1", Cell("set", "ftp-files", 2).Split("|"c)(0))
         Assert.Equal(5000 + 100 + 10 + 1000 + 100, Field(f, "usedHdd"))
+        ' Saved again, it gives back the site quota it booked before booking it anew.
+        Fire(f, "Button6_Click")
+        Assert.Equal(5000 + 100 + 10 + 1000 + 100, Field(f, "usedHdd"))
+        ' The same worker is refused a second directory on this server.
+        f.ComboBox1.SelectedIndex = -1 : f.Label6.Text = ""
+        Using a As New Answers("")
+            f.ComboBox1.SelectedItem = "trinity"
+            Assert.Contains("директория уже существует", a.Said.Single())
+        End Using
+        Assert.Equal("", f.Label6.Text)
+    End Sub
+
+    <Fact>
+    Public Sub MailBoxIsLinkedOnlyByItsOwnNameAndPassword()
+        Dim f As Form9 = Open("Без принтера")
+        Using New Answers("boss", "mailpass", "mike", "mikepass")
+            Fire(f, "LinkLabel11_LinkClicked")
+            Fire(f, "LinkLabel11_LinkClicked")
+        End Using
+        For Each login As String() In {New String() {"nobody@myhost", "any"}, New String() {"mike@myhost", "mikepass"},
+                                       New String() {"mike@myhost", "mailpass"}, New String() {"boss@myhost", "mailpass"}}
+            f.ListBox4.SelectedItem = "boss@myhost"
+            Fire(f, "LinkLabel15_LinkClicked")
+            f.TextBox10.Text = login(0) : f.TextBox11.Text = login(1)
+            Using a As New Answers("")
+                Fire(f, "Button10_Click")
+                Assert.Equal(If(login(0) = "boss@myhost", 0, 1), a.Said.Count)
+            End Using
+            Assert.Equal(If(login(0) = "boss@myhost", "mail-boss@myhost", Nothing), CType(Field(f, "AD"), String())(3))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub MailBoxEditKeepsThePasswordOnCancelAndTheOldSizeWhenTheNewDoesNotFit()
+        Dim f As Form9 = Open("Без принтера")
+        Using New Answers("boss", "mailpass")
+            Fire(f, "LinkLabel11_LinkClicked")
+        End Using
+        Assert.True(f.HDD_rec("+29985"))
+        f.ListBox4.SelectedItem = "boss@myhost"
+        Using a As New Answers("", "100", "yes")
+            Fire(f, "ListBox4_MouseDoubleClick")
+            Assert.Equal("Мало места на диске", a.Said.Last())
+        End Using
+        Assert.Equal(29995, Field(f, "usedHdd"))
+        Assert.Equal("mailpass|10|нет|SMTP", Cell("set", "mail-boss@myhost", 2))
+    End Sub
+
+    <Fact>
+    Public Sub FtpEntryIsChargedOnlyWhenCompleteAndKeepsItsSizeWhenTheNewDoesNotFit()
+        Dim f As Form9 = Open("Без принтера")
+        f.TextBox7.Text = "files" : f.TextBox8.Text = "" : f.TextBox9.Text = "ftppassword1" : f.NumericUpDown1.Value = 5000
+        Using a As New Answers("")
+            Fire(f, "LinkLabel6_LinkClicked")
+            Assert.Equal({"Надо заполнить все поля"}, a.Said)
+        End Using
+        Assert.Equal(0, Field(f, "usedHdd"))
+        f.TextBox8.Text = "ftpuser1"
+        Using New Answers("no")
+            Fire(f, "LinkLabel6_LinkClicked")
+        End Using
+        f.ComboBox3.SelectedItem = "files"
+        f.TextBox9.Text = "" : f.NumericUpDown1.Value = 6000
+        Using a As New Answers("")
+            Fire(f, "LinkLabel7_LinkClicked")
+            Assert.Equal({"Надо заполнить все поля"}, a.Said)
+        End Using
+        Assert.Equal(5000, Field(f, "usedHdd"))
+        f.TextBox9.Text = "newpassword1"
+        Using New Answers("yes")
+            Fire(f, "LinkLabel7_LinkClicked")
+        End Using
+        Assert.Equal(6000, Field(f, "usedHdd"))
+        Assert.Equal("ftpuser1:newpassword1", CType(Field(f, "Passwd"), String())(0))
+        f.ComboBox3.SelectedItem = "files"
+        Assert.True(f.HDD_rec("+21000"))
+        f.NumericUpDown1.Value = 10000
+        Using New Answers("")
+            Fire(f, "LinkLabel7_LinkClicked")
+        End Using
+        Assert.Equal(27000, Field(f, "usedHdd"))
+    End Sub
+
+    <Fact>
+    Public Sub DeletedDirectoryLeavesTheMenuWithNothingFocused()
+        Dim f As Form9 = Open("Без принтера")
+        AddDir("smith.myhost", "smith1", "pass123456", "False")
+        Fire(f, "Button14_Click")
+        f.ListView1.Items(0).Focused = True
+        Fire(f, "ToolStripMenuItem22_Click")
+        Assert.Equal("0", MiveLix_IV.Status(7))
+        Assert.Empty(f.ListView1.Items)
+        Fire(f, "ToolStripMenuItem22_Click")
+    End Sub
+
+    <Fact>
+    Public Sub WarehouseWithoutItsDataFileIsRebuiltBesideAStrayFile()
+        Directory.CreateDirectory("gameplay/sk")
+        File.WriteAllText("gameplay/sk/config.dat.tmp", "")
+        Open()
+        Assert.True(File.Exists("gameplay/sk/config.dat"))
     End Sub
 
     <Fact>
@@ -325,6 +439,8 @@ Public Class Form9Tests
         SetField(f, "RS", "7777-01")
         AddDir("neo.myhost", "neo", "pass1", "False")
         AddDir("smith.myhost", "smith", "pass2", "False")
+        AddDir("off1.myhost", "off1", "pass4", "True")
+        AddDir("off2.myhost", "off2", "pass5", "True")
         f.Dolbu_Pass()
         Assert.Equal(5000, Balance())
         AddDir("trinity.myhost", "neo", "pass3", "False")
@@ -340,6 +456,61 @@ Public Class Form9Tests
         Rnd(-1) : Randomize(3)
         f.Police()
         Assert.Equal(3000, Balance())
+    End Sub
+
+    <Fact>
+    Public Sub EachNeedIsReadFromItsOwnColumn()
+        Dim f As Form9 = Open("Без принтера")
+        Resource("ftp-files", "ftpuser1", "ftppassword1", "True", "True", "True", "6000")
+        Resource("mysql-shop", "sqluser", "sqlpass", "")
+        ' Job 9 with an FTP but no printer, job 5 with its SQL database, job 7 with no site.
+        Dim r9 As Integer = AddDir("a.myhost", "neo", "pass", "False", "False", "neo", "откл", "Без принтера", "", "", "9", "mysql-shop", "ftp-files", "")
+        Dim r5 As Integer = AddDir("b.myhost", "neo", "pass", "False", "False", "neo", "откл", "Без принтера", "", "", "5", "mysql-shop", "ftp-files", "")
+        Dim r7 As Integer = AddDir("c.myhost", "neo", "pass", "False", "False", "neo", "", "", "", "", "7", "", "", "")
+        Using a As New Answers()
+            f.Test_Run(9, r9) : f.Test_Run(5, r5) : f.Test_Run(7, r7)
+            Assert.Empty(a.Said)
+        End Using
+        Assert.Contains("(!) Мне нужен сетевой принтер !", Said(r9))
+        Assert.DoesNotContain("SQL сервер", Said(r5))
+        Assert.Contains("(!) для работы требуется открыть сайт.", Said(r7))
+    End Sub
+
+    <Theory>
+    <InlineData("3", "(#) tmax")>
+    <InlineData("4", "(#) tove")>
+    Public Sub VirusTakesItsDisguiseLevel(ByVal level As String, ByVal made As String)
+        Dim f As Form9 = Open("Без принтера")
+        Dim senc As String(,) = CType(Field(f, "senc"), String(,))
+        senc(1, 0) = "1or???" : senc(1, 1) = "1or0" : senc(2, 1) = level
+        f.RadioButton3.Checked = True
+        Dim r As Integer = AddDir("neo.myhost", "neo", "pass", "False", "False", "neo", "откл", "", "", "", "3")
+        f.Test_Run(3, r)
+        Assert.Contains(made, Said(r).Split("|"c))
+    End Sub
+
+    <Fact>
+    Public Sub ResourceSharedWithAnEarlierDirectoryDelaysIt()
+        Dim f As Form9 = Open("Без принтера")
+        AddDir("a.myhost", "a", "p", "False", "", "", "", "", "", "", "", "mysql-a", "ftp-a", "mail-a")
+        AddDir("b.myhost", "b", "p", "False", "", "", "", "", "", "", "", "mysql-b", "ftp-b", "mail-a")
+        AddDir("c.myhost", "c", "p", "False", "", "", "", "", "", "", "", "mysql-a", "ftp-c", "mail-c")
+        AddDir("d.myhost", "d", "p", "False", "", "", "", "", "", "", "", "mysql-d", "", "mail-d")
+        Dim adir() As Integer = CType(Field(f, "Adir"), Integer())
+        For r As Integer = 1 To 4 : adir(r) = 100 : MiveLix_IV.EditCell("", 4, r, "100") : Next
+        f.Test_Patch()
+        Assert.Equal({100, 600, 600, 100}, adir.Skip(1).Take(4))
+    End Sub
+
+    <Fact>
+    Public Sub OnlyResourcesWithShortCredentialsAreBruteForced()
+        Dim f As Form9 = Open("Без принтера")
+        SetField(f, "RS", "7777-01")
+        Resource("ftp-files", "ftpuser1", "ftppassword1", "True", "True", "True", "6000")
+        Resource("mysql-shop", "sql", "123", "")
+        Resource("mail-boss@myhost", "mailpass", "10", "нет", "SMTP")
+        f.dir_TEST()
+        Assert.Equal(4945, Balance())
     End Sub
 
     <Fact>
