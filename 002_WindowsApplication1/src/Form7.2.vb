@@ -14,10 +14,10 @@ Partial Public Class Form7
     Dim def_com As Integer
 
     Public Sub SelMP(ByVal comm As Integer)
-        ' Points are checked before the cost is deducted, so a cast can leave gam(8) negative;
-        ' only the next cast is then refused.
-        If CInt(gam(8)) < 0 Then
+        ' A cast that costs more than gam(8) holds is refused, and the turn stays with the player.
+        If CInt(gam(8)) < CInt(Mid(Exploid("_", TTT(comm), 1), 1, 2)) * 2 Then
             MsgBox("Нехватает СПАС очков, для совершение этих действий", MsgBoxStyle.Information, "")
+            Exit Sub
         Else
             ' The cost is the first two characters of the Exploid field at index 1, doubled. For
             ' example, a field starting "13" costs 26 points.
@@ -136,8 +136,7 @@ Partial Public Class Form7
                     AddPain("hp plus", "you")
             End Select
         End If
-        ' This runs on both branches, so a refused cast still redraws the labels and passes the
-        ' turn.
+        ' A cast redraws the labels and passes the turn.
         Label3.Text = "" & gam(0) & vbCr & "Воля:: " & gam(2) & "/" & gam(1) & vbCr & "Спас:: " & gam(9) & "/" & gam(8) & vbCr & "Сейчас выполено: " & Exploid("_", TTT(comm), 2)
         ' This replaces the full opponent readout written by the identify skills with name and
         ' Воля only.

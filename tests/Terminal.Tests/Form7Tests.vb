@@ -114,7 +114,7 @@ Public Class Form7Tests
     End Sub
 
     <Fact>
-    Public Sub CastCostsSpasShowsItsStatusAndIsRefusedOnceSpasIsSpent()
+    Public Sub CastCostsSpasShowsItsStatusAndIsRefusedWhenSpasFallsShortOfItsCost()
         Dim f As Form7 = Fight(0, 0, 1)
         Assert.Empty(Answer(Sub() Mouse(f.PictureBox4, "OnClick")))
         Assert.True(f.PictureBox001.Visible)
@@ -122,11 +122,8 @@ Public Class Form7Tests
         Assert.False(f.PictureBox01.Visible)
         Tick(f)
         Assert.EndsWith("Спас:: 40/18", f.Label3.Text)
-        Answer(Sub() Mouse(f.PictureBox4, "OnClick"))
-        Assert.True(f.PictureBox002.Visible)
         Assert.Equal({"Нехватает СПАС очков, для совершение этих действий"}, Answer(Sub() Mouse(f.PictureBox4, "OnClick")))
-        Tick(f)
-        Assert.EndsWith("Спас:: 40/-4", f.Label3.Text)
-        Assert.False(f.PictureBox003.Visible)
+        Assert.EndsWith("Спас:: 40/18", f.Label3.Text)
+        Assert.False(f.PictureBox002.Visible)
     End Sub
 End Class
