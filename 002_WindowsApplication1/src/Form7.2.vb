@@ -31,7 +31,7 @@ Partial Public Class Form7
                     ATKUP_YOU += 5
                 Case "111_Опознание I"
                     Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1) & vbCr & "Спас:: " & com(9) & "/" & com(8) & vbCr & "Логика:: " & com(3) & vbCr & "Знание ПК:: " & com(4) & "" & vbCr & "Математика:: " & com(5) & "" & vbCr & "Активность:: " & com(6) & vbCr & "Пасивность:: " & com(7)
-                Case "25ОпознаниеII"
+                Case "22_ОпознаниеII"
                     bilko = True
                     Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1) & vbCr & "Спас:: " & com(9) & "/" & com(8) & vbCr & "Логика:: " & com(3) & vbCr & "Знание ПК:: " & com(4) & "" & vbCr & "Математика:: " & com(5) & "" & vbCr & "Активность:: " & com(6) & vbCr & "Пасивность:: " & com(7)
                     Label3.Text = "" & gam(0) & vbCr & "Воля:: " & gam(2) & "/" & gam(1) & vbCr & "Спас:: " & gam(9) & "/" & gam(8) & vbCr & "Логика:: " & gam(3) & vbCr & "Знание ПК:: " & gam(4) & "" & vbCr & "Математика:: " & gam(5) & "" & vbCr & "Активность:: " & gam(6) & vbCr & "Пасивность:: " & gam(7)
@@ -75,7 +75,7 @@ Partial Public Class Form7
                     MsgBox("" & com(0) & "<- " & 600 & " = " & CInt(com(1)) - 600, MsgBoxStyle.Exclamation, Exploid("_", TTT(comm), 2))
                     com(1) = CInt(com(1)) - 600
                 Case "29_Мегатрон"
-                    MsgBox("" & com(0) & "<- " & CInt(com(1)) * 0.2 & " = " & CInt(com(1)) - CInt(com(1)) * 0.2, MsgBoxStyle.Exclamation, Exploid("_", TTT(comm), 2))
+                    MsgBox("" & com(0) & "<- " & CInt(com(9)) * 0.2 & " = " & CInt(com(8)) - CInt(com(9)) * 0.2, MsgBoxStyle.Exclamation, Exploid("_", TTT(comm), 2))
                     com(8) = CInt(com(8)) - CInt(com(9)) * 0.2
                 Case "210_ГнилойКод"
                     MsgBox("" & com(0) & "<- " & 400 & " = " & CInt(com(1)) - 400, MsgBoxStyle.Exclamation, Exploid("_", TTT(comm), 2))
@@ -138,9 +138,8 @@ Partial Public Class Form7
         End If
         ' A cast redraws the labels and passes the turn.
         Label3.Text = "" & gam(0) & vbCr & "Воля:: " & gam(2) & "/" & gam(1) & vbCr & "Спас:: " & gam(9) & "/" & gam(8) & vbCr & "Сейчас выполено: " & Exploid("_", TTT(comm), 2)
-        ' This replaces the full opponent readout written by the identify skills with name and
-        ' Воля only.
-        Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1) & ""
+        ' Опознание I keeps the full opponent readout it wrote; any other cast shows name and Воля.
+        If TTT(comm) <> "111_Опознание I" Then Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1) & ""
 
         GTatak(False)
     End Sub

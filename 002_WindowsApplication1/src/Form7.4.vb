@@ -134,36 +134,36 @@ Q6:
             End If
 
             If PainYou(iop) = "shell" Then
-                ' A shell gives back 15% of max memory, never above gam(2), and mana is then
-                ' capped at gam(9).
+                ' A shell gives back 15% of max memory, never above gam(2), and takes 5% of max
+                ' Спас (gam(9)) from gam(8).
                 Dim SP As Integer = CInt(gam(2)) * 0.15
-                mesazh_com = mesazh_com & "Востановление памяти и Спас. " & SP
+                message_you = message_you & "Востановление памяти и Спас. " & SP
                 gam(1) = CInt(gam(1)) + SP
                 SP = CInt(gam(9)) * 0.05
-                gam(9) = CInt(gam(8)) + SP ' потеря Mp
-                mesazh_com = mesazh_com & "-" & SP & "~"
+                gam(8) = CInt(gam(8)) - SP ' потеря Mp
+                message_you = message_you & "-" & SP & "~"
                 If CInt(gam(1)) > CInt(gam(2)) Then gam(1) = gam(2)
                 If CInt(gam(8)) > CInt(gam(9)) Then gam(8) = gam(9)
             End If
             If PainYou(iop) = "hp plus" Then
                 ' This heal of 20% is not capped at gam(2).
                 Dim vos As Integer = CInt(gam(2)) * 0.2
-                mesazh_com = mesazh_com & "Востановление памяти " & vos & "~"
+                message_you = message_you & "Востановление памяти " & vos & "~"
                 gam(1) = CInt(gam(1)) + vos
             End If
             If PainCom(iop) = "shell" Then
                 Dim sp As Integer = CInt(com(2)) * 0.15
-                message_you = message_you & "Востановление памяти и Спас. " & sp
+                mesazh_com = mesazh_com & "Востановление памяти и Спас. " & sp
                 com(1) = CInt(com(1)) + sp
                 sp = CInt(com(9)) * 0.05
-                com(9) = CInt(com(8)) + sp ' потеря Mp
-                message_you = message_you & "-" & sp & "~"
+                com(8) = CInt(com(8)) - sp ' потеря Mp
+                mesazh_com = mesazh_com & "-" & sp & "~"
                 If CInt(com(1)) > CInt(com(2)) Then com(1) = com(2)
                 If CInt(com(8)) > CInt(com(9)) Then com(8) = com(9)
             End If
             If PainCom(iop) = "hp plus" Then
                 Dim vos As Integer = CInt(com(2)) * 0.2
-                message_you = message_you & "Востановление памяти " & vos & "~"
+                mesazh_com = mesazh_com & "Востановление памяти " & vos & "~"
                 com(1) = CInt(com(1)) + vos
             End If
         Next

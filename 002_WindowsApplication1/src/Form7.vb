@@ -136,7 +136,7 @@ ShowPains:
 
     ''' <summary>
     ''' True paints a label red and False paints it blue. The texts replace the stats written by run
-    ''' until run is called again.
+    ''' until run is called again; an empty ss leaves Label4 as it is (Опознание I's readout).
     ''' </summary>
     Public Sub Mesagas(ByVal a As Boolean, ByVal s As Boolean, ByVal aa As String, ByVal ss As String)
 
@@ -149,7 +149,7 @@ ShowPains:
         Else : Label4.ForeColor = Color.Blue
         End If
 
-        Label4.Text = ss
+        If ss <> "" Then Label4.Text = ss
         Label3.Text = aa
     End Sub
 

@@ -126,4 +126,20 @@ Public Class Form7Tests
         Assert.EndsWith("Спас:: 40/18", f.Label3.Text)
         Assert.False(f.PictureBox002.Visible)
     End Sub
+
+    ' Опознание I shows the agent's stats after its turn; Опознание II keeps both sides' full view,
+    ' where a shell's upkeep, 5 % of max Спас, comes off each side's Спас.
+    <Fact>
+    Public Sub IdentifyShowsTheStatsAndAShellCostsSpas()
+        Dim f As Form7 = Fight(0, 1, 1)
+        f.AddDim("you", 8, "66")
+        Answer(Sub() Mouse(f.PictureBox5, "OnClick"))
+        Assert.Equal({"страж", "Воля:: 60/60", "Спас:: 20/20", "Логика:: 3", "Знание ПК:: 3", "Математика:: 3", "Активность:: 4", "Пасивность:: 3"}, f.Label4.Text.Split(vbCr))
+        Answer(Sub() Mouse(f.PictureBox13, "OnClick"))
+        f.AddPain("shell", "you") : f.AddPain("shell", "com")
+        Answer(Sub() f.Button1.PerformClick())
+        Tick(f)
+        Assert.Contains("Спас:: 50/-2", f.Label3.Text)
+        Assert.Contains("Спас:: 20/19", f.Label4.Text)
+    End Sub
 End Class
