@@ -10,7 +10,7 @@ Partial Public Class Form7
         ' comm is an Integer, so each string literal is converted to a number before comparing.
         If comm = "1" Then
             com(8) -= 26
-            AddPain("akt up", "")
+            AddPain("akt up", "com")
             ATKUP_com += 5
         ElseIf comm = "2" Then
             com(8) -= 30
@@ -70,7 +70,7 @@ Partial Public Class Form7
             gam(1) = CInt(gam(1)) - 600
         ElseIf comm = "14" Then
             com(8) -= 58
-            MsgBox("" & gam(0) & "<- " & CInt(gam(1)) * 0.2 & " = " & CInt(gam(1)) - CInt(gam(1)) * 0.2, MsgBoxStyle.Exclamation, Exploid("_", TTT(comm), 2))
+            MsgBox("" & gam(0) & "<- " & CInt(gam(9)) * 0.2 & " = " & CInt(gam(8)) - CInt(gam(9)) * 0.2, MsgBoxStyle.Exclamation, Exploid("_", TTT(comm), 2))
             gam(8) = CInt(gam(8)) - CInt(gam(9)) * 0.2
         ElseIf comm = "15" Then
             com(8) -= 42

@@ -16,9 +16,9 @@ Partial Public Class Form7
         Dim vred_com, vered_you, obverona_im_u, oboroma_im_com As Integer
         Dim vred_u As Integer = 8
         vred_com = (CInt(com(6)) + ATKUP_com) * 3
-        ' The computer's hit is reduced by a roll from gam(7)+def_com to 2*gam(7)-1+def_com. With
-        ' gam(7)=4 and def_com=1 the roll is 5 to 8.
-        oboroma_im_com = Int(Rnd() * CInt(gam(7))) + (CInt(gam(7)) + def_com)
+        ' The computer's hit is reduced by a roll from gam(7)+def_you to 2*gam(7)-1+def_you. With
+        ' gam(7)=4 and def_you=1 the roll is 5 to 8.
+        oboroma_im_com = Int(Rnd() * CInt(gam(7))) + (CInt(gam(7)) + def_you)
         ' A flat 8 is added to every hit. Example: gam(1)=100, vred_com=21, roll 6 gives
         ' 100-(21+8-6)=77.
         Dim potik_u As Integer = CInt(gam(1)) - (vred_com + vred_u - oboroma_im_com)
@@ -27,7 +27,7 @@ Partial Public Class Form7
         If vred_com < oboroma_im_com Then potik_u = gam(1)
         '______________________________________________________________________________________
         obverona_im_u = (CInt(gam(6)) + ATKUP_YOU) * 3
-        vered_you = Int(Rnd() * CInt(com(7))) + (CInt(com(7)) + def_you)
+        vered_you = Int(Rnd() * CInt(com(7))) + (CInt(com(7)) + def_com)
         Dim Potik As Integer = CInt(com(1)) - (obverona_im_u + vred_u - vered_you)
         If obverona_im_u < vered_you Then Potik = com(1)
         'atak_def y_=0 c=1
@@ -109,8 +109,9 @@ Q5:     For g As Integer = 1 To 5 ' u
                 GoTo Q6
             End If
         Next
+        ' A hit the defence absorbs whole (potik_u = gam(1) above) takes nothing.
         If gam(1) = potik_u Then
-            potik_u -= 10
+            potik_u = gam(1)
         End If
         message_you = "Пропустил оборонительную атаку " & (gam(1) - potik_u) & "~"
         gam(1) = potik_u

@@ -292,7 +292,7 @@ ShowPains:
 
 
         ' The order of TTT sets the icon order, so entry i is shown in PictureBox(i+3).
-        For i = 1 To 28
+        For i = 1 To 29
 
             If TTT(i) = "" Then Exit For
 
@@ -301,9 +301,9 @@ ShowPains:
 
 
 
-            ' The icon key is the part of the entry that Exploid picks by "_". When the .ico file
-            ' is missing, the .png is loaded instead, and Image.FromFile raises if that file is
-            ' missing too.
+            ' The icon key is the part of the entry that Exploid picks by "_". The .ico file is
+            ' loaded when it is there; otherwise the .png is, and Image.FromFile raises if that
+            ' file is missing too.
             If Dir(CurDir() & "\Add-On Terminal\img\MP\" & Exploid("_", TTT(i), 1) & ".ico") = "" Then
                 Pc.BackgroundImage = Image.FromFile(CurDir() & "/Add-On Terminal/img/MP/" & Exploid("_", TTT(i), 1) & ".png")
             End If

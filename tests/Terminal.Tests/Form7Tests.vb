@@ -93,9 +93,9 @@ Public Class Form7Tests
     End Sub
 
     ' A turn's zones: the agent guards the zone the member strikes, the member guards the zone the
-    ' agent strikes (the 3rd and 4th rolls). A hit the defence absorbs whole still takes 10.
+    ' agent strikes (the 3rd and 4th rolls). A hit the defence absorbs whole takes nothing.
     <Fact>
-    Public Sub ZonesBlockAttacksAndAnAbsorbedHitTakesTen()
+    Public Sub ZonesBlockAttacksAndAnAbsorbedHitTakesNothing()
         Dim f As Form7 = Fight(0, 0, 5)
         Rnd() : Rnd()
         Dim strike As Integer = Int(Rnd() * 5) + 1, guard As Integer = Int(Rnd() * 5) + 1
@@ -109,7 +109,7 @@ Public Class Form7Tests
         f.AddDim("com", 6, "0")
         CType(Choose(strike, f.RadioButton14, f.RadioButton13, f.RadioButton12, f.RadioButton11, f.RadioButton10), RadioButton).Checked = False
         Answer(Sub() f.Button1.PerformClick())
-        Assert.StartsWith("Пропустил оборонительную атаку 10~", f.Label3.Text)
+        Assert.StartsWith("Пропустил оборонительную атаку 0~", f.Label3.Text)
         Assert.False(f.IsDisposed)
     End Sub
 
@@ -141,5 +141,25 @@ Public Class Form7Tests
         Tick(f)
         Assert.Contains("Спас:: 50/-2", f.Label3.Text)
         Assert.Contains("Спас:: 20/19", f.Label4.Text)
+    End Sub
+
+    ' Увеличить DEF raises the member's own defence, so the agent's weak hit is absorbed whole;
+    ' Мегатрон, the member's or the agent's (14), reports the fifth of max Спас it drains; the
+    ' agent's attack boost (1) shows in the agent's row.
+    <Fact>
+    Public Sub AbilitiesActOnTheirOwnSideAndReportWhatTheyDo()
+        Activ("player_t")
+        MiveLix_IV.EditTab("", 2, 2, 3, "2.2.2.0.0")
+        MiveLix_IV.EditTab("", 2, 2, 13, "90")
+        MiveLix_IV.OffConnect()
+        Dim f As Form7 = Fight(0, 1, 1)
+        f.AddDim("you", 7, "3") : f.AddDim("com", 6, "2")
+        f.RadioButton14.Checked = False
+        Answer(Sub() Mouse(f.PictureBox12, "OnClick"))
+        Assert.StartsWith("Пропустил оборонительную атаку 0~", f.Label3.Text)
+        Assert.Equal({"страж<- 4 = 16"}, Answer(Sub() Mouse(f.PictureBox15, "OnClick")))
+        Assert.Equal({"Ghost<- 18 = -14"}, Answer(Sub() f.SelMPCom(14)))
+        f.SelMPCom(1)
+        Assert.Equal({True, False}, {f.PictureBox001.Visible, f.PictureBox02.Visible})
     End Sub
 End Class
