@@ -306,6 +306,7 @@ ShowPains:
             ' file is missing too.
             If Dir(CurDir() & "\Add-On Terminal\img\MP\" & Exploid("_", TTT(i), 1) & ".ico") = "" Then
                 Pc.BackgroundImage = Image.FromFile(CurDir() & "/Add-On Terminal/img/MP/" & Exploid("_", TTT(i), 1) & ".png")
+            Else : Pc.BackgroundImage = Image.FromFile(CurDir() & "/Add-On Terminal/img/MP/" & Exploid("_", TTT(i), 1) & ".ico")
             End If
 
             Pc.Visible = True

@@ -45,8 +45,12 @@ Public Class Form7Tests
         Pump(Function() f.Label3.Text.Contains("Воля::"))
     End Sub
 
+    ' An ability with an .ico shows it, the others their .png.
     <Fact>
     Public Sub FightShowsTheAbilitiesAndHintsAndLeavingReenablesTheSector()
+        Using ico As IO.Stream = IO.File.Create("Add-On Terminal/img/MP/11.ico")
+            Drawing.SystemIcons.Application.Save(ico)
+        End Using
         Dim f As Form7 = Fight(0, 0, 1)
         Assert.True(f.Visible)
         Assert.False(sector.Enabled)
@@ -54,6 +58,7 @@ Public Class Form7Tests
         Assert.Equal({"страж", "Воля:: 60/60"}, f.Label4.Text.Split(vbCr))
         ' Tec 1.1.0.0.0: two abilities of branch 1 and three of branch 2.
         Assert.Equal(5, f.FlowLayoutPanel1.Controls.Cast(Of Control).Count(Function(c) c.Visible))
+        Assert.Equal(Drawing.SystemIcons.Application.Width, f.PictureBox4.BackgroundImage.Width)
         Assert.NotNull(f.PictureBox8.BackgroundImage)
         Mouse(f.PictureBox8, "OnMouseMove")
         Assert.Equal("ПрогресивныйКод", f.Label5.Text)
