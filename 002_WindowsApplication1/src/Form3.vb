@@ -233,7 +233,7 @@ Next5:  MiveLix.OffConnect()
         Label33.Text = ""
 
 
-        For j = 0 To i
+        For j = 0 To i - 1
             Dim Ob As String
             Dim para As Integer
 
@@ -519,8 +519,9 @@ fin:    MiveLix.OffConnect()
         Dim a1 As String
         Dim sp As Integer
 
+        ' The item removed is the one installed in this slot (Label34), whichever row is selected.
+        UAD_Server = Label34.Text
         Label34.Text = ""
-        UAD_Server = RTrim(Mid(ListBox2.Text, 1, 20))
         Call Activ("files_t")
         sida = MiveLix.FindCell("", 1, UAD_Server, 0)
         If sida = 0 Or sida = -1 Then

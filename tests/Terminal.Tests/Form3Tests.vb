@@ -106,11 +106,13 @@ Public Class Form3Tests
         Assert.Equal("120| 55|  7|  4|  6| 10|  6|", eq.Label26.Text.Replace(vbCr, "|"))
     End Sub
 
+    ' Whatever row is selected (here Zero's Червь), Remove frees the member's own installed item.
     <Fact>
     Public Sub RemovesTheInstalledItem()
         eq.ListBox1.SelectedIndex = 1
-        Pick("Троян_0001")
+        Pick("Червь_0003")
         Click(eq.LinkLabel9)
+        Assert.Equal("0:0:1:0:0:5:0*Zero*Червь_0003", Owner(3))
         Assert.Equal("0:0:0:0:0:3:0*none", Owner(1))
         Assert.Equal("0:0:0:0:0:0:0*none", Slot(17))
         Assert.Equal("Сейчас у этого игрока (атакующее) отсутствует !", eq.Label33.Text)
