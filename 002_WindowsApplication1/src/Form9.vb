@@ -44,10 +44,10 @@ Public Class Form9
         ' Value is 1 to 100 here; an untagged slot adds no line and changes no counter.
         If lox(ProgressBar1.Value) <> "" Then
             If lox(ProgressBar1.Value) = "disk" Then
-                Label2.Text = diskMessages(Int(Rnd() * 10) + 0) & vbCr & Label2.Text
+                Label2.Text = diskMessages(Int(Rnd() * 11) + 0) & vbCr & Label2.Text
                 DiskError -= 1
             ElseIf lox(ProgressBar1.Value) = "fix" Then
-                Label2.Text = fixMessages(Int(Rnd() * 10) + 0) & vbCr & Label2.Text
+                Label2.Text = fixMessages(Int(Rnd() * 11) + 0) & vbCr & Label2.Text
                 fixError -= 1
             End If
         End If
@@ -62,6 +62,8 @@ Public Class Form9
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
+        ' A run tags only the errors left now; the last run's tags are already counted.
+        ReDim lox(100)
         For i As Integer = 1 To fixError
             ' Slots 1 to 100 match the values the timer reads; a repeated slot is overwritten, so
             ' fewer tags than fixError may land.

@@ -20,6 +20,7 @@ Public Class TerminalTests
         forms.Form3.Close() : forms.Form8.Close() : main.Close()
     End Sub
 
+    ' A second run with nothing left to fix changes no counter.
     <Fact>
     Public Sub DiskMastersRunsToTheEnd()
         Dim disk As New Form9()
@@ -31,6 +32,10 @@ Public Class TerminalTests
         Assert.Equal(0, disk.ProgressBar1.Value)
         Assert.NotEqual("", disk.Label2.Text)
         Assert.True(fixError + DiskError < 5)
+        fixError = 0 : DiskError = 0
+        disk.Button1.PerformClick()
+        Pump(Function() disk.Button1.Enabled)
+        Assert.Equal({0, 0}, {fixError, DiskError})
         disk.Close()
     End Sub
 End Class
