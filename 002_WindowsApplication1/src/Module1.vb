@@ -25,9 +25,8 @@ Module Module1
             readMatrix = Replace(System.IO.File.ReadAllText(Way), vbNewLine, "")
             aMatrix = Split(readMatrix, "::")
             For x = 0 To aMatrix.Length - 1
-                ' InStr is a substring match, so an id also matches any longer entry that contains
-                ' it.
-                If InStr(aMatrix(x), id) <> 0 Then checkSkill = True : Exit Function '--------true
+                ' An entry matches only the whole id, so "1" does not match "10".
+                If aMatrix(x) = id Then checkSkill = True : Exit Function '--------true
             Next
         Else
             If id = "create" Then checkSkill = False : Exit Function '--------false
@@ -134,12 +133,13 @@ Module Module1
         Path = Replace(Path, "\\\", "\")
         Path = Replace(Path, "\\", "\")
         ' Connect_db runs twice per pass. If the second call returns anything but "ok", that reply
-        ' is logged and the sub exits. If it returns "ok", fixError is counted and the loop
-        ' condition tries again.
+        ' is logged and the sub exits. If it returns "ok", fixError is counted and the database
+        ' stays connected.
         Do While MiveLix.Connect_db(nDb, nTb, Path) <> "ok"
             Dim error_out As Object = MiveLix.Connect_db(nDb, nTb, Path)
             If error_out = "ok" Then
                 fixError = fixError + 1
+                Exit Do
             Else
                 LogError("Log module 1 error for activ (load #" & t & ")" & error_out)
                 fixError = fixError + 1
@@ -165,7 +165,7 @@ Module Module1
         For X = 1 To 1000
             If InStr(Text_, Simb_) = 0 Then Exit For
             Redy_ = Redy_ + 1
-            Text_ = Mid(Text_, InStr(Text_, Simb_) + Len(Simb_) + 1)
+            Text_ = Mid(Text_, InStr(Text_, Simb_) + Len(Simb_))
         Next
         Exploid_Put = Redy_ + 1
     End Function
@@ -188,8 +188,8 @@ Module Module1
             NoteBd = NoteBd & """" & Mid(Command_Renamed, 1, InStr(Command_Renamed, ",") - 1) & ""","
             Command_Renamed = Right(Command_Renamed, Len(Command_Renamed) - InStr(Command_Renamed, ","))
         Next
-        ' The file name is built from Now() with dots and colons removed.
-        NotePut = Replace(Replace(Now(), ".", ""), ":", "") & ".txt"
+        ' The file name is built from Now() with dots, colons and slashes removed.
+        NotePut = Replace(Replace(Replace(Now(), ".", ""), ":", ""), "/", "") & ".txt"
         FileOpen(13, Path & NotePut, OpenMode.Append)
         NoteBd = Replace(NoteBd, " ", "")
         PrintLine(13, NoteBd)
@@ -199,9 +199,9 @@ Module Module1
         Kill(Path & NotePut)
     End Function
     Sub LogError(ByVal a As String)
-        ' Loger only grows on a repeat of the previous message. A different message does not reset
-        ' it; only Cancel does.
-        If logTxt = a Then Loger = Loger + 1
+        ' Loger only grows on a repeat of the previous message. A different message or Cancel resets
+        ' it.
+        If logTxt = a Then Loger = Loger + 1 Else Loger = 0
         Dim Note As String = ""
         Dim FileTxt As Object = FreeFile()
         logTxt = a
