@@ -267,7 +267,7 @@ dd:
 
         Activ("bank")
         a = FindCell("", 3, ListBox6.Text)
-        If a = 0 Or a = -1 Then Exit Sub
+        If a = 0 Or a = -1 Then OffConnect() : Exit Sub
         ' Column 2 holds the login and password joined with no separator. Login "ab" with password
         ' "12" must match "ab12". An empty login cancels, but an empty password is accepted.
         If ReadCell("", 2, a) = str & str2 Then
@@ -318,7 +318,7 @@ dd:
             ListBox1.Items.Clear()
             Loading(intSam)
         Else
-            Label1.Text = "Воля:      " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 1) & " Cпособности:   " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 2) & vbCr & "Логика:     " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 3) & " Знание ПК:    " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 4) & vbCr & "Математика: " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 5) & " Активность:   " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 6) & vbCr & "Пасивность: " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 7) & " Востановление: " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 7)
+            Label1.Text = "Воля:      " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 1) & " Cпособности:   " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 2) & vbCr & "Логика:     " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 3) & " Знание ПК:    " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 4) & vbCr & "Математика: " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 5) & " Активность:   " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 6) & vbCr & "Пасивность: " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 7) & " Востановление: " & Exploid(":", ttc(intSam, ListBox1.SelectedIndex), 8)
         End If
     End Sub
 
@@ -330,7 +330,7 @@ dd:
             Loading(intSam)
         Else
             Dim i As Integer = ListBox2.SelectedIndex
-            Label1.Text = "Воля:      " & Exploid(":", ttc(intSam, i), 1) & " Cпособности:   " & Exploid(":", ttc(intSam, i), 2) & vbCr & "Логика:     " & Exploid(":", ttc(intSam, i), 3) & " Знание ПК:    " & Exploid(":", ttc(intSam, i), 4) & vbCr & "Математика: " & Exploid(":", ttc(intSam, i), 5) & " Активность:   " & Exploid(":", ttc(intSam, i), 6) & vbCr & "Пасивность: " & Exploid(":", ttc(intSam, i), 7) & " Востановление: " & Exploid(":", ttc(intSam, i), 7)
+            Label1.Text = "Воля:      " & Exploid(":", ttc(intSam, i), 1) & " Cпособности:   " & Exploid(":", ttc(intSam, i), 2) & vbCr & "Логика:     " & Exploid(":", ttc(intSam, i), 3) & " Знание ПК:    " & Exploid(":", ttc(intSam, i), 4) & vbCr & "Математика: " & Exploid(":", ttc(intSam, i), 5) & " Активность:   " & Exploid(":", ttc(intSam, i), 6) & vbCr & "Пасивность: " & Exploid(":", ttc(intSam, i), 7) & " Востановление: " & Exploid(":", ttc(intSam, i), 8)
         End If
     End Sub
 
@@ -342,7 +342,7 @@ dd:
             Loading(intSam)
         Else
             Dim i As Integer = ListBox3.SelectedIndex
-            Label1.Text = "Воля:      " & Exploid(":", ttc(intSam, i), 1) & " Cпособности:   " & Exploid(":", ttc(intSam, i), 2) & vbCr & "Логика:     " & Exploid(":", ttc(intSam, i), 3) & " Знание ПК:    " & Exploid(":", ttc(intSam, i), 4) & vbCr & "Математика: " & Exploid(":", ttc(intSam, i), 5) & " Активность:   " & Exploid(":", ttc(intSam, i), 6) & vbCr & "Пасивность: " & Exploid(":", ttc(intSam, i), 7) & " Востановление: " & Exploid(":", ttc(intSam, i), 7)
+            Label1.Text = "Воля:      " & Exploid(":", ttc(intSam, i), 1) & " Cпособности:   " & Exploid(":", ttc(intSam, i), 2) & vbCr & "Логика:     " & Exploid(":", ttc(intSam, i), 3) & " Знание ПК:    " & Exploid(":", ttc(intSam, i), 4) & vbCr & "Математика: " & Exploid(":", ttc(intSam, i), 5) & " Активность:   " & Exploid(":", ttc(intSam, i), 6) & vbCr & "Пасивность: " & Exploid(":", ttc(intSam, i), 7) & " Востановление: " & Exploid(":", ttc(intSam, i), 8)
         End If
     End Sub
 
@@ -355,7 +355,7 @@ dd:
             Loading(intSam)
         Else
             Dim i As Integer = ListBox4.SelectedIndex
-            Label1.Text = "Воля:      " & Exploid(":", ttc(intSam, i), 1) & " Cпособности:   " & Exploid(":", ttc(intSam, i), 2) & vbCr & "Логика:     " & Exploid(":", ttc(intSam, i), 3) & " Знание ПК:    " & Exploid(":", ttc(intSam, i), 4) & vbCr & "Математика: " & Exploid(":", ttc(intSam, i), 5) & " Активность:   " & Exploid(":", ttc(intSam, i), 6) & vbCr & "Пасивность: " & Exploid(":", ttc(intSam, i), 7) & " Востановление: " & Exploid(":", ttc(intSam, i), 7)
+            Label1.Text = "Воля:      " & Exploid(":", ttc(intSam, i), 1) & " Cпособности:   " & Exploid(":", ttc(intSam, i), 2) & vbCr & "Логика:     " & Exploid(":", ttc(intSam, i), 3) & " Знание ПК:    " & Exploid(":", ttc(intSam, i), 4) & vbCr & "Математика: " & Exploid(":", ttc(intSam, i), 5) & " Активность:   " & Exploid(":", ttc(intSam, i), 6) & vbCr & "Пасивность: " & Exploid(":", ttc(intSam, i), 7) & " Востановление: " & Exploid(":", ttc(intSam, i), 8)
         End If
 
     End Sub
@@ -368,7 +368,7 @@ dd:
             Loading(intSam)
         Else
             Dim i As Integer = ListBox5.SelectedIndex
-            Label1.Text = "Воля:      " & Exploid(":", ttc(intSam, i), 1) & " Cпособности:   " & Exploid(":", ttc(intSam, i), 2) & vbCr & "Логика:     " & Exploid(":", ttc(intSam, i), 3) & " Знание ПК:    " & Exploid(":", ttc(intSam, i), 4) & vbCr & "Математика: " & Exploid(":", ttc(intSam, i), 5) & " Активность:   " & Exploid(":", ttc(intSam, i), 6) & vbCr & "Пасивность: " & Exploid(":", ttc(intSam, i), 7) & " Востановление: " & Exploid(":", ttc(intSam, i), 7)
+            Label1.Text = "Воля:      " & Exploid(":", ttc(intSam, i), 1) & " Cпособности:   " & Exploid(":", ttc(intSam, i), 2) & vbCr & "Логика:     " & Exploid(":", ttc(intSam, i), 3) & " Знание ПК:    " & Exploid(":", ttc(intSam, i), 4) & vbCr & "Математика: " & Exploid(":", ttc(intSam, i), 5) & " Активность:   " & Exploid(":", ttc(intSam, i), 6) & vbCr & "Пасивность: " & Exploid(":", ttc(intSam, i), 7) & " Востановление: " & Exploid(":", ttc(intSam, i), 8)
         End If
 
     End Sub
