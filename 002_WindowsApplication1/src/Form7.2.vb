@@ -14,10 +14,10 @@ Partial Public Class Form7
     Dim def_com As Integer
 
     Public Sub SelMP(ByVal comm As Integer)
-        ' Points are checked before the cost is deducted, so a cast can leave gam(8) negative;
-        ' only the next cast is then refused.
-        If CInt(gam(8)) < 0 Then
+        ' A cast that costs more than gam(8) holds is refused, and the turn stays with the player.
+        If CInt(gam(8)) < CInt(Mid(Exploid("_", TTT(comm), 1), 1, 2)) * 2 Then
             MsgBox("Нехватает СПАС очков, для совершение этих действий", MsgBoxStyle.Information, "")
+            Exit Sub
         Else
             ' The cost is the first two characters of the Exploid field at index 1, doubled. For
             ' example, a field starting "13" costs 26 points.
@@ -31,7 +31,7 @@ Partial Public Class Form7
                     ATKUP_YOU += 5
                 Case "111_Опознание I"
                     Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1) & vbCr & "Спас:: " & com(9) & "/" & com(8) & vbCr & "Логика:: " & com(3) & vbCr & "Знание ПК:: " & com(4) & "" & vbCr & "Математика:: " & com(5) & "" & vbCr & "Активность:: " & com(6) & vbCr & "Пасивность:: " & com(7)
-                Case "25ОпознаниеII"
+                Case "22_ОпознаниеII"
                     bilko = True
                     Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1) & vbCr & "Спас:: " & com(9) & "/" & com(8) & vbCr & "Логика:: " & com(3) & vbCr & "Знание ПК:: " & com(4) & "" & vbCr & "Математика:: " & com(5) & "" & vbCr & "Активность:: " & com(6) & vbCr & "Пасивность:: " & com(7)
                     Label3.Text = "" & gam(0) & vbCr & "Воля:: " & gam(2) & "/" & gam(1) & vbCr & "Спас:: " & gam(9) & "/" & gam(8) & vbCr & "Логика:: " & gam(3) & vbCr & "Знание ПК:: " & gam(4) & "" & vbCr & "Математика:: " & gam(5) & "" & vbCr & "Активность:: " & gam(6) & vbCr & "Пасивность:: " & gam(7)
@@ -75,7 +75,7 @@ Partial Public Class Form7
                     MsgBox("" & com(0) & "<- " & 600 & " = " & CInt(com(1)) - 600, MsgBoxStyle.Exclamation, Exploid("_", TTT(comm), 2))
                     com(1) = CInt(com(1)) - 600
                 Case "29_Мегатрон"
-                    MsgBox("" & com(0) & "<- " & CInt(com(1)) * 0.2 & " = " & CInt(com(1)) - CInt(com(1)) * 0.2, MsgBoxStyle.Exclamation, Exploid("_", TTT(comm), 2))
+                    MsgBox("" & com(0) & "<- " & CInt(com(9)) * 0.2 & " = " & CInt(com(8)) - CInt(com(9)) * 0.2, MsgBoxStyle.Exclamation, Exploid("_", TTT(comm), 2))
                     com(8) = CInt(com(8)) - CInt(com(9)) * 0.2
                 Case "210_ГнилойКод"
                     MsgBox("" & com(0) & "<- " & 400 & " = " & CInt(com(1)) - 400, MsgBoxStyle.Exclamation, Exploid("_", TTT(comm), 2))
@@ -136,12 +136,10 @@ Partial Public Class Form7
                     AddPain("hp plus", "you")
             End Select
         End If
-        ' This runs on both branches, so a refused cast still redraws the labels and passes the
-        ' turn.
+        ' A cast redraws the labels and passes the turn.
         Label3.Text = "" & gam(0) & vbCr & "Воля:: " & gam(2) & "/" & gam(1) & vbCr & "Спас:: " & gam(9) & "/" & gam(8) & vbCr & "Сейчас выполено: " & Exploid("_", TTT(comm), 2)
-        ' This replaces the full opponent readout written by the identify skills with name and
-        ' Воля only.
-        Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1) & ""
+        ' Опознание I keeps the full opponent readout it wrote; any other cast shows name and Воля.
+        If TTT(comm) <> "111_Опознание I" Then Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1) & ""
 
         GTatak(False)
     End Sub

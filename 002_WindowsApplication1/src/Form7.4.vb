@@ -16,9 +16,9 @@ Partial Public Class Form7
         Dim vred_com, vered_you, obverona_im_u, oboroma_im_com As Integer
         Dim vred_u As Integer = 8
         vred_com = (CInt(com(6)) + ATKUP_com) * 3
-        ' The computer's hit is reduced by a roll from gam(7)+def_com to 2*gam(7)-1+def_com. With
-        ' gam(7)=4 and def_com=1 the roll is 5 to 8.
-        oboroma_im_com = Int(Rnd() * CInt(gam(7))) + (CInt(gam(7)) + def_com)
+        ' The computer's hit is reduced by a roll from gam(7)+def_you to 2*gam(7)-1+def_you. With
+        ' gam(7)=4 and def_you=1 the roll is 5 to 8.
+        oboroma_im_com = Int(Rnd() * CInt(gam(7))) + (CInt(gam(7)) + def_you)
         ' A flat 8 is added to every hit. Example: gam(1)=100, vred_com=21, roll 6 gives
         ' 100-(21+8-6)=77.
         Dim potik_u As Integer = CInt(gam(1)) - (vred_com + vred_u - oboroma_im_com)
@@ -27,7 +27,7 @@ Partial Public Class Form7
         If vred_com < oboroma_im_com Then potik_u = gam(1)
         '______________________________________________________________________________________
         obverona_im_u = (CInt(gam(6)) + ATKUP_YOU) * 3
-        vered_you = Int(Rnd() * CInt(com(7))) + (CInt(com(7)) + def_you)
+        vered_you = Int(Rnd() * CInt(com(7))) + (CInt(com(7)) + def_com)
         Dim Potik As Integer = CInt(com(1)) - (obverona_im_u + vred_u - vered_you)
         If obverona_im_u < vered_you Then Potik = com(1)
         'atak_def y_=0 c=1
@@ -109,8 +109,9 @@ Q5:     For g As Integer = 1 To 5 ' u
                 GoTo Q6
             End If
         Next
+        ' A hit the defence absorbs whole (potik_u = gam(1) above) takes nothing.
         If gam(1) = potik_u Then
-            potik_u -= 10
+            potik_u = gam(1)
         End If
         message_you = "Пропустил оборонительную атаку " & (gam(1) - potik_u) & "~"
         gam(1) = potik_u
@@ -134,36 +135,36 @@ Q6:
             End If
 
             If PainYou(iop) = "shell" Then
-                ' A shell gives back 15% of max memory, never above gam(2), and mana is then
-                ' capped at gam(9).
+                ' A shell gives back 15% of max memory, never above gam(2), and takes 5% of max
+                ' Спас (gam(9)) from gam(8).
                 Dim SP As Integer = CInt(gam(2)) * 0.15
-                mesazh_com = mesazh_com & "Востановление памяти и Спас. " & SP
+                message_you = message_you & "Востановление памяти и Спас. " & SP
                 gam(1) = CInt(gam(1)) + SP
                 SP = CInt(gam(9)) * 0.05
-                gam(9) = CInt(gam(8)) + SP ' потеря Mp
-                mesazh_com = mesazh_com & "-" & SP & "~"
+                gam(8) = CInt(gam(8)) - SP ' потеря Mp
+                message_you = message_you & "-" & SP & "~"
                 If CInt(gam(1)) > CInt(gam(2)) Then gam(1) = gam(2)
                 If CInt(gam(8)) > CInt(gam(9)) Then gam(8) = gam(9)
             End If
             If PainYou(iop) = "hp plus" Then
                 ' This heal of 20% is not capped at gam(2).
                 Dim vos As Integer = CInt(gam(2)) * 0.2
-                mesazh_com = mesazh_com & "Востановление памяти " & vos & "~"
+                message_you = message_you & "Востановление памяти " & vos & "~"
                 gam(1) = CInt(gam(1)) + vos
             End If
             If PainCom(iop) = "shell" Then
                 Dim sp As Integer = CInt(com(2)) * 0.15
-                message_you = message_you & "Востановление памяти и Спас. " & sp
+                mesazh_com = mesazh_com & "Востановление памяти и Спас. " & sp
                 com(1) = CInt(com(1)) + sp
                 sp = CInt(com(9)) * 0.05
-                com(9) = CInt(com(8)) + sp ' потеря Mp
-                message_you = message_you & "-" & sp & "~"
+                com(8) = CInt(com(8)) - sp ' потеря Mp
+                mesazh_com = mesazh_com & "-" & sp & "~"
                 If CInt(com(1)) > CInt(com(2)) Then com(1) = com(2)
                 If CInt(com(8)) > CInt(com(9)) Then com(8) = com(9)
             End If
             If PainCom(iop) = "hp plus" Then
                 Dim vos As Integer = CInt(com(2)) * 0.2
-                message_you = message_you & "Востановление памяти " & vos & "~"
+                mesazh_com = mesazh_com & "Востановление памяти " & vos & "~"
                 com(1) = CInt(com(1)) + vos
             End If
         Next

@@ -136,7 +136,7 @@ ShowPains:
 
     ''' <summary>
     ''' True paints a label red and False paints it blue. The texts replace the stats written by run
-    ''' until run is called again.
+    ''' until run is called again; an empty ss leaves Label4 as it is (Опознание I's readout).
     ''' </summary>
     Public Sub Mesagas(ByVal a As Boolean, ByVal s As Boolean, ByVal aa As String, ByVal ss As String)
 
@@ -149,7 +149,7 @@ ShowPains:
         Else : Label4.ForeColor = Color.Blue
         End If
 
-        Label4.Text = ss
+        If ss <> "" Then Label4.Text = ss
         Label3.Text = aa
     End Sub
 
@@ -292,7 +292,7 @@ ShowPains:
 
 
         ' The order of TTT sets the icon order, so entry i is shown in PictureBox(i+3).
-        For i = 1 To 28
+        For i = 1 To 29
 
             If TTT(i) = "" Then Exit For
 
@@ -301,11 +301,12 @@ ShowPains:
 
 
 
-            ' The icon key is the part of the entry that Exploid picks by "_". When the .ico file
-            ' is missing, the .png is loaded instead, and Image.FromFile raises if that file is
-            ' missing too.
+            ' The icon key is the part of the entry that Exploid picks by "_". The .ico file is
+            ' loaded when it is there; otherwise the .png is, and Image.FromFile raises if that
+            ' file is missing too.
             If Dir(CurDir() & "\Add-On Terminal\img\MP\" & Exploid("_", TTT(i), 1) & ".ico") = "" Then
                 Pc.BackgroundImage = Image.FromFile(CurDir() & "/Add-On Terminal/img/MP/" & Exploid("_", TTT(i), 1) & ".png")
+            Else : Pc.BackgroundImage = Image.FromFile(CurDir() & "/Add-On Terminal/img/MP/" & Exploid("_", TTT(i), 1) & ".ico")
             End If
 
             Pc.Visible = True

@@ -45,8 +45,12 @@ Public Class Form7Tests
         Pump(Function() f.Label3.Text.Contains("Воля::"))
     End Sub
 
+    ' An ability with an .ico shows it, the others their .png.
     <Fact>
     Public Sub FightShowsTheAbilitiesAndHintsAndLeavingReenablesTheSector()
+        Using ico As IO.Stream = IO.File.Create("Add-On Terminal/img/MP/11.ico")
+            Drawing.SystemIcons.Application.Save(ico)
+        End Using
         Dim f As Form7 = Fight(0, 0, 1)
         Assert.True(f.Visible)
         Assert.False(sector.Enabled)
@@ -54,6 +58,7 @@ Public Class Form7Tests
         Assert.Equal({"страж", "Воля:: 60/60"}, f.Label4.Text.Split(vbCr))
         ' Tec 1.1.0.0.0: two abilities of branch 1 and three of branch 2.
         Assert.Equal(5, f.FlowLayoutPanel1.Controls.Cast(Of Control).Count(Function(c) c.Visible))
+        Assert.Equal(Drawing.SystemIcons.Application.Width, f.PictureBox4.BackgroundImage.Width)
         Assert.NotNull(f.PictureBox8.BackgroundImage)
         Mouse(f.PictureBox8, "OnMouseMove")
         Assert.Equal("ПрогресивныйКод", f.Label5.Text)
@@ -93,9 +98,9 @@ Public Class Form7Tests
     End Sub
 
     ' A turn's zones: the agent guards the zone the member strikes, the member guards the zone the
-    ' agent strikes (the 3rd and 4th rolls). A hit the defence absorbs whole still takes 10.
+    ' agent strikes (the 3rd and 4th rolls). A hit the defence absorbs whole takes nothing.
     <Fact>
-    Public Sub ZonesBlockAttacksAndAnAbsorbedHitTakesTen()
+    Public Sub ZonesBlockAttacksAndAnAbsorbedHitTakesNothing()
         Dim f As Form7 = Fight(0, 0, 5)
         Rnd() : Rnd()
         Dim strike As Integer = Int(Rnd() * 5) + 1, guard As Integer = Int(Rnd() * 5) + 1
@@ -109,12 +114,12 @@ Public Class Form7Tests
         f.AddDim("com", 6, "0")
         CType(Choose(strike, f.RadioButton14, f.RadioButton13, f.RadioButton12, f.RadioButton11, f.RadioButton10), RadioButton).Checked = False
         Answer(Sub() f.Button1.PerformClick())
-        Assert.StartsWith("Пропустил оборонительную атаку 10~", f.Label3.Text)
+        Assert.StartsWith("Пропустил оборонительную атаку 0~", f.Label3.Text)
         Assert.False(f.IsDisposed)
     End Sub
 
     <Fact>
-    Public Sub CastCostsSpasShowsItsStatusAndIsRefusedOnceSpasIsSpent()
+    Public Sub CastCostsSpasShowsItsStatusAndIsRefusedWhenSpasFallsShortOfItsCost()
         Dim f As Form7 = Fight(0, 0, 1)
         Assert.Empty(Answer(Sub() Mouse(f.PictureBox4, "OnClick")))
         Assert.True(f.PictureBox001.Visible)
@@ -122,11 +127,44 @@ Public Class Form7Tests
         Assert.False(f.PictureBox01.Visible)
         Tick(f)
         Assert.EndsWith("Спас:: 40/18", f.Label3.Text)
-        Answer(Sub() Mouse(f.PictureBox4, "OnClick"))
-        Assert.True(f.PictureBox002.Visible)
         Assert.Equal({"Нехватает СПАС очков, для совершение этих действий"}, Answer(Sub() Mouse(f.PictureBox4, "OnClick")))
+        Assert.EndsWith("Спас:: 40/18", f.Label3.Text)
+        Assert.False(f.PictureBox002.Visible)
+    End Sub
+
+    ' Опознание I shows the agent's stats after its turn; Опознание II keeps both sides' full view,
+    ' where a shell's upkeep, 5 % of max Спас, comes off each side's Спас.
+    <Fact>
+    Public Sub IdentifyShowsTheStatsAndAShellCostsSpas()
+        Dim f As Form7 = Fight(0, 1, 1)
+        f.AddDim("you", 8, "66")
+        Answer(Sub() Mouse(f.PictureBox5, "OnClick"))
+        Assert.Equal({"страж", "Воля:: 60/60", "Спас:: 20/20", "Логика:: 3", "Знание ПК:: 3", "Математика:: 3", "Активность:: 4", "Пасивность:: 3"}, f.Label4.Text.Split(vbCr))
+        Answer(Sub() Mouse(f.PictureBox13, "OnClick"))
+        f.AddPain("shell", "you") : f.AddPain("shell", "com")
+        Answer(Sub() f.Button1.PerformClick())
         Tick(f)
-        Assert.EndsWith("Спас:: 40/-4", f.Label3.Text)
-        Assert.False(f.PictureBox003.Visible)
+        Assert.Contains("Спас:: 50/-2", f.Label3.Text)
+        Assert.Contains("Спас:: 20/19", f.Label4.Text)
+    End Sub
+
+    ' Увеличить DEF raises the member's own defence, so the agent's weak hit is absorbed whole;
+    ' Мегатрон, the member's or the agent's (14), reports the fifth of max Спас it drains; the
+    ' agent's attack boost (1) shows in the agent's row.
+    <Fact>
+    Public Sub AbilitiesActOnTheirOwnSideAndReportWhatTheyDo()
+        Activ("player_t")
+        MiveLix_IV.EditTab("", 2, 2, 3, "2.2.2.0.0")
+        MiveLix_IV.EditTab("", 2, 2, 13, "90")
+        MiveLix_IV.OffConnect()
+        Dim f As Form7 = Fight(0, 1, 1)
+        f.AddDim("you", 7, "3") : f.AddDim("com", 6, "2")
+        f.RadioButton14.Checked = False
+        Answer(Sub() Mouse(f.PictureBox12, "OnClick"))
+        Assert.StartsWith("Пропустил оборонительную атаку 0~", f.Label3.Text)
+        Assert.Equal({"страж<- 4 = 16"}, Answer(Sub() Mouse(f.PictureBox15, "OnClick")))
+        Assert.Equal({"Ghost<- 18 = -14"}, Answer(Sub() f.SelMPCom(14)))
+        f.SelMPCom(1)
+        Assert.Equal({True, False}, {f.PictureBox001.Visible, f.PictureBox02.Visible})
     End Sub
 End Class
