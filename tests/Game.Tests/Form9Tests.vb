@@ -77,24 +77,18 @@ Public Class Form9Tests
 
     ' A directory row as Button6 writes it: params 1-13 in column 2, "0" in column 4.
     Private Shared Function AddDir(ByVal name As String, ByVal ParamArray param() As String) As Integer
-        MiveLix_IV.Connect_db("888", "888", "gameplay\ad")
-        Dim r As Integer = MiveLix_IV.EditCell("", 1, 0, name)
-        For Each p As String In param : MiveLix_IV.EditTab("", 2, r, 0, p) : Next
+        Dim r As Integer = Row("ad", name, param)
         MiveLix_IV.EditCell("", 4, r, "0")
         Return r
     End Function
 
-    ' A resource row of gameplay\set ("ftp-", "mysql-" or "mail-" name) with its items in column 2.
-    Private Shared Sub Resource(ByVal name As String, ByVal ParamArray param() As String)
-        MiveLix_IV.Connect_db("888", "888", "gameplay\set")
+    ' A row named name in the database gameplay\db with its items in column 2; a resource of
+    ' gameplay\set has an "ftp-", "mysql-" or "mail-" name.
+    Private Shared Function Row(ByVal db As String, ByVal name As String, ByVal ParamArray param() As String) As Integer
+        MiveLix_IV.Connect_db("888", "888", "gameplay\" & db)
         Dim r As Integer = MiveLix_IV.EditCell("", 1, 0, name)
         For Each p As String In param : MiveLix_IV.EditTab("", 2, r, 0, p) : Next
-    End Sub
-
-    ' The messages Test_Run left in column 3 of directory row r.
-    Private Shared Function Said(ByVal r As Integer) As String
-        MiveLix_IV.Connect_db("888", "888", "gameplay\ad")
-        Return MiveLix_IV.ReadCell("", 3, r)
+        Return r
     End Function
 
     ' --------------------------------------------------------------------------------- jobs
@@ -461,8 +455,8 @@ Public Class Form9Tests
     <Fact>
     Public Sub EachNeedIsReadFromItsOwnColumn()
         Dim f As Form9 = Open("Без принтера")
-        Resource("ftp-files", "ftpuser1", "ftppassword1", "True", "True", "True", "6000")
-        Resource("mysql-shop", "sqluser", "sqlpass", "")
+        Row("set", "ftp-files", "ftpuser1", "ftppassword1", "True", "True", "True", "6000")
+        Row("set", "mysql-shop", "sqluser", "sqlpass", "")
         ' Job 9 with an FTP but no printer, job 5 with its SQL database, job 7 with no site.
         Dim r9 As Integer = AddDir("a.myhost", "neo", "pass", "False", "False", "neo", "откл", "Без принтера", "", "", "9", "mysql-shop", "ftp-files", "")
         Dim r5 As Integer = AddDir("b.myhost", "neo", "pass", "False", "False", "neo", "откл", "Без принтера", "", "", "5", "mysql-shop", "ftp-files", "")
@@ -471,9 +465,9 @@ Public Class Form9Tests
             f.Test_Run(9, r9) : f.Test_Run(5, r5) : f.Test_Run(7, r7)
             Assert.Empty(a.Said)
         End Using
-        Assert.Contains("(!) Мне нужен сетевой принтер !", Said(r9))
-        Assert.DoesNotContain("SQL сервер", Said(r5))
-        Assert.Contains("(!) для работы требуется открыть сайт.", Said(r7))
+        Assert.Contains("(!) Мне нужен сетевой принтер !", Cell("ad", "a.myhost", 3))
+        Assert.DoesNotContain("SQL сервер", Cell("ad", "b.myhost", 3))
+        Assert.Contains("(!) для работы требуется открыть сайт.", Cell("ad", "c.myhost", 3))
     End Sub
 
     <Theory>
@@ -486,7 +480,7 @@ Public Class Form9Tests
         f.RadioButton3.Checked = True
         Dim r As Integer = AddDir("neo.myhost", "neo", "pass", "False", "False", "neo", "откл", "", "", "", "3")
         f.Test_Run(3, r)
-        Assert.Contains(made, Said(r).Split("|"c))
+        Assert.Contains(made, Cell("ad", "neo.myhost", 3).Split("|"c))
     End Sub
 
     <Fact>
@@ -506,9 +500,9 @@ Public Class Form9Tests
     Public Sub OnlyResourcesWithShortCredentialsAreBruteForced()
         Dim f As Form9 = Open("Без принтера")
         SetField(f, "RS", "7777-01")
-        Resource("ftp-files", "ftpuser1", "ftppassword1", "True", "True", "True", "6000")
-        Resource("mysql-shop", "sql", "123", "")
-        Resource("mail-boss@myhost", "mailpass", "10", "нет", "SMTP")
+        Row("set", "ftp-files", "ftpuser1", "ftppassword1", "True", "True", "True", "6000")
+        Row("set", "mysql-shop", "sql", "123", "")
+        Row("set", "mail-boss@myhost", "mailpass", "10", "нет", "SMTP")
         f.dir_TEST()
         Assert.Equal(4945, Balance())
     End Sub
