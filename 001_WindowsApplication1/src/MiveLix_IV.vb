@@ -4,7 +4,7 @@ Imports System.Linq
 Imports System.Text.RegularExpressions
 
 ' MiveLix IV: a small single-connection file database engine.
-' A database is a folder holding one config.dat (UTF-8 text, see shared/notes/engine.md §5):
+' A database is a folder holding one config.dat (UTF-8 text):
 '   MIVELIX4 / name= / login= / password= / info= / columns= / widths= / then [row] blocks
 '   of "c=value" (one item) or "c.k=value" (item k of the list in column c).
 ' Connect_db makes one folder current; every other member works on it. Every change is

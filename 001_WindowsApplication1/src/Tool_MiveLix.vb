@@ -5,10 +5,10 @@ Module Tool_MiveLix
     ''' rest of the text is returned.
     ''' </summary>
     Public Function Exploid(ByVal Simb_ As String, ByVal Text_ As String, ByVal Put_ As Integer) As String
-        Dim H, Ff As Integer
+        Dim H As Integer
         Put_ = Put_ - 1
         For H = 1 To Put_
-            If InStr(Text_, Simb_) = 0 Then GoTo DF
+            If InStr(Text_, Simb_) = 0 Then GoTo Done
             Text_ = Mid$(Text_, InStr(Text_, Simb_))
             Text_ = Mid$(Text_, Len(Simb_) + 1)
         Next
@@ -16,7 +16,7 @@ Module Tool_MiveLix
         Else
             Text_ = Microsoft.VisualBasic.Left(Text_, InStr(Text_, Simb_) - 1)
         End If
-DF:
+Done:
         Exploid = Text_
     End Function
     ''' <summary>
@@ -24,24 +24,24 @@ DF:
     ''' are counted.
     ''' </summary>
     Public Function Exploid_Put(ByVal Simb_ As String, ByVal Text_ As String) As Integer
-        Dim H, Ff As Integer
+        Dim H As Integer
         Exploid_Put = 0
         For H = 1 To 1000
-            If InStr(Text_, Simb_) = 0 Then GoTo DF
+            If InStr(Text_, Simb_) = 0 Then GoTo Done
             Text_ = Mid$(Text_, InStr(Text_, Simb_) + Len(Simb_))
             Exploid_Put = Exploid_Put + 1
         Next
-DF:
+Done:
         Exploid_Put = Exploid_Put + 1
     End Function
     ''' <summary>
     ''' Both ByRef arguments change: a non-empty Path gains a trailing backslash and
-    ''' Command_Renamed is consumed.
+    ''' Commands is consumed.
     ''' </summary>
-    Public Function Create_DB(ByRef Command_Renamed As String, ByRef Path As String, ByVal lo As String, ByVal pa As String) As String
-        Dim Name_db, Exploid As String
+    Public Function Create_DB(ByRef Commands As String, ByRef Path As String, ByVal lo As String, ByVal pa As String) As String
+        Dim Name_db, Tokens As String
         Dim Np As Integer
-        If Command_Renamed = "" Then
+        If Commands = "" Then
             Create_DB = ""
         Else
             Path = Replace(Path, "/", "\")
@@ -50,23 +50,23 @@ DF:
                 MsgBox("Не верно указан путь, где должен быть создана база данных. Пример: C:\db\", MsgBoxStyle.Exclamation, "")
                 Create_DB = ""
             Else
-                Exploid = ""
+                Tokens = ""
                 For Np = 1 To 1000
-                    If InStr(Command_Renamed, ",") = 0 Then
+                    If InStr(Commands, ",") = 0 Then
                         ' The last name closes the list with the "endbilding" marker. Example:
                         ' "id, name" becomes "id","name","endbilding" once spaces are removed.
-                        Exploid = Exploid & """" & Command_Renamed & """" + "," + """endbilding"""
-                        GoTo DF
+                        Tokens = Tokens & """" & Commands & """" + "," + """endbilding"""
+                        GoTo Done
                     End If
 
-                    Exploid = Exploid & """" & Mid(Command_Renamed, 1, InStr(Command_Renamed, ",") - 1) + ""","
-                    Command_Renamed = Microsoft.VisualBasic.Right(Command_Renamed, Len(Command_Renamed) - InStr(Command_Renamed, ","))
+                    Tokens = Tokens & """" & Mid(Commands, 1, InStr(Commands, ",") - 1) + ""","
+                    Commands = Microsoft.VisualBasic.Right(Commands, Len(Commands) - InStr(Commands, ","))
                 Next
-DF:
+Done:
                 Name_db = Replace(Replace(Replace(Now, ".", ""), ":", ""), "/", "") + ".txt"
                 FileOpen(13, Path + Name_db, OpenMode.Append)
-                Exploid = Replace(Exploid, " ", "")
-                PrintLine(13, Exploid)
+                Tokens = Replace(Tokens, " ", "")
+                PrintLine(13, Tokens)
                 FileClose(13)
                 Create_DB = MiveLix_IV.Building_db(Path, Name_db, lo, pa)
                 Kill((Path + Name_db))
