@@ -9,11 +9,10 @@ Partial Public Class Form9
             activ(17)
 
             ListView1.Items.Clear()
-            Dim end_row_sysfile, flag, a, d As Integer, stroka, element As String
+            Dim end_row_sysfile, flag As Integer
             Try
-                d = 7
                 ' If Status fails, the list stays cleared and nothing else happens.
-                end_row_sysfile = Status(d)
+                end_row_sysfile = Status(7)
 
             Catch
                 Exit Sub
@@ -21,8 +20,7 @@ Partial Public Class Form9
             flag = 0
             For i = 1 To end_row_sysfile
                 ListView1.Items.Add(ReadCell("", 1, i))
-                stroka = "" : a = 3 : element = "(!)"
-                flag = FindTab(stroka, a, i, element, 0)
+                flag = FindTab("", 3, i, "(!)", 0)
 
                 ' Icon 2 marks rows whose Adir is neither 0 nor -1. Otherwise icon 0 means "(!)"
                 ' was found in column 3, and icon 1 means it wasn't.
@@ -47,14 +45,14 @@ Partial Public Class Form9
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         Panel2.Visible = False
         ListBox3.Visible = False
-        Dim login As String = TextBox10.Text, pass As String = TextBox11.Text, row_company As Integer, stroka As String
+        Dim login As String = TextBox10.Text, pass As String = TextBox11.Text, row_company As Integer
         Try
 
             '------------rashetnui schet---------------
             If StaticX = "rs" Then
 
                 activ(9)
-                stroka = "" : row_company = FindCell(stroka, 3, ListBox1.Text, 0)
+                row_company = FindCell("", 3, ListBox1.Text, 0)
                 If row_company = 0 Or row_company = -1 Then Exit Sub
                 ' Column 2 stores login and password joined with nothing between them. For
                 ' example, login "ab" and password "12" must match "ab12".
@@ -271,11 +269,11 @@ Partial Public Class Form9
                 activ(6)
                 If Not ComboBox11.Text = "" Then
                     ' A saved name that no longer exists in table 6 is cleared rather than shown.
-                    stroka = "" : nomer_elem = FindCell(stroka, 1, ComboBox11.Text, 0)
+                    nomer_elem = FindCell("", 1, ComboBox11.Text, 0)
                     If nomer_elem = 0 Or nomer_elem = -1 Then ComboBox11.Text = ""
                 End If
                 If Not ComboBox12.Text = "" Then
-                    stroka = "" : nomer_elem = FindCell(stroka, 1, ComboBox12.Text, 0)
+                    nomer_elem = FindCell("", 1, ComboBox12.Text, 0)
                     If nomer_elem = 0 Or nomer_elem = -1 Then ComboBox12.Text = ""
                 End If
 
@@ -295,7 +293,7 @@ error_add:
     End Sub
 
     Private Sub ПроверитьСчётToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ПроверитьСчётToolStripMenuItem.Click
-        Dim end_row_sysfile, a, row_company As Integer
+        Dim end_row_sysfile, row_company As Integer
         Dim vopros As MsgBoxResult
         activ(9)
 
@@ -304,8 +302,7 @@ error_add:
 vibor_rs:
             Label1.Text = "   Выберете лицевой счёт с которого надо снимать или пополнять деньгами"
             ListBox1.Items.Clear()
-            a = 7
-            end_row_sysfile = Status(a)
+            end_row_sysfile = Status(7)
             ProgressBar1.Visible = True
             ProgressBar1.Value = 1
             ProgressBar1.Maximum = end_row_sysfile
@@ -333,7 +330,7 @@ vibor_rs:
     End Sub
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
-        Dim row_item As Integer, stroka, stroka2 As String, end_row_sysfile As Integer
+        Dim row_item As Integer, end_row_sysfile As Integer
         If ComboBox7.Text = "" Or ComboBox8.Text = "" Or ComboBox9.Text = "" Or ComboBox10.Text = "" Then
             MsgBox("Не все части сервера, установлены.", MsgBoxStyle.Information)
             Exit Sub
@@ -349,12 +346,11 @@ vibor_rs:
             For i = 1 To 4
                 ' Each installed part takes one unit from its warehouse row in table 16. A part
                 ' that is missing only shows a message, and the loop goes on to the next part.
-                stroka = "" : row_item = FindCell(stroka, 1, tmpa(i), 0)
+                row_item = FindCell("", 1, tmpa(i), 0)
                 If row_item = 0 Or row_item = -1 Then
                     MsgBox("На складе нет такой запчасти (" & tmpa(i) & "). Так как вы её уже установили на сервер, либо продали со склада", MsgBoxStyle.Information)
                 Else
-                    stroka = "" : stroka2 = ""
-                    EditCell(stroka2, 2, row_item, CInt(ReadCell(stroka, 2, row_item)) - 1)
+                    EditCell("", 2, row_item, CInt(ReadCell("", 2, row_item)) - 1)
                 End If
 6:
             Next
@@ -408,7 +404,7 @@ next_error:
 
         ' The list loads only when empty. Button9 clears it, so the next click reloads it.
         If ComboBox7.Items.Count = 0 Then
-            Dim stroka2 As String, row_procces As Integer
+            Dim row_procces As Integer
             activ(16)
             ComboBox7.Items.Clear()
             row_procces = FindCell("", 1, "всего", 0)
@@ -417,7 +413,7 @@ next_error:
             ' ComboBox7 collects every row marked "всего".
             Do Until row_procces = 0 Or row_procces = -1
                 ComboBox7.Items.Add(ReadCell("", 1, row_procces))
-                stroka2 = "" : row_procces = FindCell(stroka2, 1, "всего", row_procces)
+                row_procces = FindCell("", 1, "всего", row_procces)
             Loop
         End If
     End Sub
@@ -433,7 +429,7 @@ next_error:
 
     Private Sub ComboBox8_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox8.MouseClick
         If ComboBox8.Items.Count = 0 Then
-            Dim stroka2 As String, row_procces As Integer
+            Dim row_procces As Integer
             activ(16)
             ComboBox8.Items.Clear()
             row_procces = FindCell("", 1, "hdd", 0)
@@ -441,7 +437,7 @@ next_error:
             ' Same scan as ComboBox7, collecting rows marked "hdd".
             Do Until row_procces = 0 Or row_procces = -1
                 ComboBox8.Items.Add(ReadCell("", 1, row_procces))
-                stroka2 = "" : row_procces = FindCell(stroka2, 1, "hdd", row_procces)
+                row_procces = FindCell("", 1, "hdd", row_procces)
             Loop
         End If
 

@@ -8,7 +8,6 @@ Partial Public Class Form9
   ''' </summary>
   Private Sub ComboBox9_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox9.MouseClick
     Dim i As Integer
-    Dim x As String
     If ComboBox9.Items.Count <> 0 Then
       Exit Sub
     End If
@@ -22,7 +21,6 @@ Partial Public Class Form9
       i = FindCell("", 1, "лицензия", i)
     Loop
     activ(15)
-    x = ReadTab("", 2, 1, 15)
   End Sub
 
   Private Sub ComboBox9_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox9.SelectedIndexChanged
@@ -31,14 +29,12 @@ Partial Public Class Form9
 
   Private Sub ComboBox10_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ComboBox10.MouseClick
     Dim i As Integer
-    Dim x As String
     If ComboBox10.Items.Count <> 0 Then
       Exit Sub
     End If
     activ(16)
     ComboBox10.Items.Clear()
-    x = ""
-    i = FindCell(x, 1, "принтер", 0)
+    i = FindCell("", 1, "принтер", 0)
     ' "Без принтера" is always item 0, so the list is never empty even with no printer rows.
     ComboBox10.Items.Add("Без принтера")
     Do While i <> 0 And i <> -1

@@ -14,14 +14,14 @@ Partial Public Class Form9
         ' Reads of row dir_ follow activ(17), and reads of a row Q found by FindCell follow
         ' activ(18). Every block below keeps that pairing.
         Call activ(17) 'esp.tmp
-        Dim technical As String : Dim i, products As Integer : Dim prot As String = "" 'test_run
+        Dim technical As String : Dim i, products As Integer 'test_run
 
         ' The routine leaves before the Try, so on "error:" nothing in the message table is
         ' cleared or written.
-        If ReadTab(prot, 2, dir_, 6) = "error:" Then Exit Sub 'не включен компьютер
+        If ReadTab("", 2, dir_, 6) = "error:" Then Exit Sub 'не включен компьютер
         ' Any value other than "False", empty included, adds the disabled-account message,
         ' whatever the job code.
-        prot = "" : If ReadTab(prot, 2, dir_, 3) <> "False" Then test += 1 : result(test) = "(!) Учётная запись отключена !"
+        If ReadTab("", 2, dir_, 3) <> "False" Then test += 1 : result(test) = "(!) Учётная запись отключена !"
         Try
             ' code selects the job. A value outside 1 to 12 matches no branch, and then only the
             ' account message can be written after the clearing.
@@ -29,7 +29,7 @@ Partial Public Class Form9
                 Call activ(17)
                 ' Q is reset to 0 so that an empty column 12 skips the lookup and falls into the
                 ' "need FTP" message below. In that case deep is never read.
-                extern = ReadTab(prot, 2, dir_, 12) : Q = 0
+                extern = ReadTab("", 2, dir_, 12) : Q = 0
                 If extern <> "" Then
                     Call activ(18)
                     Q = FindCell("", 1, extern) 'esp.tmp
@@ -55,7 +55,7 @@ Partial Public Class Form9
                 material = "материалы для производства катона"
                 ' A match in either column 8 or column 9 is enough. test_material then supplies
                 ' the line stored for it.
-                If LTrim(ReadTab("", 2, dir_, 8)) = material Or LTrim(ReadTab(prot, 2, dir_, 9)) = material Then
+                If LTrim(ReadTab("", 2, dir_, 8)) = material Or LTrim(ReadTab("", 2, dir_, 9)) = material Then
                     test += 1 : result(test) = test_material(material)
                 Else
                     test += 1 : result(test) = "(!) Нет материала для производство картона"
@@ -63,7 +63,7 @@ Partial Public Class Form9
                 ' material keeps its leading space when passed to test_material. The comparison
                 ' below trims both sides, so a column value without the space still matches.
                 Call activ(17) : material = " краденые номера кредитных карт"
-                If LTrim(ReadTab("", 2, dir_, 8)) = LTrim(material) Or LTrim(ReadTab(prot, 2, dir_, 9)) = LTrim(material) Then
+                If LTrim(ReadTab("", 2, dir_, 8)) = LTrim(material) Or LTrim(ReadTab("", 2, dir_, 9)) = LTrim(material) Then
                     test += 1 : result(test) = test_material(material)
                 Else
                     test += 1 : result(test) = "(!) Нужны номера краденных кредитных карт"
@@ -89,7 +89,7 @@ Partial Public Class Form9
                     If CInt(deep(7)) < 50 Then test += 1 : result(test) = "(-) Мало места под веб сайт, требуется минимум 50 Мб"
                 End If
                 material = "готовый картон"
-                If LTrim(ReadTab("", 2, dir_, 8)) = material Or LTrim(ReadTab(prot, 2, dir_, 9)) = material Then
+                If LTrim(ReadTab("", 2, dir_, 8)) = material Or LTrim(ReadTab("", 2, dir_, 9)) = material Then
                     test += 1 : result(test) = test_material(material)
                 Else
                     test += 1 : result(test) = "(!) Нет готового картона"
@@ -165,7 +165,7 @@ Partial Public Class Form9
                 extern = ReadTab("", 2, dir_, 12) 'esp.tmp
                 Call activ(18)
                 Q = FindCell("", 1, extern) 'esp.tmp
-                If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab(prot, 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль в FTP"
+                If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab("", 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль в FTP"
                 deep(1) = ReadTab("", 2, Q, 3) : deep(2) = ReadTab("", 2, Q, 4) : deep(3) = ReadTab("", 2, Q, 5) : deep(4) = ReadTab("", 2, Q, 6)
                 If Q = 0 Or Q = -1 Or extern = "" Then
                     test += 1 : result(test) = "(!) мне для работы нужен FTP !!!"
@@ -183,7 +183,7 @@ Partial Public Class Form9
                 material = "вирус"
                 ' Only a prefix of the material name is compared, so any item in column 8 or 9
                 ' starting with "вирус" passes and is handed to test_material.
-                If Mid(LTrim(ReadTab("", 2, dir_, 8)), 1, Len(material)) = material Or Mid(LTrim(ReadTab(prot, 2, dir_, 9)), 1, Len(material)) = material Then
+                If Mid(LTrim(ReadTab("", 2, dir_, 8)), 1, Len(material)) = material Or Mid(LTrim(ReadTab("", 2, dir_, 9)), 1, Len(material)) = material Then
                     test += 1 : result(test) = test_material(material)
                 Else
                     test += 1 : result(test) = "(!) мне нужны готовые вирусы"
@@ -202,7 +202,7 @@ Partial Public Class Form9
                     If deep(6) = "" Then test += 1 : result(test) = "(@) Мои веб страницы следует защитить более надёжным способом.  "
                     If CInt(deep(7)) < 100 Then test += 1 : result(test) = "(-) Мало места под веб сайт, требуется минимум 100 Мб"
                     material = "чистые cd"
-                    If LTrim(ReadTab("", 2, dir_, 8)) = material Or LTrim(ReadTab(prot, 2, dir_, 9)) = material Then
+                    If LTrim(ReadTab("", 2, dir_, 8)) = material Or LTrim(ReadTab("", 2, dir_, 9)) = material Then
                         test += 1 : result(test) = test_material(material)
                     Else
                         test += 1 : result(test) = "(!) мне нужны чистые диски"
@@ -223,7 +223,7 @@ Partial Public Class Form9
                 If extern <> "" Then    'esp.tmp1
                     Call activ(18)
                     Q = FindCell("", 1, extern) 'esp.tmp
-                    If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab(prot, 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль для FTP"
+                    If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab("", 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль для FTP"
                     deep(1) = ReadTab("", 2, Q, 3) : deep(2) = ReadTab("", 2, Q, 4) : deep(3) = ReadTab("", 2, Q, 5) : deep(4) = ReadTab("", 2, Q, 6)
                 End If
 2:
@@ -273,7 +273,7 @@ Partial Public Class Form9
 
             ElseIf code = 6 Then 'cracker
                 material = "чистые cd"
-                If LTrim(ReadTab("", 2, dir_, 8)) = material Or LTrim(ReadTab(prot, 2, dir_, 9)) = material Then
+                If LTrim(ReadTab("", 2, dir_, 8)) = material Or LTrim(ReadTab("", 2, dir_, 9)) = material Then
                     test += 1 : result(test) = test_material(material)
                 Else
                     test += 1 : result(test) = "(!) мне нужны чистые диски"
@@ -281,7 +281,7 @@ Partial Public Class Form9
                 Call activ(17)
                 material = "crack"
                 ' Any item starting with "crack" counts, whatever follows the prefix.
-                If Mid(LTrim(ReadTab("", 2, dir_, 8)), 1, Len(material)) = material Or Mid(LTrim(ReadTab(prot, 2, dir_, 9)), 1, Len(material)) = material Then
+                If Mid(LTrim(ReadTab("", 2, dir_, 8)), 1, Len(material)) = material Or Mid(LTrim(ReadTab("", 2, dir_, 9)), 1, Len(material)) = material Then
                     test += 1 : result(test) = test_material(material)
                 Else
                     test += 1 : result(test) = "(!) мне нужны готовые креки"
@@ -347,7 +347,7 @@ Partial Public Class Form9
                     If CInt(deep(7)) < 100 Then test += 1 : result(test) = "(-) Мало места под веб сайт, требуется минимум 100 Мб"
                 End If
                 material = "crack"
-                If Mid(LTrim(ReadTab("", 2, dir_, 8)), 1, Len(material)) = material Or Mid(LTrim(ReadTab(prot, 2, dir_, 9)), 1, Len(material)) = material Then
+                If Mid(LTrim(ReadTab("", 2, dir_, 8)), 1, Len(material)) = material Or Mid(LTrim(ReadTab("", 2, dir_, 9)), 1, Len(material)) = material Then
                     test += 1 : result(test) = test_material(material)
                 Else
                     test += 1 : result(test) = "(!) мне нужны чистые готовые креки "
@@ -395,7 +395,7 @@ Partial Public Class Form9
 
                 Call activ(17) : extern = ReadTab("", 2, dir_, 12) 'esp.tmp
                 Call activ(18) : Q = FindCell("", 1, extern) 'esp.tmp
-                If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab(prot, 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль в FTP"
+                If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab("", 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль в FTP"
                 deep(1) = ReadTab("", 2, Q, 3) : deep(2) = ReadTab("", 2, Q, 4) : deep(3) = ReadTab("", 2, Q, 5) : deep(4) = ReadTab("", 2, Q, 6)
                 If Q = 0 Or Q = -1 Or extern = "" Then
                     test += 1 : result(test) = "(!) мне для работы нужен FTP !!!"
@@ -419,7 +419,7 @@ Partial Public Class Form9
 
                 Call activ(17) : extern = ReadTab("", 2, dir_, 12) 'esp.tmp
                 Call activ(18) : Q = FindCell("", 1, extern) 'esp.tmp
-                If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab(prot, 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль в FTP"
+                If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab("", 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль в FTP"
                 deep(1) = ReadTab("", 2, Q, 3) : deep(2) = ReadTab("", 2, Q, 4) : deep(3) = ReadTab("", 2, Q, 5) : deep(4) = ReadTab("", 2, Q, 6)
                 If Q = 0 Or Q = -1 Or extern = "" Then
                     test += 1 : result(test) = "(!) мне для работы нужен FTP !!!"
@@ -483,7 +483,7 @@ Partial Public Class Form9
 
                 Call activ(17) : extern = ReadTab("", 2, dir_, 12)
                 Call activ(18) : Q = FindCell("", 1, extern) 'esp.tmp
-                If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab(prot, 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль"
+                If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab("", 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль"
                 deep(1) = ReadTab("", 2, Q, 3) : deep(2) = ReadTab("", 2, Q, 4) : deep(3) = ReadTab("", 2, Q, 5) : deep(4) = ReadTab("", 2, Q, 6)
                 If Q = 0 Or Q = -1 Or extern = "" Then
                     test += 1 : result(test) = "(!) мне для работы нужен FTP !!!"
@@ -502,18 +502,18 @@ Partial Public Class Form9
                 ' The first matching prefix wins, tested in the order exploit, scanner, hacker
                 ' tools. Each test compares only the first 7 or 9 characters, so longer names in
                 ' column 8 or 9 still match.
-                If Mid(LTrim(ReadTab("", 2, dir_, 8)), 1, 7) = Mid("exploit", 1, 7) Or Mid(LTrim(ReadTab(prot, 2, dir_, 9)), 1, 7) = Mid("exploit", 1, 7) Then
-                    test += 1 : result(test) = test_material(Mid("exploit", 1, 7))
-                ElseIf Mid(LTrim(ReadTab("", 2, dir_, 8)), 1, 7) = Mid("сканер ", 1, 7) Or Mid(LTrim(ReadTab(prot, 2, dir_, 9)), 1, 7) = Mid("сканер ", 1, 7) Then
-                    test += 1 : result(test) = test_material(Mid("сканер ", 1, 7))
-                ElseIf Mid(LTrim(ReadTab("", 2, dir_, 8)), 1, 9) = Mid("хакерские", 1, 9) Or Mid(LTrim(ReadTab(prot, 2, dir_, 9)), 1, 9) = Mid("хакерские", 1, 9) Then
-                    test += 1 : result(test) = test_material(Mid("хакерские", 1, 9))
+                If Mid(LTrim(ReadTab("", 2, dir_, 8)), 1, 7) = "exploit" Or Mid(LTrim(ReadTab("", 2, dir_, 9)), 1, 7) = "exploit" Then
+                    test += 1 : result(test) = test_material("exploit")
+                ElseIf Mid(LTrim(ReadTab("", 2, dir_, 8)), 1, 7) = "сканер " Or Mid(LTrim(ReadTab("", 2, dir_, 9)), 1, 7) = "сканер " Then
+                    test += 1 : result(test) = test_material("сканер ")
+                ElseIf Mid(LTrim(ReadTab("", 2, dir_, 8)), 1, 9) = "хакерские" Or Mid(LTrim(ReadTab("", 2, dir_, 9)), 1, 9) = "хакерские" Then
+                    test += 1 : result(test) = test_material("хакерские")
                 Else
                     test += 1 : result(test) = "(!) Вы не выбрали что надо продать !"
                 End If
 
                 Call activ(18) : Q = FindCell("", 1, extern) 'esp.tmp
-                If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab(prot, 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль в FTP"
+                If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab("", 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль в FTP"
                 deep(1) = ReadTab("", 2, Q, 3) : deep(2) = ReadTab("", 2, Q, 4) : deep(3) = ReadTab("", 2, Q, 5) : deep(4) = ReadTab("", 2, Q, 6)
                 If Q = 0 Or Q = -1 Or extern = "" Then
                     test += 1 : result(test) = "(!) мне для работы нужен FTP !!!"
