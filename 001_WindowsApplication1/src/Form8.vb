@@ -445,7 +445,7 @@ stoper:
 
     Private Sub ListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.SelectedIndexChanged
         Form1.activ(14)
-        Dim s As String, t As Integer, name As String
+        Dim t As Integer, name As String
         name = ListBox2.Text
         t = MiveLix_IV.FindCell("name", 0, name, 0)
         If t <= 0 Then Exit Sub

@@ -40,7 +40,6 @@ Partial Public Class Form9
         Dim i As Integer
         Dim n1 As Integer
         Dim count1 As Integer
-        Dim s1 As String
         ARRAY_IT(1) = TextBox7.Text
         ARRAY_IT(2) = TextBox8.Text
         ARRAY_IT(3) = TextBox9.Text
@@ -71,11 +70,8 @@ Partial Public Class Form9
     End Sub
 
     Private Sub LinkLabel12_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel12.LinkClicked
-        Dim number As Integer
-        Dim s2, s3 As String
+        Dim s2 As String
         Dim b2 As Integer
-        Dim s22 As String
-        Dim ss1 As Integer
         Dim answer As MsgBoxResult = MsgBox("Удалить почтовый ящик: " & ListBox4.Text, MsgBoxStyle.YesNo)
         If answer = MsgBoxResult.No Then Exit Sub
         s2 = ListBox4.Text
@@ -95,7 +91,6 @@ Partial Public Class Form9
         Dim number As Integer
         Dim s4 As Integer
         Dim s2 As String
-        Dim number2 As Integer
         s2 = ListBox4.Text
         s4 = FindCellIT("", 1, "mail-" & s2, 0)
         If s4 = 0 Or s4 = -1 Then Exit Sub

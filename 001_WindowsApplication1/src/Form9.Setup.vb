@@ -1,4 +1,3 @@
-Imports MiveLix_IV
 Imports WindowsApplication1.Tool_MiveLix
 Partial Public Class Form9
   Inherits System.Windows.Forms.Form
@@ -134,7 +133,7 @@ Partial Public Class Form9
     refreh_it()
   End Sub
   Sub refreh_it()
-    Dim qq, i As Integer
+    Dim i As Integer
     Dim x As String
     ComboBox3.Items.Clear()
     ListBox2.Items.Clear()
@@ -266,7 +265,6 @@ Partial Public Class Form9
     Dim i As Integer
     Dim o As Integer
     Dim y As Integer
-    Dim u As Integer
     Dim f As String
     If ComboBox1.Text = "" Or TextBox1.Text = "" Or TextBox2.Text = "" Then
       MsgBox("Вы не указали логин, либо пароль или учасника директории.", vbExclamation)

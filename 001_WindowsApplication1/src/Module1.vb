@@ -137,7 +137,6 @@ Module Module1
                             End If
                         Next
                     End If
-                    Dim nullwins As Integer = 18
                     If ReadTab("", 2, 1, 20) = "0" Or ReadTab("", 2, 1, 20) = "" Then
                         uu = "</p>"
                     End If
@@ -195,7 +194,7 @@ Module Module1
                 Form1.activ(10)
                 Dim txt As String = "<html><div align='center'><big><big><big>Отправка на оборону сервера.*</big> </big></big><br>(*) Можно ставить в гарнизон только модераторов и хакеров (хакеры в обороне, по отнашение модераторам слабы в два раза).</div>" &
                     "<table width=100%>  <tr align=center bgcolor=#FF8040><td><big>Имя</big></td><td><big>Стаж</big></td><td><big>Уровень</big></td><td><big>Настроение</big></td><td><big>Класс</big></td><td><big>Действие</big></td></tr>"
-                Dim clss, actives, vebla As String
+                Dim clss, actives As String
                 For i = 1 To Status(7)
                     If ReadCell("active", 0, i) = "1" Then
                         clss = ReadCell("class", 0, i)
@@ -219,7 +218,7 @@ Module Module1
                 '________________атака______________________
                 Dim txt As String = "<html><div align='center'><big><big><big>Нападение на серверы.*</big> </big></big><br>(*) Можно ставить в гарнизон только модераторов и хакеров (хакеры в атака сильнее в два раза, чем модераторы).</div>" &
                     "<table width=100%>  <tr align=center bgcolor=#FF8040><td><big>Имя</big></td><td><big>Стаж</big></td><td><big>Уровень</big></td><td><big>Настроение</big></td><td><big>Класс</big></td><td><big>Действие</big></td></tr>"
-                Dim clss, actives, vebla As String
+                Dim clss, actives As String
                 For i = 1 To Status(7)
                     If ReadCell("active", 0, i) = "1" Then
                         clss = ReadCell("class", 0, i)
@@ -263,7 +262,7 @@ Module Module1
                 '_______________________ украсть гарнизон_____________________
                 Form1.activ(10)
                 Dim txt As String = "<html><div align='center'><big><big><big>Кого убрать из этого гарнизона.*</big> </big></big><br>(*) Можно ставить в гарнизон только модераторов и хакеров (хакеры в атака сильнее в два раза, чем модераторы).</div><table width=100%>  <tr align=center bgcolor=#FF8040><td><big>Имя</big></td><td><big>Стаж</big></td><td><big>Уровень</big></td><td><big>Настроение</big></td><td><big>Класс</big></td><td><big>Действие</big></td></tr>"
-                Dim clss, actives, vebla As String
+                Dim clss, actives As String
                 For i = 1 To Status(7)
                     If ReadCell("active", 0, i) = "1" Then
                         clss = ReadCell("", 7, i)
@@ -369,7 +368,6 @@ Module Module1
                 Form1.activ(5)
 
 
-                Dim cells As String
                 Dim ids As String = MiveLix_IV.FindCell("", 1, Mid(exploid, 1, 11))
 
                 For i = 1 To MiveLix_IV.FiXTab("80", 0, ids)
@@ -603,7 +601,6 @@ Module Module1
             Form1.Web1.DocumentText = "<html><br><br><p><span lang='ru'><a href='#back_mis'><font size='5'>&#1086;&#1073;&#1088;&#1072;&#1090;&#1085;&#1086; &#1082; &#1079;&#1072;&#1076;&#1072;&#1085;&#1080;&#1102;</font></a></span></p><b>    >>>> Нет Чата :(."
             Exit Sub
         End If
-        Dim err As Integer = 1
         words = Split(b, "Ъ")
         b = "<br><br><p><span lang='ru'><a href='#back_mis'><font size='5'>&#1086;&#1073;&#1088;&#1072;&#1090;&#1085;&#1086; &#1082; &#1079;&#1072;&#1076;&#1072;&#1085;&#1080;&#1102;</font></a></span></p>"
         Form1.activ(3)
@@ -629,7 +626,6 @@ Module Module1
         '-------------------
         Form1.activ(20)
         Dim pathka As String = ""
-        Dim rty As String = ""
         a = CurDir() & "\gameplay\dimin\report.txt"
         Dim gr() As String = Split(System.IO.File.ReadAllText(a), "::")
         Dim words2 As Integer
@@ -659,7 +655,6 @@ Module Module1
         If id = 0 Or id = -1 Then Exit Sub
         enemen = Mid(ReadTab("", 2, id, 2), 1, 1)
         Dim level_enemen As Integer = enemen
-        Dim now As Integer = 1000 - level_enemen * 100
 
         Dim max_lvl_hacer As Integer = level_enemen * CInt(ReadTab("", 2, id, 4)) / 2
         '-----а если он масимального уровня которо я могу атаковать?---------
@@ -905,7 +900,6 @@ Module Module1
         '' C - (кол-во ваших хакеров типа успешных) * С1 (кол-во ваших хакеров 'не отказ') * 2c + KI
         '' где С ваш суммарный стаж, KI ваше настроение 
         Dim count As Integer = 0
-        Dim count2 As Integer = 0
         Dim id As Integer
         Dim m As Integer
         Dim level As Integer
@@ -959,7 +953,6 @@ Module Module1
         Form1.activ(5)
         If id = -1 Then Exit Sub
         Dim class1, class2, path, cut As String
-        Dim as1, as2, as3 As Integer
         If ReadTab("", 2, id, 2) = "null" Then EditTab("", 2, id, 2, "02")
         EditTab("", 2, id, 4, "0")
 
@@ -980,7 +973,6 @@ Module Module1
         ' сам процесс перекодировки
         '--------------------------------------------------------------------------
         If Dir(CurDir() & "\gameplay\index.dat") <> "" Then
-            Dim cut2, command As String
             cut = System.IO.File.ReadAllText(CurDir() & "\gameplay\index.dat")
             cut = Replace(cut, class2, path)
             Kill(CurDir() & "\gameplay\index.dat")
@@ -996,7 +988,6 @@ Module Module1
         'редактируется в базе количества защитных средств у неигрового сервера
         'форма 4 IT(10, 2)
         Dim class1, class2, path, cut As String
-        Dim as1, as2, as3 As Integer
         Form1.activ(5)
         If ReadTab("", 2, id, 2) = "null" Then EditTab("", 2, id, 2, "02")
         EditTab("", 2, id, 4, "0")
@@ -1018,7 +1009,6 @@ Module Module1
         ' сам процесс перекодировки
         '--------------------------------------------------------------------------
         If Dir(CurDir() & "\gameplay\index.dat") <> "" Then
-            Dim cut2, command As String
             cut = System.IO.File.ReadAllText(CurDir() & "\gameplay\index.dat")
             cut = Replace(cut, class2, path)
             Kill(CurDir() & "\gameplay\index.dat")
