@@ -17,7 +17,7 @@ Partial Public Class Form9
         ' the count restarts near zero, which makes the difference negative.
         If tm - Open_URL > 1000 Then Exit Sub
         For x = 1 To 14
-            If Adir(x) = -1 Then GoTo 88
+            If Adir(x) = -1 Then GoTo NextSlot
 
             If Adir(x) = 0 Then
                 activ(17)
@@ -29,7 +29,7 @@ Partial Public Class Form9
                     cell = MiveLix_IV.ReadTab("", 2, x, 10).Replace(".", "")
                 Catch
                     Adir(x) = -1
-                    GoTo 88
+                    GoTo NextSlot
                 End Try
                 Dim cnt As Integer = 0
                 activ(16)
@@ -116,7 +116,7 @@ Partial Public Class Form9
                                     Exit For
                                 End If
                             Next
-55:                         activ(16)
+                            activ(16)
                             cell = MiveLix_IV.FindCell("", 1, Vir, 0)
                             If cell = 0 Or cell = -1 Then
                                 cell = MiveLix_IV.EditCell("", 1, 0, Vir)
@@ -373,7 +373,7 @@ Partial Public Class Form9
                                 End Try
                                 MoneyBoost *= 10
                             Else
-                                GoTo 1
+                                GoTo Scanner
                             End If
                             activ(16)
                             cell = MiveLix_IV.FindCell("", 1, k, 0)
@@ -390,7 +390,7 @@ Partial Public Class Form9
                                 End If
                             End If
                             activ(17)
-1:                          k = ""
+Scanner:                    k = ""
                             o = MiveLix_IV.ReadTab("", 2, x, 8)
                             o1 = MiveLix_IV.ReadTab("", 2, x, 9)
                             If Mid(o, 1, Len("сканер уязвимостей")) = "сканер уязвимостей" Then
@@ -414,7 +414,7 @@ Partial Public Class Form9
                                 End Try
                                 MoneyBoost *= 5
                             Else
-                                GoTo 2
+                                GoTo HackerPrograms
                             End If
                             activ(16)
                             cell = MiveLix_IV.FindCell("", 1, k, 0)
@@ -431,7 +431,7 @@ Partial Public Class Form9
                                 End If
                             End If
                             activ(17)
-2:                          k = ""
+HackerPrograms:             k = ""
                             o = MiveLix_IV.ReadTab("", 2, x, 8)
                             o1 = MiveLix_IV.ReadTab("", 2, x, 9)
                             If Mid(o, 1, Len("хакерские программы")) = "хакерские программы" Then
@@ -451,7 +451,7 @@ Partial Public Class Form9
                                 End Try
                                 MoneyBoost *= 3
                             Else
-                                GoTo 3
+                                GoTo Pay
                             End If
                             activ(16)
                             cell = MiveLix_IV.FindCell("", 1, k, 0)
@@ -471,7 +471,7 @@ Partial Public Class Form9
                                 End If
                             End If
 
-3:                          If Count_ = 0 Then Exit Select
+Pay:                        If Count_ = 0 Then Exit Select
 
                             ' If no ingredient was found, the Exit Select above ends the job unpaid;
                             ' Activa_OFF and the column 4 reset still run. Worked
@@ -503,7 +503,7 @@ Partial Public Class Form9
                 ' (n+1)th tick, when it reads 0.
                 Adir(x) -= 1
             End If
-88:
+NextSlot:
         Next
 
     End Sub

@@ -73,16 +73,16 @@ Partial Public Class Form9
         Dim Equip As String
         Dim sel As Integer = 1
         ' sel is fixed at 1, so Equip is the first choice and the branch below never jumps to
-        ' NewPoit.
+        ' Needs.
         Equip = Choose(sel, "Кардер", "Кардер", "Вирьмекер", "Вирьмекер", "Крэкер", "Крэкер", "Крэкер", "", "", "Кодер", "", "")
 
         If Equip = "" Then
         Else
-            If sel = 8 Or sel = 9 Or sel = 11 Or sel = 12 Then GoTo NewPoit
+            If sel = 8 Or sel = 9 Or sel = 11 Or sel = 12 Then GoTo Needs
             If ReadTab("", 2, 1, 5) <> Equip Then
             End If
         End If
-NewPoit:
+Needs:
         ' Index 0 is never filled. Slots 1 to 7 become tree nodes in order, and empty slots are
         ' skipped, so gaps such as slot 4 for key "1." leave no blank node.
         Dim Uslov(7) As String

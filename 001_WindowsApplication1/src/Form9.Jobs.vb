@@ -248,7 +248,7 @@ Partial Public Class Form9
         activ(9)
         ' With no account chosen, the list is refilled with accounts and StaticX is set to "rs".
         ' No purchase happens on this path.
-        If RS = "" Then MsgBox("Внимание Не выбран лицевой счёт, в банке для оплаты материалов или услуг. Также на него будут начисляться деньги.", 48, "") Else GoTo tmp_label
+        If RS = "" Then MsgBox("Внимание Не выбран лицевой счёт, в банке для оплаты материалов или услуг. Также на него будут начисляться деньги.", 48, "") Else GoTo Pay
         Label1.Text = "   Выберете лицевой счёт с которого надо снимать или пополнять деньгами"
         ListBox1.Items.Clear() : Dim s2 As Integer, x As Integer
         s2 = MiveLix_IV.Status(7) : ProgressBar1.Visible = True : ProgressBar1.Value = 1 : ProgressBar1.Maximum = s2
@@ -258,7 +258,7 @@ Partial Public Class Form9
         StaticX = "rs"
         ProgressBar1.Visible = False
         Exit Sub
-tmp_label:
+Pay:
         Dim uzer As Integer = MiveLix_IV.FindCell("", 3, RS, 0)
         ' A frozen account clears RS, so the next purchase asks for an account again.
         If MiveLix_IV.ReadTab("store", 0, uzer, 1) = "frize" Then MsgBox("Это счёт заморожен !") : RS = "" : Exit Sub

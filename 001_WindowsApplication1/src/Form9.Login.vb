@@ -84,7 +84,6 @@ Partial Public Class Form9
                     End If
                 End If
 
-88:
                 ' AD(1) is MySQL, AD(2) is FTP and AD(3) is mail, which is the order Label48
                 ' shows.
                 AD(3) = "mail-" & ListBox4.Text
@@ -108,7 +107,6 @@ Partial Public Class Form9
                         GoTo error_add
                     End If
                 End If
-89:
                 AD(2) = "ftp-" & ComboBox3.Text
                 Label48.Text = "MySQl= " & AD(1) & vbCr & "FTP= " & AD(2) & vbCr & "Mail= " & AD(3)
                 TabControl1.Visible = True
@@ -128,7 +126,6 @@ Partial Public Class Form9
                     End If
                 End If
 
-90:
                 AD(1) = "mysql-" & ListBox2.Text
                 Label48.Text = "MySQl= " & AD(1) & vbCr & "FTP= " & AD(2) & vbCr & "Mail= " & AD(3)
                 TabControl1.Visible = True
@@ -280,10 +277,8 @@ Partial Public Class Form9
                 '-------------------neverniy login-------------'
             Else
 error_add:
-1:
                 MsgBox("Логин или пароль не верный", MsgBoxStyle.Exclamation)
             End If
-0:
             ' This runs after a success and after the wrong-login message. Paths that use Exit Sub
             ' leave the fields filled.
             TextBox10.Text = "" : TextBox11.Text = ""
@@ -352,7 +347,6 @@ vibor_rs:
                 Else
                     EditCell("", 2, row_item, CInt(ReadCell("", 2, row_item)) - 1)
                 End If
-6:
             Next
 
         Catch
@@ -361,12 +355,11 @@ vibor_rs:
         End Try
         end_row_sysfile = Status(7)
         For i = 1 To end_row_sysfile
-error_file:
-0:
+CheckRow:
             If True Then
                 ' Rows whose column 2 holds "0" or "-1" are deleted.
                 If ReadCell("", 2, i) = "0" Or ReadCell("", 2, i) = "-1" Then
-                Else : GoTo next_error
+                Else : GoTo NextRow
 
                 End If
             End If
@@ -374,8 +367,8 @@ error_file:
 
             ' After a deletion the same i is checked again instead of advancing, so the row now at
             ' that index is examined too.
-            GoTo error_file
-next_error:
+            GoTo CheckRow
+NextRow:
         Next
         Label17.Text = "Сервер работает на 100%"
     End Sub

@@ -119,27 +119,27 @@ SizeLoop:
         If HDD_rec("+" & number) = False Then HDD_rec("+" & ReadTab("", 2, s4, 2)) : Exit Sub
         activ(18)
         EditTab("", 2, s4, 2, number)
-METKA2:
+AskFilter:
         s2 = InputBox("Укажите способ фильтрации:" & vbCr & "> 0 - нет фильтрации " & vbCr & "> 1 - анти спам " & vbCr & "> 2 - только доверенные адреса" & vbCr & " Введите число 0 или 1 или 2", ReadTab("", 2, s4, 3), "")
         activ(18)
         ' Input "0" or an empty answer gives "нет", "1" gives "anti-spam" and "2" gives "private".
         ' Anything else asks again.
-        If s2 = "0" Then EditTab("", 2, s4, 3, "нет") : GoTo METKA3
-        If s2 = "1" Then EditTab("", 2, s4, 3, "anti-spam") : GoTo METKA3
-        If s2 = "2" Then EditTab("", 2, s4, 3, "private") : GoTo METKA3
-        If s2 = "" Then EditTab("", 2, s4, 3, "нет") : GoTo METKA3
+        If s2 = "0" Then EditTab("", 2, s4, 3, "нет") : GoTo AskType
+        If s2 = "1" Then EditTab("", 2, s4, 3, "anti-spam") : GoTo AskType
+        If s2 = "2" Then EditTab("", 2, s4, 3, "private") : GoTo AskType
+        If s2 = "" Then EditTab("", 2, s4, 3, "нет") : GoTo AskType
         MsgBox("Только цифры 0, 1, 2, а не " & s2, MsgBoxStyle.Critical, "error")
-        GoTo METKA2
-METKA3:
+        GoTo AskFilter
+AskType:
         s2 = InputBox("Укажите тип:" & vbCr & "> 0 - SMTP обычный" & vbCr & "> 1 - POP получение название почты", "", "0")
         activ(18)
         ' Input "0" or an empty answer gives "SMTP" and "1" gives "POP". Anything else asks again.
-        If s2 = "0" Then EditTab("", 2, s4, 4, "SMTP") : GoTo METKA4
-        If s2 = "1" Then EditTab("", 2, s4, 4, "POP") : GoTo METKA4
-        If s2 = "" Then EditTab("", 2, s4, 4, "SMTP") : GoTo METKA4
+        If s2 = "0" Then EditTab("", 2, s4, 4, "SMTP") : GoTo Done
+        If s2 = "1" Then EditTab("", 2, s4, 4, "POP") : GoTo Done
+        If s2 = "" Then EditTab("", 2, s4, 4, "SMTP") : GoTo Done
         MsgBox("Только цифры 0, 1, а не " & s2, MsgBoxStyle.Critical, "error")
-        GoTo METKA3
-METKA4:
+        GoTo AskType
+Done:
     End Sub
 
     Private Sub ListBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox4.SelectedIndexChanged

@@ -38,7 +38,6 @@ Partial Public Class Form9
                     If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab("", 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль в FTP"
                     deep(1) = ReadTab("", 2, Q, 3) : deep(2) = ReadTab("", 2, Q, 4) : deep(3) = ReadTab("", 2, Q, 5) : deep(4) = ReadTab("", 2, Q, 6)
                 End If
-3:
                 ' Both 0 and -1 from FindCell are treated as no FTP account. The field checks
                 ' below run only for a found row.
                 If Q = 0 Or Q = -1 Then
@@ -226,7 +225,6 @@ Partial Public Class Form9
                     If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab("", 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль для FTP"
                     deep(1) = ReadTab("", 2, Q, 3) : deep(2) = ReadTab("", 2, Q, 4) : deep(3) = ReadTab("", 2, Q, 5) : deep(4) = ReadTab("", 2, Q, 6)
                 End If
-2:
                 If Q = 0 Or Q = -1 Then
                     test += 1 : result(test) = "(!) мне для работы нужен FTP !!!"
                 Else
@@ -562,7 +560,6 @@ Partial Public Class Form9
                     If Len(ReadTab("", 2, Q, 1)) < 6 Or Len(ReadTab("", 2, Q, 2)) < 10 Then test += 1 : result(test) = "(@) не безопасный логин или пароль в FTP"
                     deep(1) = ReadTab("", 2, Q, 3) : deep(2) = ReadTab("", 2, Q, 4) : deep(3) = ReadTab("", 2, Q, 5) : deep(4) = ReadTab("", 2, Q, 6)
                 End If
-1:
                 If Q = 0 Or Q = -1 Then
                     test += 1 : result(test) = "(!) мне для работы нужен FTP !!!"
                 Else
