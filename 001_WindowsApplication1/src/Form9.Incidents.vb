@@ -162,13 +162,13 @@ Partial Public Class Form9
         Dim Len1 As String
         Dim Len2 As String
         If Dir(FileNames, vbNormal) <> "" Then
-            FileOpen(FileNr, FileNames, 1)
+            FileOpen(FileNr, FileNames, OpenMode.Input)
             Dim Record() As String = Split(InputString(FileNr, LOF(FileNr)), vbCrLf)
             FileClose(FileNr)
             ' Record(1) and Record(2) are the file's second and third lines. A file with fewer
-            ' lines throws here. StrConv mode 2 lower-cases the text.
-            Len1 = Len(StrConv(Replace(Trim(Record(1)), "[login]-", ""), 2))
-            Len2 = Len(StrConv(Replace(Trim(Record(2)), "[passwd]-", ""), 2))
+            ' lines throws here. StrConv lower-cases the text.
+            Len1 = Len(StrConv(Replace(Trim(Record(1)), "[login]-", ""), VbStrConv.Lowercase))
+            Len2 = Len(StrConv(Replace(Trim(Record(2)), "[passwd]-", ""), VbStrConv.Lowercase))
         Else
             Exit Sub
         End If
@@ -274,11 +274,11 @@ Partial Public Class Form9
         Dim FileNr = FreeFile()
         Dim res As String = ""
         If Dir(FileNames, vbNormal) <> "" Then
-            FileOpen(FileNr, FileNames, 1)
+            FileOpen(FileNr, FileNames, OpenMode.Input)
             Dim Record() As String = Split(InputString(FileNr, LOF(FileNr)), vbCrLf)
             FileClose(FileNr)
             ' Record(7) is the eighth line of srv.ini. It is compared lower-cased.
-            res = StrConv(Trim(Replace(Record(7), "[4]-", "")), 2)
+            res = StrConv(Trim(Replace(Record(7), "[4]-", "")), VbStrConv.Lowercase)
         Else
             Exit Sub
         End If
@@ -294,10 +294,10 @@ Partial Public Class Form9
         Dim res As String = ""
         Dim res1 As Integer
         If Dir(FileNames, vbNormal) <> "" Then
-            FileOpen(FileNr, FileNames, 1)
+            FileOpen(FileNr, FileNames, OpenMode.Input)
             Dim Record() As String = Split(InputString(FileNr, LOF(FileNr)), vbCrLf)
             FileClose(FileNr)
-            res = StrConv(Trim(Replace(Record(6), "[3]-", "")), 2)
+            res = StrConv(Trim(Replace(Record(6), "[3]-", "")), VbStrConv.Lowercase)
         Else
             Exit Sub
         End If
@@ -339,10 +339,10 @@ Partial Public Class Form9
         Dim res As String = ""
         Dim res1 As Integer
         If Dir(FileNames, vbNormal) <> "" Then
-            FileOpen(FileNr, FileNames, 1)
+            FileOpen(FileNr, FileNames, OpenMode.Input)
             Dim Record() As String = Split(InputString(FileNr, LOF(FileNr)), vbCrLf)
             FileClose(FileNr)
-            res = StrConv(Replace(Trim(Record(3)), "[os]-", ""), 2)
+            res = StrConv(Replace(Trim(Record(3)), "[os]-", ""), VbStrConv.Lowercase)
         Else
             Exit Sub
         End If

@@ -133,7 +133,7 @@ Partial Public Class Form9
     Sub tmp_sub()
         Label1.Text = "" : Dim CountX As Integer, JC As Integer
         ListBox1.Items.Clear() : TreeView1.Nodes.Clear()
-        If Server = "" Then MsgBox("Сервер не установлен !", 48, "") : Exit Sub
+        If Server = "" Then MsgBox("Сервер не установлен !", MsgBoxStyle.Exclamation, "") : Exit Sub
         ListView1.Visible = True
         ListView1.Height = 400
         activ(17)
@@ -205,7 +205,7 @@ Partial Public Class Form9
         MiveLix_IV.EditCell("", 4, stat, Adir(stat))
         Button16.Visible = False
         Label1.Text = "" : ListBox1.Items.Clear() : TreeView1.Nodes.Clear()
-        If Server = "" Then MsgBox("Сервер не установлен !", 48, "") : Exit Sub
+        If Server = "" Then MsgBox("Сервер не установлен !", MsgBoxStyle.Exclamation, "") : Exit Sub
         ListView1.Visible = True
         ListView1.Height = 400
         activ(17)
@@ -239,16 +239,16 @@ Partial Public Class Form9
                 ' only" message. 0 leaves quietly, and values outside 1 to 10 ask again.
                 s = InputBox("введите количествo товара от 1 до 10", "", "0")
                 If s = 0 Then Exit Sub
-                If s < 0 Or s > 10 Then MsgBox("Соблюдайте интервал от 1 до 10", 64, "") Else Exit Do
+                If s < 0 Or s > 10 Then MsgBox("Соблюдайте интервал от 1 до 10", MsgBoxStyle.Information, "") Else Exit Do
             Loop
         Catch
-            MsgBox("Только цифры !", 48, "")
+            MsgBox("Только цифры !", MsgBoxStyle.Exclamation, "")
             Exit Sub
         End Try
         activ(9)
         ' With no account chosen, the list is refilled with accounts and StaticX is set to "rs".
         ' No purchase happens on this path.
-        If RS = "" Then MsgBox("Внимание Не выбран лицевой счёт, в банке для оплаты материалов или услуг. Также на него будут начисляться деньги.", 48, "") Else GoTo Pay
+        If RS = "" Then MsgBox("Внимание Не выбран лицевой счёт, в банке для оплаты материалов или услуг. Также на него будут начисляться деньги.", MsgBoxStyle.Exclamation, "") Else GoTo Pay
         Label1.Text = "   Выберете лицевой счёт с которого надо снимать или пополнять деньгами"
         ListBox1.Items.Clear() : Dim s2 As Integer, x As Integer
         s2 = MiveLix_IV.Status(7) : ProgressBar1.Visible = True : ProgressBar1.Value = 1 : ProgressBar1.Maximum = s2
@@ -274,7 +274,7 @@ Pay:
         ' a balance of 200, 50 is stored. With a balance of 100, nothing is changed.
         main = main * s
         price = price - main
-        If price < 0 Then MsgBox("У вас нехватает денег чтобы оплатить товар", 64, "") : Exit Sub
+        If price < 0 Then MsgBox("У вас нехватает денег чтобы оплатить товар", MsgBoxStyle.Information, "") : Exit Sub
         ' The balance is written before the goods row is added or updated.
         MiveLix_IV.EditCell("", 4, uzer, price)
         activ(16)
@@ -292,7 +292,7 @@ Pay:
             MiveLix_IV.EditCell("", 2, Tmpx, price)
             MiveLix_IV.EditCell("", 3, Tmpx, Exploid("$", g, 1))
         End If
-        MsgBox("Куплено !", 64, "")
+        MsgBox("Куплено !", MsgBoxStyle.Information, "")
     End Sub
 #Region " sql "
     Private Sub LinkLabel9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel9.LinkClicked
@@ -379,7 +379,7 @@ Pay:
         Dim Dee As Integer = MiveLix_IV.FindCell("", 1, Me.ListView1.FocusedItem.Text, 0)
         If Dee = 0 Or Dee = -1 Then Exit Sub
         ' A row whose Adir is still 0 is refused here as well, not only one that is working.
-        If Not Adir(Dee) = -1 Then MsgBox("В данный момент директория работает над заданием, поэтому её удалить нельзя.", 48, "") : Exit Sub
+        If Not Adir(Dee) = -1 Then MsgBox("В данный момент директория работает над заданием, поэтому её удалить нельзя.", MsgBoxStyle.Exclamation, "") : Exit Sub
         MiveLix_IV.DelCell(Dee)
         ListView1.Items.Clear()
     End Sub

@@ -174,7 +174,7 @@ Done:
         If Dir(file) <> "" Then
             Dim text_Lines() As String
             FileOpen(fileNumber, file, OpenMode.Input)
-            text_Lines = Split(InputString(fileNumber, LOF(fileNumber)), Chr(13) & Chr(10))
+            text_Lines = Split(InputString(fileNumber, LOF(fileNumber)), vbCrLf)
             FileClose(fileNumber)
             ' Button14 refuses to list accounts while Server is empty.
             Server = Trim(Replace(text_Lines(0), "[host]-", ""))

@@ -479,7 +479,7 @@ Module Module1
                 err = Int(c * Rnd + 1)
                 If ReadCell("active", 0, err) = "0" Then b = err : Exit For
             Next
-            If b = 0 Then MsgBox("Я отказываюсь работать у вас. Мне предложили более хорошую работу.", 0, "(!)") : Exit Sub
+            If b = 0 Then MsgBox("Я отказываюсь работать у вас. Мне предложили более хорошую работу.", MsgBoxStyle.OkOnly, "(!)") : Exit Sub
         Else
             b = FindCellIT("name", 0, a)
             If b = 0 Or b = -1 Then Exit Sub
@@ -582,7 +582,7 @@ Module Module1
         For i = 1 To 100
             Beep()
         Next
-        MsgBox(a, 0, "error")
+        MsgBox(a, MsgBoxStyle.OkOnly, "error")
     End Sub
 
     Sub Chat(ByVal a As String)
