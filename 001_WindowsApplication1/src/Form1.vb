@@ -41,7 +41,7 @@ Public Class Form1
         error_act = Connect_db(login, pass, path)
         If error_act <> "ok" Then error_act = Connect_db(login, pass, path)
         If error_act = "ok" Then
-            Module1.Open_URL = DateAndTime.Timer
+            Module1.OpenTime = DateAndTime.Timer
         Else
             Module1.LogError("Log form1 error for activ (load #" & t & ")" & error_act)
         End If

@@ -7,7 +7,7 @@ Public Class Form8
         ' TextBox2 is the free-point counter; each up button moves one point from it into its
         ' stat.
         Dim p As Integer = TextBox2.Text
-        Dim Energy As Integer = TextBox5.Text
+        Dim Pc As Integer = TextBox5.Text
         Dim add As Integer = p - 1
         ' add is -1 only when no free points were left.
         If add = (-1) Then Exit Sub
@@ -60,11 +60,11 @@ Public Class Form8
 
     Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
         Dim p As Integer = TextBox2.Text
-        Dim Energy As Integer = TextBox5.Text
+        Dim Pc As Integer = TextBox5.Text
         ' A stat cannot drop below 0 or below the value last committed in User(), so points saved
         ' by Button2 cannot be refunded.
-        If Energy = 0 Or User(1) = Energy Then Exit Sub
-        Dim add As Integer = Energy - 1
+        If Pc = 0 Or User(1) = Pc Then Exit Sub
+        Dim add As Integer = Pc - 1
         TextBox5.Text = add
         TextBox2.Text += 1
         Button2.Visible = True
@@ -90,9 +90,9 @@ Public Class Form8
     End Sub
     Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         Dim p As Integer = TextBox2.Text
-        Dim Acriv As Integer = TextBox7.Text
-        If Acriv = 0 Or User(4) = Acriv Then Exit Sub
-        Dim add As Integer = Acriv - 1
+        Dim Activ As Integer = TextBox7.Text
+        If Activ = 0 Or User(4) = Activ Then Exit Sub
+        Dim add As Integer = Activ - 1
         TextBox7.Text = add
         TextBox2.Text += 1
         Button2.Visible = True
@@ -229,7 +229,7 @@ Public Class Form8
         Button18.BackColor = Color.Green
     End Sub
 
-    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.Click
+    Private Sub TextBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox4.Click
 
     End Sub
 
@@ -461,7 +461,7 @@ stoper:
         ' Loading needs a selected profile.
         If ListBox3.Text = "" Then MsgBox("Выберете профиль.", MsgBoxStyle.Information, "") : Exit Sub
         Try
-            If dedug = False Then mp3.Stop()
+            If debugMode = False Then mp3.Stop()
         Catch
         End Try
         Button4.Visible = False : Button5.Visible = False : Button3.Visible = False

@@ -13,9 +13,9 @@ Partial Public Class Form9
         Dim x As Integer
         Dim tm As Integer = CInt(DateAndTime.Timer)
         ' DateAndTime.Timer counts seconds since midnight. Once it is more than 1000 seconds past
-        ' Open_URL, the whole tick is skipped and no slot counts down or finishes. Past midnight
+        ' OpenTime, the whole tick is skipped and no slot counts down or finishes. Past midnight
         ' the count restarts near zero, which makes the difference negative.
-        If tm - Open_URL > 1000 Then Exit Sub
+        If tm - OpenTime > 1000 Then Exit Sub
         For x = 1 To 14
             If Adir(x) = -1 Then GoTo NextSlot
 
@@ -130,7 +130,7 @@ Partial Public Class Form9
                             ' The file name gets ".exe" appended and the tag keeps only the
                             ' suffix. For example, "вирус 42" becomes "вирус 42.exe" and
                             ' "virus=42".
-                            Form1.AddFiles("" & Vir & ".exe", "50", "virus=" & Replace(Vir, "вирус ", ""), "созданный вами вирус")
+                            Form1.AddFiles(Vir & ".exe", "50", "virus=" & Replace(Vir, "вирус ", ""), "созданный вами вирус")
 
 
                         Case 4
@@ -148,18 +148,18 @@ Partial Public Class Form9
                             End Try
                             m *= 10
                             activ(17)
-                            Dim Crac As String = ""
+                            Dim item As String = ""
                             n = MiveLix_IV.ReadTab("", 2, x, 8)
                             o = MiveLix_IV.ReadTab("", 2, x, 9)
                             ' Column 8 is used when it starts with "вирус". Otherwise column 9 is
                             ' taken without a check.
                             If Mid(n, 1, 5) = "вирус" Then
-                                Crac = n
+                                item = n
                             Else
-                                Crac = o
+                                item = o
                             End If
                             activ(16)
-                            cell = MiveLix_IV.FindCell("", 1, Crac, 0)
+                            cell = MiveLix_IV.FindCell("", 1, item, 0)
                             If cell = 0 Or cell = -1 Then
 
                             Else
@@ -192,12 +192,12 @@ Partial Public Class Form9
                             ' Matching on "(#" finds the same marker. Mid from position 5 gives
                             ' the suffix, so "(#) 75" yields "crack 75%".
                             a = MiveLix_IV.FindTab("", 3, x, "(#", 0)
-                            Dim Crac As String = ""
-                            Crac = "crack " & Mid(MiveLix_IV.ReadTab("", 3, x, a), 5) & "%"
+                            Dim item As String = ""
+                            item = "crack " & Mid(MiveLix_IV.ReadTab("", 3, x, a), 5) & "%"
                             activ(16)
-                            cell = MiveLix_IV.FindCell("", 1, Crac, 0)
+                            cell = MiveLix_IV.FindCell("", 1, item, 0)
                             If cell = 0 Or cell = -1 Then
-                                cell = MiveLix_IV.EditCell("", 1, 0, Crac)
+                                cell = MiveLix_IV.EditCell("", 1, 0, item)
                                 MiveLix_IV.EditCell("", 2, cell, "1")
                                 MiveLix_IV.EditCell("", 3, cell, "10")
                             Else
@@ -223,18 +223,18 @@ Partial Public Class Form9
                             End If
 
                             activ(17)
-                            Dim CrackList As String = ""
+                            Dim crack As String = ""
                             Dim n As String = MiveLix_IV.ReadTab("", 2, x, 8)
                             Dim o As String = MiveLix_IV.ReadTab("", 2, x, 9)
                             ' Column 8 is used when it starts with "crack". Otherwise column 9 is
                             ' taken unchecked.
                             If Mid(n, 1, 5) = "crack" Then
-                                CrackList += n
+                                crack += n
                             Else
-                                CrackList += o
+                                crack += o
                             End If
                             activ(16)
-                            cell = MiveLix_IV.FindCell("", 1, CrackList, 0)
+                            cell = MiveLix_IV.FindCell("", 1, crack, 0)
                             ' The name is read before the row can be deleted below, because the
                             ' payment is derived from it.
                             Dim d As String = MiveLix_IV.ReadCell("", 1, cell)
@@ -266,16 +266,16 @@ Partial Public Class Form9
                             End Try
                             h *= 3
                             activ(17)
-                            Dim CrackList As String = ""
+                            Dim crack As String = ""
                             h1 = MiveLix_IV.ReadTab("", 2, x, 8)
                             h2 = MiveLix_IV.ReadTab("", 2, x, 9)
                             If Mid(h1, 1, 5) = "crack" Then
-                                CrackList += h1
+                                crack += h1
                             Else
-                                CrackList += h2
+                                crack += h2
                             End If
                             activ(16)
-                            cell = MiveLix_IV.FindCell("", 1, CrackList, 0)
+                            cell = MiveLix_IV.FindCell("", 1, crack, 0)
                             Dim d As String = MiveLix_IV.ReadCell("", 1, cell)
                             If cell = 0 Or cell = -1 Then
 
@@ -294,14 +294,14 @@ Partial Public Class Form9
                             activ(17)
                             Dim a As Integer
                             a = MiveLix_IV.FindTab("", 3, x, "(#)", 0)
-                            Dim Crac As String = ""
+                            Dim item As String = ""
                             ' Replace removes "(#) " wherever it appears, so "(#) 3" yields
                             ' "хакерские программы 3".
-                            Crac = "хакерские программы " & Replace(MiveLix_IV.ReadTab("", 3, x, a), "(#) ", "")
+                            item = "хакерские программы " & Replace(MiveLix_IV.ReadTab("", 3, x, a), "(#) ", "")
                             activ(16)
-                            cell = MiveLix_IV.FindCell("", 1, Crac, 0)
+                            cell = MiveLix_IV.FindCell("", 1, item, 0)
                             If cell = 0 Or cell = -1 Then
-                                cell = MiveLix_IV.EditCell("", 1, 0, Crac)
+                                cell = MiveLix_IV.EditCell("", 1, 0, item)
                                 MiveLix_IV.EditCell("", 2, cell, "1")
                                 MiveLix_IV.EditCell("", 3, cell, "10")
                             Else
@@ -313,12 +313,12 @@ Partial Public Class Form9
                             activ(17)
                             Dim a As Integer
                             a = MiveLix_IV.FindTab("", 3, x, "(#", 0)
-                            Dim Crac As String = ""
-                            Crac = "сканер уязвимостей " & Replace(MiveLix_IV.ReadTab("", 3, x, a), "(#) ", "")
+                            Dim item As String = ""
+                            item = "сканер уязвимостей " & Replace(MiveLix_IV.ReadTab("", 3, x, a), "(#) ", "")
                             activ(16)
-                            cell = MiveLix_IV.FindCell("", 1, Crac, 0)
+                            cell = MiveLix_IV.FindCell("", 1, item, 0)
                             If cell = 0 Or cell = -1 Then
-                                cell = MiveLix_IV.EditCell("", 1, 0, Crac)
+                                cell = MiveLix_IV.EditCell("", 1, 0, item)
                                 MiveLix_IV.EditCell("", 2, cell, "1")
                                 MiveLix_IV.EditCell("", 3, cell, "10")
                             Else
@@ -330,12 +330,12 @@ Partial Public Class Form9
                             activ(17)
                             Dim a As Integer
                             a = MiveLix_IV.FindTab("", 3, x, "(#)", 0)
-                            Dim Crac As String = ""
-                            Crac = "exploit " & Replace(MiveLix_IV.ReadTab("", 3, x, a), "(#) ", "")
+                            Dim item As String = ""
+                            item = "exploit " & Replace(MiveLix_IV.ReadTab("", 3, x, a), "(#) ", "")
                             activ(16)
-                            cell = MiveLix_IV.FindCell("", 1, Crac, 0)
+                            cell = MiveLix_IV.FindCell("", 1, item, 0)
                             If cell = 0 Or cell = -1 Then
-                                cell = MiveLix_IV.EditCell("", 1, 0, Crac)
+                                cell = MiveLix_IV.EditCell("", 1, 0, item)
                                 MiveLix_IV.EditCell("", 2, cell, "1")
                                 MiveLix_IV.EditCell("", 3, cell, "10")
                             Else

@@ -7,15 +7,15 @@ Partial Public Class Form9
     ''' </summary>
     Private Sub Fortuna_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Fortuna.Tick
 
-        Dim Random As Integer
+        Dim incident As Integer
         Dim Wtime As Integer = DateAndTime.Timer
         ' DateAndTime.Timer counts seconds since midnight. The tick does nothing once it is more
-        ' than 1000 above Open_URL.
-        If (Wtime - Open_URL > 1000) Then Exit Sub
+        ' than 1000 above OpenTime.
+        If (Wtime - OpenTime > 1000) Then Exit Sub
         ' Int(11 * Rnd() + 1) gives 1 to 11. Rolls 10 and 11 fall to Case Else, so those ticks
         ' have no incident.
-        Random = Int((11 * Rnd()) + 1)
-        Select Case Random
+        incident = Int((11 * Rnd()) + 1)
+        Select Case incident
             Case 1
                 Test_Patch()
                 Activa_OFF()
@@ -51,12 +51,12 @@ Partial Public Class Form9
         Dim hakerx As Integer
         Dim loginLen As String
         Dim passLen As String
-        Dim Status As Integer
+        Dim total As Integer
         ' Status(7) gives the row count. Rows are read from 1, and rows whose column 3 reads
         ' "True" are skipped by the other checks.
-        Status = MiveLix_IV.Status(7)
+        total = MiveLix_IV.Status(7)
         hakerx = 0
-        For x = 1 To Status
+        For x = 1 To total
 
             loginLen = Len(MiveLix_IV.ReadTab("", 2, x, 1))
             passLen = Len(MiveLix_IV.ReadTab("", 2, x, 2))
@@ -80,14 +80,14 @@ Partial Public Class Form9
     Sub Dolbu_Pass()
         activ(17)
         Dim hakerx As Integer
-        Dim Status As Integer
-        Status = MiveLix_IV.Status(7)
+        Dim total As Integer
+        total = MiveLix_IV.Status(7)
         hakerx = 0
-        ' These arrays hold indices 0–15, and rows are filled from 1, so Status must not exceed
+        ' These arrays hold indices 0–15, and rows are filled from 1, so total must not exceed
         ' 15.
         Dim logins(15) As String
         Dim passwords(15) As String
-        For z = 1 To Status
+        For z = 1 To total
             If MiveLix_IV.ReadTab("", 2, z, 3) = "True" Then
 
             Else
@@ -96,9 +96,9 @@ Partial Public Class Form9
             End If
         Next
 
-        For x = 1 To Status
+        For x = 1 To total
 
-            For y = x + 1 To Status
+            For y = x + 1 To total
 
                 If logins(x) <> "" And (logins(x) = logins(y) Or passwords(x) = passwords(y)) Then
                     hakerx = hakerx + 1
@@ -124,14 +124,14 @@ Partial Public Class Form9
 
     Sub Alize()
         activ(17)
-        Dim Status As Integer
-        Status = MiveLix_IV.Status(7)
+        Dim total As Integer
+        total = MiveLix_IV.Status(7)
 
         Dim MujDir As Integer
         Dim HakDir As Integer
         MujDir = 0
         HakDir = 0
-        For x = 1 To Status
+        For x = 1 To total
             If MiveLix_IV.ReadTab("", 2, x, 3) = "True" Then
             Else
                 MujDir = MiveLix_IV.FiXTab("", 3, x)
@@ -156,7 +156,7 @@ Partial Public Class Form9
         End If
     End Sub
     Sub Brute_Pass()
-        Dim Status As Integer
+        Dim total As Integer
         Dim FileNames As String = CurDir() & "\gameplay\ad\srv.ini"
         Dim FileNr = FreeFile()
         Dim Len1 As String
@@ -182,10 +182,10 @@ Partial Public Class Form9
             HakDir = HakDir + 1
         End If
         activ(17)
-        Status = MiveLix_IV.Status(7)
+        total = MiveLix_IV.Status(7)
        
      
-        For x = 1 To Status
+        For x = 1 To total
             If MiveLix_IV.ReadTab("", 2, x, 3) = "True" Then
             Else
                 Len1 = Len(MiveLix_IV.ReadTab("", 2, x, 1))
@@ -212,10 +212,10 @@ Partial Public Class Form9
         Dim uname As String = ""
         Dim u3name As String = ""
         Dim u4name As String = ""
-        Dim Status As Integer
-        Status = MiveLix_IV.Status(7)
+        Dim total As Integer
+        total = MiveLix_IV.Status(7)
         Dim HakDir As Integer = 0
-        For x = 1 To Status
+        For x = 1 To total
             ' The charge is reset for every row, so each row is charged at most 500 per tick.
             HakDir = 0
 

@@ -127,10 +127,10 @@ Partial Public Class Form9
         Next
         ' This stored value is what LinkLabel4 later reads back from column 4 as res.
         MiveLix_IV.EditCell("", 4, DirAd, Adir(DirAd))
-        tmp_sub()
+        Refreh_Dirs()
     End Sub
 #End Region
-    Sub tmp_sub()
+    Sub Refreh_Dirs()
         Label1.Text = "" : Dim CountX As Integer, JC As Integer
         ListBox1.Items.Clear() : TreeView1.Nodes.Clear()
         If Server = "" Then MsgBox("Сервер не установлен !", MsgBoxStyle.Exclamation, "") : Exit Sub
@@ -246,7 +246,7 @@ Partial Public Class Form9
             Exit Sub
         End Try
         activ(9)
-        ' With no account chosen, the list is refilled with accounts and StaticX is set to "rs".
+        ' With no account chosen, the list is refilled with accounts and LoginFor is set to "rs".
         ' No purchase happens on this path.
         If RS = "" Then MsgBox("Внимание Не выбран лицевой счёт, в банке для оплаты материалов или услуг. Также на него будут начисляться деньги.", MsgBoxStyle.Exclamation, "") Else GoTo Pay
         Label1.Text = "   Выберете лицевой счёт с которого надо снимать или пополнять деньгами"
@@ -255,7 +255,7 @@ Partial Public Class Form9
         For x = 1 To s2
             ProgressBar1.Value = x : ListBox1.Items.Add(MiveLix_IV.ReadCell("", 3, x))
         Next
-        StaticX = "rs"
+        LoginFor = "rs"
         ProgressBar1.Visible = False
         Exit Sub
 Pay:
@@ -322,13 +322,13 @@ Pay:
             Dim root As String() = Split(InputString(Num, LOF(Num)), vbCrLf)
             FileClose(Num)
             Server = Trim(Replace(root(0), "[host]-", ""))
-            tmpa(1) = LTrim(Replace(root(4), "[1]-", ""))
-            tmpa(2) = LTrim(Replace(root(5), "[2]-", ""))
-            tmpa(3) = LTrim(Replace(root(6), "[3]-", ""))
-            tmpa(4) = LTrim(Replace(root(7), "[4]-", ""))
+            Parts(1) = LTrim(Replace(root(4), "[1]-", ""))
+            Parts(2) = LTrim(Replace(root(5), "[2]-", ""))
+            Parts(3) = LTrim(Replace(root(6), "[3]-", ""))
+            Parts(4) = LTrim(Replace(root(7), "[4]-", ""))
             ComboBox6.Items.Add("Без принтера")
             ' Only entry 4 is offered as a printer, after the no-printer choice.
-            ComboBox6.Items.Add(tmpa(4))
+            ComboBox6.Items.Add(Parts(4))
         End If
         ComboBox11.Items.Clear()
         activ(16)
@@ -386,9 +386,9 @@ Pay:
 
     Private Sub TextBox6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox6.TextChanged
 
-        If Nemo = "" Then Exit Sub
+        If SqlName = "" Then Exit Sub
         activ(18)
-        Dim qs As Integer = MiveLix_IV.FindCellIT("", 1, "mysql-" & Nemo, 0)
+        Dim qs As Integer = MiveLix_IV.FindCellIT("", 1, "mysql-" & SqlName, 0)
         If qs = 0 Or qs = -1 Then Exit Sub
         ' Every keystroke writes the whole text into tab 3 of the matching row.
         MiveLix_IV.EditTab("", 2, qs, 3, TextBox6.Text)
@@ -416,7 +416,7 @@ Pay:
         ListView1.Visible = False
         Button15.Visible = False
         Button16.Visible = False
-        StaticX = "edit"
+        LoginFor = "edit"
         Panel2.Visible = True
 
     End Sub

@@ -2,7 +2,7 @@ Partial Public Class Form9
     Inherits System.Windows.Forms.Form
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-        If StaticX = "edit" Then
+        If LoginFor = "edit" Then
             If Server = "" Then MsgBox("Сервер не установлен !", MsgBoxStyle.Exclamation) : Exit Sub
             ListView1.Visible = True
             ListView1.Height = 400
@@ -37,7 +37,7 @@ Partial Public Class Form9
 
             Next
         End If
-        If StaticX = "chekmail" Or StaticX = "chekftp" Or StaticX = "cheksql" Then TabControl1.Visible = True
+        If LoginFor = "chekmail" Or LoginFor = "chekftp" Or LoginFor = "cheksql" Then TabControl1.Visible = True
         Panel2.Visible = False
         ListBox3.Visible = False
     End Sub
@@ -49,7 +49,7 @@ Partial Public Class Form9
         Try
 
             '------------rashetnui schet---------------
-            If StaticX = "rs" Then
+            If LoginFor = "rs" Then
 
                 activ(9)
                 row_company = FindCell("", 3, ListBox1.Text, 0)
@@ -58,7 +58,7 @@ Partial Public Class Form9
                 ' example, login "ab" and password "12" must match "ab12".
                 If ReadCell("", 2, row_company) = TextBox10.Text & TextBox11.Text Then
                     RS = ReadCell("", 3, row_company)
-                    StaticX = ""
+                    LoginFor = ""
                     ListBox1.Items.Clear()
                     Label1.Text = ""
                 Else
@@ -67,7 +67,7 @@ Partial Public Class Form9
 
 
                 '------kontrol mail-----------------------'
-            ElseIf StaticX = "chekmail" Then
+            ElseIf LoginFor = "chekmail" Then
                 Dim row_company_it As Integer
                 activ(18)
                 row_company_it = FindCellIT("", 1, "mail-" & ListBox4.Text, 0)
@@ -92,7 +92,7 @@ Partial Public Class Form9
                 TabControl1.Visible = True
 
                 '--------------------KONTROL FTP---------------------'
-            ElseIf StaticX = "chekftp" Then
+            ElseIf LoginFor = "chekftp" Then
                 Dim row_company_it As Integer, sh_tab, sh_tab2 As String
                 activ(18)
                 row_company_it = FindCellIT("", 1, "ftp-" & ComboBox3.Text, 0)
@@ -111,7 +111,7 @@ Partial Public Class Form9
                 Label48.Text = "MySQl= " & AD(1) & vbCr & "FTP= " & AD(2) & vbCr & "Mail= " & AD(3)
                 TabControl1.Visible = True
                 '-------------------kontrol mysql-------------------'
-            ElseIf StaticX = "cheksql" Then
+            ElseIf LoginFor = "cheksql" Then
                 Dim row_company_it As Integer, sh_tab, sh_tab2 As String
                 activ(18)
                 row_company_it = FindCellIT("", 1, "mysql-" & ListBox2.Text, 0)
@@ -132,7 +132,7 @@ Partial Public Class Form9
 
                 '-----------------------admin-------------------------'
 
-            ElseIf StaticX = "ad" Then
+            ElseIf LoginFor = "ad" Then
                 Dim adres, conf() As String, nomer_file As Object
                 adres = CurDir() & "\gameplay\ad\srv.ini"
                 nomer_file = FreeFile()
@@ -164,9 +164,9 @@ Partial Public Class Form9
                 Refreh_Itog()
                 Panel1.Visible = True
                 Label17.Text = "Сервер работает на 100%"
-                StaticX = ""
+                LoginFor = ""
                 '-----------------------password-------------------'
-            ElseIf StaticX = "edit" Then
+            ElseIf LoginFor = "edit" Then
                 Dim key_sum, nomer_elem As Integer
                 ' With no focused item this throws, and the outer Catch logs it.
                 Dim name_server As String = ListView1.FocusedItem.Text
@@ -283,7 +283,7 @@ error_add:
             ' leave the fields filled.
             TextBox10.Text = "" : TextBox11.Text = ""
         Catch
-            LogError("Ошибка в button10 = statix=" & StaticX)
+            LogError("Ошибка в button10 = statix=" & LoginFor)
         End Try
     End Sub
 
@@ -308,7 +308,7 @@ vibor_rs:
             ProgressBar1.Visible = False
             ' This makes the next Button10 click verify the chosen account's login and password
             ' before RS is set.
-            StaticX = "rs"
+            LoginFor = "rs"
         Else
             row_company = FindCell("", 3, RS, 0)
             ' If the stored RS isn't found, the handler ends silently.
@@ -331,19 +331,19 @@ vibor_rs:
             Exit Sub
         End If
 
-        tmpa(1) = ComboBox7.Text
-        tmpa(2) = ComboBox8.Text
-        tmpa(3) = ComboBox9.Text
-        tmpa(4) = ComboBox10.Text
+        Parts(1) = ComboBox7.Text
+        Parts(2) = ComboBox8.Text
+        Parts(3) = ComboBox9.Text
+        Parts(4) = ComboBox10.Text
 
         activ(16)
         Try
             For i = 1 To 4
                 ' Each installed part takes one unit from its warehouse row in table 16. A part
                 ' that is missing only shows a message, and the loop goes on to the next part.
-                row_item = FindCell("", 1, tmpa(i), 0)
+                row_item = FindCell("", 1, Parts(i), 0)
                 If row_item = 0 Or row_item = -1 Then
-                    MsgBox("На складе нет такой запчасти (" & tmpa(i) & "). Так как вы её уже установили на сервер, либо продали со склада", MsgBoxStyle.Information)
+                    MsgBox("На складе нет такой запчасти (" & Parts(i) & "). Так как вы её уже установили на сервер, либо продали со склада", MsgBoxStyle.Information)
                 Else
                     EditCell("", 2, row_item, CInt(ReadCell("", 2, row_item)) - 1)
                 End If

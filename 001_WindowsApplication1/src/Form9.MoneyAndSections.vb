@@ -6,7 +6,7 @@ Partial Public Class Form9
     ''' database that was open before is opened again, as the callers go on with it.
     ''' </summary>
     Sub Money(ByVal n As Integer)
-        Dim back As Integer = Activa(IIf(AsDs = 1, 2, 1))
+        Dim back As Integer = Activa(IIf(NextActivaSlot = 1, 2, 1))
         activ(9)
         Dim row As Integer = FindCell("", 3, RS, 0)
         If RS <> "" And row > 0 Then EditCell("", 4, row, CInt(ReadCell("", 4, row)) + n)

@@ -5,9 +5,9 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class Form9
     Inherits System.Windows.Forms.Form
 
-    Dim fixi As Integer
-    Dim ValueA As String
-    Dim Nemo As String
+    Dim FtpRow As Integer
+    Dim FtpSize As String
+    Dim SqlName As String
 
     Friend WithEvents Button7 As System.Windows.Forms.Button
     Friend WithEvents Button6 As System.Windows.Forms.Button
@@ -52,18 +52,18 @@ Partial Public Class Form9
             ' text boxes can trigger this message, before any size or password is changed.
             If ARRAY_IT(i) = "" Then MsgBox("Надо заполнить все поля", MsgBoxStyle.Information) : Exit Sub
         Next i
-        ' HDD_rec takes a signed amount. "-" frees the size recorded in ValueA and "+" books the
+        ' HDD_rec takes a signed amount. "-" frees the size recorded in FtpSize and "+" books the
         ' new size; when the new size does not fit, the old one is booked again. A False result
         ' ends the save before any row is written.
-        If HDD_rec("-" & ValueA) = False Then Exit Sub
-        If HDD_rec("+" & CInt(NumericUpDown1.Value.ToString)) = False Then HDD_rec("+" & ValueA) : Exit Sub
+        If HDD_rec("-" & FtpSize) = False Then Exit Sub
+        If HDD_rec("+" & CInt(NumericUpDown1.Value.ToString)) = False Then HDD_rec("+" & FtpSize) : Exit Sub
         addpasswd(ARRAY_IT(2), ARRAY_IT(3))
         ' Cell 1 gets the "ftp-" name. Fields 2 to 7 go to table 2 columns 1 to 6, so the size in
         ' item 7 lands in column 6.
-        EditCell("", 1, fixi, "ftp-" & ARRAY_IT(1))
+        EditCell("", 1, FtpRow, "ftp-" & ARRAY_IT(1))
         n1 = 1
         For count1 = 2 To 7
-            EditTab("", 2, fixi, n1, ARRAY_IT(count1))
+            EditTab("", 2, FtpRow, n1, ARRAY_IT(count1))
             n1 = n1 + 1
         Next count1
         refreh_it()
@@ -156,11 +156,11 @@ Done:
 
     Private Sub ListBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox2.SelectedIndexChanged
         Dim s2 As Integer
-        Nemo = ListBox2.Text
+        SqlName = ListBox2.Text
         If ListBox2.Text <> "" Then LinkLabel16.Visible = True
         activ(18)
         ' MySQL rows are stored as "mysql-" plus the name. Column 3 of table 2 is shown.
-        s2 = FindCellIT("", 1, "mysql-" & Nemo, 0)
+        s2 = FindCellIT("", 1, "mysql-" & SqlName, 0)
         If s2 = 0 Or s2 = -1 Then Exit Sub
         TextBox6.Text = ReadTab("", 2, s2, 3)
     End Sub
@@ -178,12 +178,12 @@ Done:
             FileClose(fileNumber)
             ' Button14 refuses to list accounts while Server is empty.
             Server = Trim(Replace(text_Lines(0), "[host]-", ""))
-            tmpa(1) = LTrim(Replace(text_Lines(4), "[1]-", ""))
-            tmpa(2) = LTrim(Replace(text_Lines(5), "[2]-", ""))
-            tmpa(3) = LTrim(Replace(text_Lines(6), "[3]-", ""))
-            tmpa(4) = LTrim(Replace(text_Lines(7), "[4]-", ""))
+            Parts(1) = LTrim(Replace(text_Lines(4), "[1]-", ""))
+            Parts(2) = LTrim(Replace(text_Lines(5), "[2]-", ""))
+            Parts(3) = LTrim(Replace(text_Lines(6), "[3]-", ""))
+            Parts(4) = LTrim(Replace(text_Lines(7), "[4]-", ""))
             ComboBox6.Items.Add("Без принтера")
-            ComboBox6.Items.Add(tmpa(4))
+            ComboBox6.Items.Add(Parts(4))
         End If
     End Sub
 
@@ -193,22 +193,22 @@ Done:
 
     Private Sub LinkLabel16_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel16.LinkClicked
         If ListBox2.Text = "" Then Exit Sub
-        ' StaticX records which check Panel2 runs. The tabs stay hidden while the panel is shown.
-        StaticX = "cheksql"
+        ' LoginFor records which check Panel2 runs. The tabs stay hidden while the panel is shown.
+        LoginFor = "cheksql"
         TabControl1.Visible = False
         Panel2.Visible = True
     End Sub
 
     Private Sub LinkLabel14_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel14.LinkClicked
         If ComboBox3.Text = "" Then Exit Sub
-        StaticX = "chekftp"
+        LoginFor = "chekftp"
         TabControl1.Visible = False
         Panel2.Visible = True
     End Sub
 
     Private Sub LinkLabel15_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel15.LinkClicked
         If ListBox4.Text = "" Then Exit Sub
-        StaticX = "chekmail"
+        LoginFor = "chekmail"
         TextBox10.Text = ListBox4.Text
         TabControl1.Visible = False
         Panel2.Visible = True
@@ -300,7 +300,7 @@ Done:
         ListView1.Visible = False
         Button15.Visible = False
         Button16.Visible = False
-        StaticX = "edit"
+        LoginFor = "edit"
         Panel2.Visible = True
     End Sub
 

@@ -50,7 +50,7 @@ Partial Public Class Form9
     TabControl1.Visible = False
     Button7.Visible = False
     Button6.Visible = False
-    ' Clearing AD and Nemo on cancel keeps the next edit from reusing values left over from this
+    ' Clearing AD and SqlName on cancel keeps the next edit from reusing values left over from this
     ' one.
     AD(1) = ""
     AD(2) = ""
@@ -60,7 +60,7 @@ Partial Public Class Form9
       ListView1.Visible = True
     End If
     Button13.Visible = False
-    Nemo = ""
+    SqlName = ""
   End Sub
 
   Private Sub LinkLabel5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel5.LinkClicked
@@ -200,7 +200,7 @@ Partial Public Class Form9
       End If
     Next
     ' The quota is charged as "+N"; for example, 50 gives "+50". The same amount is kept in
-    ' ValueA when the entry is selected and released on delete.
+    ' FtpSize when the entry is selected and released on delete.
     If HDD_rec("+" & CInt(NumericUpDown1.Value.ToString)) = False Then Exit Sub
     addpasswd(array(2), array(3))
     i = EditCell("", 1, 0, "ftp-" & array(1))
@@ -216,7 +216,7 @@ Partial Public Class Form9
     i = FindCellIT("", 1, "ftp-" & ComboBox3.Text, 0)
     If i = 0 Or i = -1 Then
     Else
-      fixi = i
+      FtpRow = i
       ' Mid from position 5 drops the four-character "ftp-" prefix.
       TextBox7.Text = Mid(ReadCell("", 1, i), 5)
       TextBox8.Text = ReadTab("", 2, i, 1)
@@ -225,9 +225,9 @@ Partial Public Class Form9
       CheckBox4.Checked = ReadTab("", 2, i, 4)
       CheckBox5.Checked = ReadTab("", 2, i, 5)
       NumericUpDown1.Value = ReadTab("", 2, i, 6)
-      ' ValueA holds the quota of the last selected FTP entry, which LinkLabel8 releases from
+      ' FtpSize holds the quota of the last selected FTP entry, which LinkLabel8 releases from
       ' the disk.
-      ValueA = CInt(NumericUpDown1.Value.ToString)
+      FtpSize = CInt(NumericUpDown1.Value.ToString)
       LinkLabel14.Visible = True
     End If
   End Sub
@@ -270,7 +270,7 @@ Partial Public Class Form9
       MsgBox("Вы не указали логин, либо пароль или учасника директории.", vbExclamation)
       Exit Sub
     End If
-    Nemo = "" : activ(17)
+    SqlName = "" : activ(17)
     TreeView1.Nodes.Clear()
     Label1.Text = ""
     ListBox1.Items.Clear()
@@ -402,7 +402,7 @@ Partial Public Class Form9
     activ(18)
     i = FindCellIT("", 1, "FTP-" & umi, 0)
     If i = 0 Or i = -1 Then Exit Sub
-    If HDD_rec("-" & ValueA) = False Then Exit Sub
+    If HDD_rec("-" & FtpSize) = False Then Exit Sub
     DelCell(i)
     refreh_it()
   End Sub

@@ -110,34 +110,34 @@ Partial Public Class Form9
                 End If
             ElseIf code = 3 Then
                 technical = ""
-                ' The message below treats "???or???" in senc(1, 0) as neither base studied. In
+                ' The message below treats "???or???" in Tech(1, 0) as neither base studied. In
                 ' that case the radio buttons are not examined at all.
-                If senc(1, 0) = "???or???" Then
+                If Tech(1, 0) = "???or???" Then
                     test += 1 : result(test) = "(!) следует изучить основу вируса троян или червяк"
                 Else
                     ' Radio buttons 3, 4 and 5 are tested in that order, so if more than one is
                     ' checked the later one decides technical. With none checked, technical stays
                     ' "" and the line written below reads "(#) ".
                     If RadioButton3.Checked = True Then
-                        If Mid(senc(1, 1), 1, 1) = "1" Then
+                        If Mid(Tech(1, 1), 1, 1) = "1" Then
                             technical = "tnon"
-                        ElseIf Mid(senc(1, 1), 1, 1) = "2" Then
+                        ElseIf Mid(Tech(1, 1), 1, 1) = "2" Then
                             technical = "tmin"
                         Else
                             test += 1 : result(test) = "(!) Изучите вирус трояна"
                         End If
                     End If
                     If RadioButton4.Checked = True Then
-                        If Mid(senc(1, 1), 4) = "1" Then
+                        If Mid(Tech(1, 1), 4) = "1" Then
                             technical = "wnon"
-                        ElseIf Mid(senc(1, 1), 4) = "2" Then
+                        ElseIf Mid(Tech(1, 1), 4) = "2" Then
                             technical = "wmin"
                         Else
                             test += 1 : result(test) = "(!) Изучите вирус черья"
                         End If
                     End If
                     If RadioButton5.Checked = True Then
-                        If senc(2, 1) = "2" Then
+                        If Tech(2, 1) = "2" Then
                             test += 1 : result(test) = "(!) Нельзя создавать злобный вирус если не изучено хотя бы две маскировки"
                         Else
                             technical = "dnon"
@@ -146,16 +146,16 @@ Partial Public Class Form9
                 End If
                 ' "0" adds a message but leaves technical as it is. Values other than 0, 2, 3 and
                 ' 4 change nothing.
-                If senc(2, 1) = "0" Then
+                If Tech(2, 1) = "0" Then
                     test += 1 : result(test) = "(!) следует изучить маскировку вируса"
-                ElseIf senc(2, 1) = "2" Then
+                ElseIf Tech(2, 1) = "2" Then
                     ' The two Replace calls chain. With level "2", "tnon" becomes "tmin" and then
                     ' "tsps", and "tmin" becomes "tsps", so either starting level ends in "sps";
                     ' levels "3" and "4" end in "max" and "ove" the same way.
                     technical = Replace(technical, "non", "min") : technical = Replace(technical, "min", "sps")
-                ElseIf senc(2, 1) = "3" Then
+                ElseIf Tech(2, 1) = "3" Then
                     technical = Replace(technical, "non", "min") : technical = Replace(technical, "min", "max")
-                ElseIf senc(2, 1) = "4" Then
+                ElseIf Tech(2, 1) = "4" Then
                     technical = Replace(technical, "non", "min") : technical = Replace(technical, "min", "ove")
                 End If
                 ' The "(#)" line is added even when a "(!)" line was raised above.
@@ -250,20 +250,20 @@ Partial Public Class Form9
                 Call activ(17) : extern = ReadTab("", 2, dir_, 7)
                 ' An empty column 7 and "Без принтера" both count as having no printer.
                 If extern = "" Or extern = "Без принтера" Then test += 1 : result(test) = "(!) Мне нужен сетевой принтер !"
-                If senc(3, 0) = "???+???" Then
+                If Tech(3, 0) = "???+???" Then
                     test += 1 : result(test) = "(!) следует изучить декомпеляторы"
                 Else
                     products = 0
                     ' These branches form one ElseIf chain. The third character is looked at only
                     ' when the first is neither "1" nor "2", so products is 0, 5 or 10 and never a
                     ' sum. Example: "2?1" gives 10, "0?1" gives 5.
-                    If Mid(senc(3, 1), 1, 1) = "1" Then
+                    If Mid(Tech(3, 1), 1, 1) = "1" Then
                         products += 5
-                    ElseIf Mid(senc(3, 1), 1, 1) = "2" Then
+                    ElseIf Mid(Tech(3, 1), 1, 1) = "2" Then
                         products += 10
-                    ElseIf Mid(senc(3, 1), 3, 1) = "1" Then
+                    ElseIf Mid(Tech(3, 1), 3, 1) = "1" Then
                         products += 5
-                    ElseIf Mid(senc(3, 1), 3, 1) = "2" Then
+                    ElseIf Mid(Tech(3, 1), 3, 1) = "2" Then
                         products += 10
                     End If
                     test += 1 : result(test) = "(#) " + CStr(products)
@@ -306,28 +306,28 @@ Partial Public Class Form9
                     If CInt(deep(1)) < 500 Then test += 1 : result(test) = "(-) Мало места для почты. Мне надо как минимум 1000 Мб."
                     If deep(2) <> "anti-spam" Then test += 1 : result(test) = "(-) мой ящик полон спама !"
                 End If
-                If senc(5, 0) = "???" Then
+                If Tech(5, 0) = "???" Then
                     test += 1 : result(test) = "(!) следует знать некоторые языки програмирования"
                 Else
-                    ' Income is ten per language level. Example: senc(5, 1) = "3" gives "(#) 30".
-                    products = 0 : products = CInt(senc(5, 1)) * 10
+                    ' Income is ten per language level. Example: Tech(5, 1) = "3" gives "(#) 30".
+                    products = 0 : products = CInt(Tech(5, 1)) * 10
                     test += 1 : result(test) = "(#) " + CStr(products)
                 End If
 
             ElseIf code = 7 Then 'вор-одиночка
                 products = 0
-                If senc(4, 0) = "???" Then
+                If Tech(4, 0) = "???" Then
                     test += 1 : result(test) = "(`) Вы можете заработать больше если включите в проект обход защиты"
                 Else
                     ' Each protection-bypass level is worth 20 and each language level 10.
                     ' Example: levels 2 and 3 give 40 + 30 = 70. The "(#)" line is written even
                     ' when both are missing and products stays 0.
-                    products += CInt(senc(4, 1)) * 20
+                    products += CInt(Tech(4, 1)) * 20
                 End If
-                If senc(5, 0) = "???" Then
+                If Tech(5, 0) = "???" Then
                     test += 1 : result(test) = "(`) Вы можете заработать больше если включите в проект знание языков"
                 Else
-                    products += CInt(senc(5, 1)) * 10
+                    products += CInt(Tech(5, 1)) * 10
                 End If
                 test += 1 : result(test) = "(#) " + CStr(products)
                 Call activ(17) : extern = ReadTab("", 2, dir_, 6)
@@ -367,27 +367,27 @@ Partial Public Class Form9
                 ' give 60. A missing platform adds a "(!)" line, while the other two only add
                 ' "(`)" hints and contribute nothing.
                 products = 0
-                If senc(6, 0) = "???" Then
+                If Tech(6, 0) = "???" Then
                     test += 1 : result(test) = "(!) требуется платформа"
                 Else
-                    products += CInt(senc(6, 1)) * 10
+                    products += CInt(Tech(6, 1)) * 10
                 End If
-                If senc(8, 0) = "???" Then
+                If Tech(8, 0) = "???" Then
                     test += 1 : result(test) = "(`) Ускоритель может ускорить ваш проект"
-                ElseIf senc(8, 1) = "1" Then
+                ElseIf Tech(8, 1) = "1" Then
                     test += 1 : result(test) = "(u) 5"
                 Else
                     test += 1 : result(test) = "(u) 10"
                 End If
-                If senc(13, 0) = "???" Then
+                If Tech(13, 0) = "???" Then
                     test += 1 : result(test) = "(`) Элементы activex могут увеличить доход"
                 Else
-                    products += CInt(senc(13, 1)) * 10
+                    products += CInt(Tech(13, 1)) * 10
                 End If
-                If senc(9, 0) = "???" Then
+                If Tech(9, 0) = "???" Then
                     test += 1 : result(test) = "(`) Включение вирусов могут увеличить доход"
                 Else
-                    products += CInt(senc(9, 1)) * 10
+                    products += CInt(Tech(9, 1)) * 10
                 End If
                 test += 1 : result(test) = "(#) " + CStr(products)
 
@@ -407,11 +407,11 @@ Partial Public Class Form9
 
             ElseIf code = 9 Then 'ДДоС атака
 
-                If senc(12, 0) = "???" Then
+                If Tech(12, 0) = "???" Then
                     test += 1 : result(test) = "(`) Утилиты могут ускорить процесс"
-                ElseIf senc(12, 1) = "1" Then
+                ElseIf Tech(12, 1) = "1" Then
                     test += 1 : result(test) = "(u) 5"
-                ElseIf senc(12, 1) = "2" Then
+                ElseIf Tech(12, 1) = "2" Then
                     test += 1 : result(test) = "(u) 10"
                 End If
 
@@ -431,15 +431,15 @@ Partial Public Class Form9
                 ' Source-code and vulnerability levels count ten each. Example: levels 2 and 4
                 ' give 60.
                 products = 0
-                If senc(10, 0) = "???" Then
+                If Tech(10, 0) = "???" Then
                     test += 1 : result(test) = "(!) требуется исходный код для работы"
                 Else
-                    products += CInt(senc(10, 1)) * 10
+                    products += CInt(Tech(10, 1)) * 10
                 End If
-                If senc(7, 0) = "???" Then
+                If Tech(7, 0) = "???" Then
                     test += 1 : result(test) = "(!) требуется знание уязвимостей"
                 Else
-                    products += CInt(senc(7, 1)) * 10
+                    products += CInt(Tech(7, 1)) * 10
                 End If
                 test += 1 : result(test) = "(#) " + CStr(products)
                 Call activ(17) : extern = ReadTab("", 2, dir_, 7)
@@ -450,20 +450,20 @@ Partial Public Class Form9
             ElseIf code = 10 Then 'hacker-war
 
                 products = 0
-                If senc(11, 0) = "???" Then
+                If Tech(11, 0) = "???" Then
                     test += 1 : result(test) = "(!) требуется совместимоть эксплойтов"
                 Else
                     ' The exploit level times ten is the whole income for this job, and the "(#)"
                     ' line is written even at 0.
-                    products += CInt(senc(11, 1)) * 10
+                    products += CInt(Tech(11, 1)) * 10
                 End If
                 test += 1 : result(test) = "(#) " + CStr(products)
 
-                If senc(12, 0) = "???" Then
+                If Tech(12, 0) = "???" Then
                     test += 1 : result(test) = "(`) Утилиты могут ускорить процесс"
-                ElseIf senc(12, 1) = "1" Then
+                ElseIf Tech(12, 1) = "1" Then
                     test += 1 : result(test) = "(u) 5"
-                ElseIf senc(12, 1) = "2" Then
+                ElseIf Tech(12, 1) = "2" Then
                     test += 1 : result(test) = "(u) 10"
                 End If
                 Call activ(17) : extern = ReadTab("", 2, dir_, 13)

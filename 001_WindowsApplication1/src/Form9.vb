@@ -5,15 +5,15 @@ Partial Public Class Form9
     Dim Passwd(100) As String
     Dim Server As String
     Dim RS As String
-    Dim StaticX As String
-    Dim tmpa(4) As String
+    Dim LoginFor As String
+    Dim Parts(4) As String
     Dim AD(3) As String
-    Dim senc(13, 1) As String
+    Dim Tech(13, 1) As String
     Dim HDD As Integer
     Dim usedHdd As Integer
     Dim Adir(14) As Integer
     Dim Activa(2) As Integer
-    Dim AsDs As Integer
+    Dim NextActivaSlot As Integer
     Dim Nal As Integer
 
     Friend WithEvents Label2 As System.Windows.Forms.Label
@@ -78,13 +78,13 @@ Partial Public Class Form9
         Dim pass As String = ""
         login = "888"
         pass = "888"
-        ' The two Activa slots hold the last two numbers passed in, written alternately as AsDs
-        ' flips between 1 and 2, so Activa_OFF can find the latest one.
-        If AsDs = 1 Then
-            AsDs = 2
+        ' The two Activa slots hold the last two numbers passed in, written alternately as
+        ' NextActivaSlot flips between 1 and 2, so Activa_OFF can find the latest one.
+        If NextActivaSlot = 1 Then
+            NextActivaSlot = 2
             Activa(1) = t
         Else
-            AsDs = 1
+            NextActivaSlot = 1
             Activa(2) = t
         End If
         ' Any t outside 1 to 19 leaves path empty. Numbers with no branch of their own keep the
@@ -146,7 +146,7 @@ Partial Public Class Form9
         path = Replace(path, "\\", "\")
         Do
             ' A failed connection is tried once more. If that returns "ok", the loop starts again
-            ' from the top so the success branch sets Open_URL. Otherwise the error text is logged
+            ' from the top so the success branch sets OpenTime. Otherwise the error text is logged
             ' and the loop ends.
             If Connect_db(login, pass, path) <> "ok" Then
                 error_act = Connect_db(login, pass, path)
@@ -156,14 +156,14 @@ Partial Public Class Form9
 
                 Module1.LogError("Log form9 error for activ (load #" & t & ")" & error_act)
             Else
-                Module1.Open_URL = DateAndTime.Timer
+                Module1.OpenTime = DateAndTime.Timer
             End If
             Exit Do
         Loop
     End Sub
     Sub Activa_OFF()
         Dim i As Integer
-        If AsDs = 1 Then
+        If NextActivaSlot = 1 Then
             i = 2
         Else
             i = 1
@@ -267,7 +267,7 @@ Partial Public Class Form9
                 Panel1.Visible = True
                 TextBox3.Enabled = True
             Else
-                StaticX = "ad"
+                LoginFor = "ad"
                 Panel2.Visible = True
                 TextBox3.Enabled = False
 
@@ -384,11 +384,11 @@ Partial Public Class Form9
     End Sub
 
     Private Sub ListBox1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox1.MouseClick
-        ' Rows in the account list open the amount panel instead of the menu. StaticX records
+        ' Rows in the account list open the amount panel instead of the menu. LoginFor records
         ' which list the panel is for.
         If Label1.Text = "   Выберете лицевой счёт с которого надо снимать или пополнять деньгами" Then
             Panel2.Visible = True
-            StaticX = "rs"
+            LoginFor = "rs"
         ElseIf Label1.Text <> "" Then
 
             ' The staff and stock list headers start with two spaces, and their rows get no
@@ -414,7 +414,7 @@ Partial Public Class Form9
 
     End Sub
 
-    Private Sub SplitContainer1_Panel2_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles SplitContainer1.Paint
+    Private Sub SplitContainer1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles SplitContainer1.Paint
 
     End Sub
     Sub refreh()
@@ -437,9 +437,9 @@ Partial Public Class Form9
         For i = 1 To 13
             ' Column 0 holds the value shown in the list. Column 1 holds the value from the False
             ' call and is only stored. Index 0 of a is not used.
-            senc(i, 0) = My.Forms.Form1.Techo_HIT(i, True)
-            ListBox5.Items.Add(a(i) & senc(i, 0))
-            senc(i, 1) = My.Forms.Form1.Techo_HIT(i, False)
+            Tech(i, 0) = My.Forms.Form1.Techo_HIT(i, True)
+            ListBox5.Items.Add(a(i) & Tech(i, 0))
+            Tech(i, 1) = My.Forms.Form1.Techo_HIT(i, False)
         Next i
 
     End Sub
@@ -530,14 +530,14 @@ Partial Public Class Form9
             Dim x() As String = Split(InputString(Filez, LOF(Filez)), vbNewLine)
             FileClose(Filez)
             Server = Trim(Replace(x(0), "[host]-", ""))
-            tmpa(1) = LTrim(Replace(x(4), "[1]-", ""))
-            tmpa(2) = LTrim(Replace(x(5), "[2]-", ""))
-            tmpa(3) = LTrim(Replace(x(6), "[3]-", ""))
-            tmpa(4) = LTrim(Replace(x(7), "[4]-", ""))
+            Parts(1) = LTrim(Replace(x(4), "[1]-", ""))
+            Parts(2) = LTrim(Replace(x(5), "[2]-", ""))
+            Parts(3) = LTrim(Replace(x(6), "[3]-", ""))
+            Parts(4) = LTrim(Replace(x(7), "[4]-", ""))
             Try
                 ' Disk size comes from the second value. If it cannot be parsed, the size falls
                 ' back to 20000.
-                HDD = CInt(Trim(Replace(Tool_MiveLix.Exploid("HDD", tmpa(2), 2), "мегабайт", "")))
+                HDD = CInt(Trim(Replace(Tool_MiveLix.Exploid("HDD", Parts(2), 2), "мегабайт", "")))
             Catch
                 HDD = 20000
             End Try

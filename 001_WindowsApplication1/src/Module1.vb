@@ -1,5 +1,5 @@
 Module Module1
-    Public dedug As Boolean = False
+    Public debugMode As Boolean = False
     Dim Loger As Integer = 0
     Dim logTxt As String = ""
     Dim Ver As String = "1.3.8"
@@ -9,7 +9,7 @@ Module Module1
     Public IT(10, 6) As String   'обновление и изменение '  11 и 7 - максимальное значение универсальное.
     Public OFF As Boolean = False
     Public STbank As Integer = 4
-    Public Open_URL As Integer = 0
+    Public OpenTime As Integer = 0
     Public Ddos_Sev As Integer = 0
     Public RatUser As Integer = 0
     '------------------------------------------------------------------------------------------
@@ -360,15 +360,15 @@ Module Module1
                 Dim templates As String = "<tr style='height:14.25pt'><td width=97 rowspan=2 valign=top style='width:73.05pt;border:solid blue 1.5pt; padding:0cm 5.4pt 0cm 5.4pt;height:14.25pt'><p class=MsoNormal><img width=80 height=80 src='$image'></p></td><td width=551 valign=top style='width:412.95pt;border:none;border-bottom:  " &
                     "solid gray 1.0pt;padding:0cm 5.4pt 0cm 5.4pt;height:14.25pt'><p><big><b>$name</b></big></p></td></tr><tr style='height:47.25pt'><td width=551 valign=top style='width:412.95pt;border:none;padding:0cm 5.4pt 0cm 5.4pt; height:47.25pt'><p class=MsoNormal>$txt</p></td></tr>"
                 Dim image As String = CurDir() & "/web/F02.files/"
-                Dim name, txt, globaltemp, temp2, exploid As String
+                Dim name, txt, globaltemp, temp2, host As String
                 globaltemp = ""
                 txt = ""
                 name = ""
-                exploid = Tool_MiveLix.Exploid("/", Form1.ComboBox1.Text, 3)
+                host = Tool_MiveLix.Exploid("/", Form1.ComboBox1.Text, 3)
                 Form1.activ(5)
 
 
-                Dim ids As String = MiveLix_IV.FindCell("", 1, Mid(exploid, 1, 11))
+                Dim ids As String = MiveLix_IV.FindCell("", 1, Mid(host, 1, 11))
 
                 For i = 1 To MiveLix_IV.FiXTab("80", 0, ids)
                     name = StrConv(Tool_MiveLix.Exploid("Ъ", MiveLix_IV.ReadTab("80", 0, ids, i), 1), VbStrConv.Lowercase)
@@ -408,11 +408,11 @@ Module Module1
                     image = CurDir() & "/web/F02.files/"
                 Next
                 Form1.activ(6)
-                Dim rats As String = MiveLix_IV.FindCell("", 1, exploid)
+                Dim rats As String = MiveLix_IV.FindCell("", 1, host)
 
-                Dim bix As Integer = MiveLix_IV.ReadCell("rat", 0, rats)
-                Dim vibal As String = "<br><b>При визуальном осмотре найдено</b><br>За подмену страниц вы может заработать " & (bix / 10) * 20 & "$" & "<br>За распрастранение вируса " & bix * 10 & "$"
-                Return "<html><table class=MsoNormalTable border=1 cellspacing=0 cellpadding=0 align=left style='border-collapse:collapse;border:none;margin-left:6.75pt;margin-right: 6.75pt'>" & globaltemp & "</table><br>" & vibal
+                Dim rat As Integer = MiveLix_IV.ReadCell("rat", 0, rats)
+                Dim findings As String = "<br><b>При визуальном осмотре найдено</b><br>За подмену страниц вы может заработать " & (rat / 10) * 20 & "$" & "<br>За распрастранение вируса " & rat * 10 & "$"
+                Return "<html><table class=MsoNormalTable border=1 cellspacing=0 cellpadding=0 align=left style='border-collapse:collapse;border:none;margin-left:6.75pt;margin-right: 6.75pt'>" & globaltemp & "</table><br>" & findings
         End Select
         Return ret
     End Function
@@ -474,10 +474,10 @@ Module Module1
         If a = "" Then
             Dim d As Integer
             Dim c As Integer = Status(7)
-            Dim err As Integer = 0
+            Dim row As Integer = 0
             For d = 1 To c
-                err = Int(c * Rnd + 1)
-                If ReadCell("active", 0, err) = "0" Then b = err : Exit For
+                row = Int(c * Rnd + 1)
+                If ReadCell("active", 0, row) = "0" Then b = row : Exit For
             Next
             If b = 0 Then MsgBox("Я отказываюсь работать у вас. Мне предложили более хорошую работу.", MsgBoxStyle.OkOnly, "(!)") : Exit Sub
         Else
@@ -492,27 +492,27 @@ Module Module1
         '=========внедрения в игровой процеесс================
         'содержит в себя ID сайтов на которые не надо загружать файлы из профиля
         'в базу есть поле которое показывает наличие выкачаных файлов.
-        Dim vuz_1 As String = CurDir() & "\gameplay\dimin\Exit_File.txt"
-        Dim s2 As Integer = FreeFile()
-        If Dir(vuz_1) = "" Then
-            FileOpen(s2, vuz_1, OpenMode.Append)
-            PrintLine(s2, MD0(a) & "Ъ")
-            FileClose(s2)
+        Dim path As String = CurDir() & "\gameplay\dimin\Exit_File.txt"
+        Dim fileNo As Integer = FreeFile()
+        If Dir(path) = "" Then
+            FileOpen(fileNo, path, OpenMode.Append)
+            PrintLine(fileNo, MD0(a) & "Ъ")
+            FileClose(fileNo)
             Return True
         Else
-            Dim a12 As Object = Replace(System.IO.File.ReadAllText(vuz_1), vbCrLf, "")
-            Dim geo() As String = Split(a12, "Ъ")
-            For v = 0 To geo.Length - 1
-                If geo(v) = MD0(a) Then Return False
+            Dim text As Object = Replace(System.IO.File.ReadAllText(path), vbCrLf, "")
+            Dim ids() As String = Split(text, "Ъ")
+            For v = 0 To ids.Length - 1
+                If ids(v) = MD0(a) Then Return False
             Next
             Try
-                Kill(vuz_1)
-                FileOpen(s2, vuz_1, OpenMode.Append)
-                For v = 0 To geo.Length - 1
-                    If geo(v) <> "" Then PrintLine(s2, geo(v) & "Ъ")
+                Kill(path)
+                FileOpen(fileNo, path, OpenMode.Append)
+                For v = 0 To ids.Length - 1
+                    If ids(v) <> "" Then PrintLine(fileNo, ids(v) & "Ъ")
                 Next
-                PrintLine(s2, MD0(a) & "Ъ")
-                FileClose(s2)
+                PrintLine(fileNo, MD0(a) & "Ъ")
+                FileClose(fileNo)
             Catch
                 Call LogError("Ошибка записи в файл Exit_File")
             End Try
@@ -523,14 +523,14 @@ Module Module1
     Function checkSkill(ByVal id As String) As Boolean
         'проверка наличия скилов у пользователя
         Dim path As String = CurDir() & "\gameplay\dimin\matrix.txt"
-        Dim s2 As Integer = FreeFile()
+        Dim fileNo As Integer = FreeFile()
         If Dir(path) <> "" Then
             ' читаем уже выполнение
             If id = "create" Then Return True
             Dim a As Object = Replace(System.IO.File.ReadAllText(path), vbCrLf, "")
-            Dim geo() As String = Split(a, "::")
-            For v = 0 To geo.Length - 1
-                If InStr(geo(v), id) <> 0 Then
+            Dim ids() As String = Split(a, "::")
+            For v = 0 To ids.Length - 1
+                If InStr(ids(v), id) <> 0 Then
                     Return True
                 End If
             Next
@@ -538,9 +538,9 @@ Module Module1
             ' создаем файл
             If id = "create" Then Return False
             Try
-                FileOpen(s2, path, OpenMode.Append)
-                PrintLine(s2, "")
-                FileClose(s2)
+                FileOpen(fileNo, path, OpenMode.Append)
+                PrintLine(fileNo, "")
+                FileClose(fileNo)
             Catch
             End Try
         End If
@@ -550,15 +550,15 @@ Module Module1
     Sub LogError(ByVal a As String)
         If logTxt = a Then Loger += 1
         Dim txt As String = ""
-        Dim s2 As Integer = FreeFile()
+        Dim fileNo As Integer = FreeFile()
         logTxt = a
         If Loger = 4 Then
-            Dim fx As MsgBoxResult = MsgBox("одна и таже ошибка повторяется более 4 раз остановить работу программы ?", MsgBoxStyle.OkCancel, "halt")
-            If fx = MsgBoxResult.Ok Then
-                FileOpen(s2, CurDir() & "/logerror.txt", OpenMode.Append)
+            Dim answer As MsgBoxResult = MsgBox("одна и таже ошибка повторяется более 4 раз остановить работу программы ?", MsgBoxStyle.OkCancel, "halt")
+            If answer = MsgBoxResult.Ok Then
+                FileOpen(fileNo, CurDir() & "/logerror.txt", OpenMode.Append)
                 txt = "<table border='1' style='border-collapse: collapse' width='669' height='48'><tr><td height='12' width='669' bgcolor='#C0C0C0'>" & DateAndTime.Now & " version " & Ver & "</td></tr><tr><td height='28' width='669' bgcolor='#FFFF99'>Экстренное завершение программы из-за ошибки ----> " & a & "</td></tr></table>"
-                Print(s2, txt)
-                FileClose(s2)
+                Print(fileNo, txt)
+                FileClose(fileNo)
                 ' принудительное закрытие четах форм
                 Form1.Close()
                 Form2.Close()
@@ -575,10 +575,10 @@ Module Module1
                 Loger = 0
             End If
         End If
-        FileOpen(s2, CurDir() & "/logerror.txt", OpenMode.Append)
+        FileOpen(fileNo, CurDir() & "/logerror.txt", OpenMode.Append)
         txt = "<table border='1' style='border-collapse: collapse' width='669' height='48'><tr><td height='12' width='669' bgcolor='#C0C0C0'>" & DateAndTime.Now & " version " & Ver & "</td></tr><tr><td height='28' width='669' bgcolor='#FFFF99'>" & a & "</td></tr></table>"
-        Print(s2, txt)
-        FileClose(s2)
+        Print(fileNo, txt)
+        FileClose(fileNo)
         For i = 1 To 100
             Beep()
         Next
@@ -625,23 +625,23 @@ Module Module1
         Form1.Web1.DocumentText = "<html><body background='file:///" & CurDir() & "/lib/scenario/sm/Snow.bmp' style='background-attachment: fixed'>" & b & "<br><br><br><br>"
         '-------------------
         Form1.activ(20)
-        Dim pathka As String = ""
+        Dim dossiers As String = ""
         a = CurDir() & "\gameplay\dimin\report.txt"
-        Dim gr() As String = Split(System.IO.File.ReadAllText(a), "::")
-        Dim words2 As Integer
+        Dim hackers() As String = Split(System.IO.File.ReadAllText(a), "::")
+        Dim row As Integer
         Try
-            For i = 0 To gr.Length - 1
+            For i = 0 To hackers.Length - 1
 
-                If gr(i) = "" Then Continue For
-                If InStr(b, gr(i)) <> 0 Then
+                If hackers(i) = "" Then Continue For
+                If InStr(b, hackers(i)) <> 0 Then
 
-                    words2 = FindCellIT("", 1, gr(i))
-                    If words2 = 0 Then Continue For
-                    If pathka = "" Then pathka = "<big>Досье на хакеров: </big><br>"
-                    pathka = pathka & "<b>" & ReadCell("", 1, words2) & "</b> <i>" & ReadCell("", 2, words2) & "</i><br><br>"
+                    row = FindCellIT("", 1, hackers(i))
+                    If row = 0 Then Continue For
+                    If dossiers = "" Then dossiers = "<big>Досье на хакеров: </big><br>"
+                    dossiers = dossiers & "<b>" & ReadCell("", 1, row) & "</b> <i>" & ReadCell("", 2, row) & "</i><br><br>"
                 End If
             Next
-            Form1.Web1.DocumentText = "<html><body background='file:///" & CurDir() & "/lib/scenario/sm/Snow.bmp' style='background-attachment: fixed'>" & b & "<br><br><br><br>" & pathka
+            Form1.Web1.DocumentText = "<html><body background='file:///" & CurDir() & "/lib/scenario/sm/Snow.bmp' style='background-attachment: fixed'>" & b & "<br><br><br><br>" & dossiers
         Catch
         End Try
     End Sub
@@ -976,10 +976,10 @@ Module Module1
             cut = System.IO.File.ReadAllText(CurDir() & "\gameplay\index.dat")
             cut = Replace(cut, class2, path)
             Kill(CurDir() & "\gameplay\index.dat")
-            Dim a12 As Integer = FreeFile()
-            FileOpen(a12, CurDir() & "\gameplay\index.dat", OpenMode.Append)
-            PrintLine(a12, cut)
-            FileClose(a12)
+            Dim fileNo As Integer = FreeFile()
+            FileOpen(fileNo, CurDir() & "\gameplay\index.dat", OpenMode.Append)
+            PrintLine(fileNo, cut)
+            FileClose(fileNo)
             cut = ""
         End If
     End Sub
@@ -1012,10 +1012,10 @@ Module Module1
             cut = System.IO.File.ReadAllText(CurDir() & "\gameplay\index.dat")
             cut = Replace(cut, class2, path)
             Kill(CurDir() & "\gameplay\index.dat")
-            Dim a12 As Integer = FreeFile()
-            FileOpen(a12, CurDir() & "\gameplay\index.dat", OpenMode.Append)
-            PrintLine(a12, cut)
-            FileClose(a12)
+            Dim fileNo As Integer = FreeFile()
+            FileOpen(fileNo, CurDir() & "\gameplay\index.dat", OpenMode.Append)
+            PrintLine(fileNo, cut)
+            FileClose(fileNo)
             cut = ""
         End If
     End Sub

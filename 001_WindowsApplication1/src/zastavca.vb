@@ -5,7 +5,7 @@
 Public Class zastavca
     Private Sub zastavca_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Try
-            If dedug = False Then mp3.Play()
+            If debugMode = False Then mp3.Play()
         Catch
         End Try
         Randomize()
@@ -13,7 +13,7 @@ Public Class zastavca
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
         Try
-            If dedug = False Then mp3.Stop()
+            If debugMode = False Then mp3.Stop()
         Catch
         End Try
         Form5.Os_install.Start()

@@ -475,8 +475,8 @@ Public Class Form9Tests
     <InlineData("4", "(#) tove")>
     Public Sub VirusTakesItsDisguiseLevel(ByVal level As String, ByVal made As String)
         Dim f As Form9 = Open("Без принтера")
-        Dim senc As String(,) = CType(Field(f, "senc"), String(,))
-        senc(1, 0) = "1or???" : senc(1, 1) = "1or0" : senc(2, 1) = level
+        Dim Tech As String(,) = CType(Field(f, "Tech"), String(,))
+        Tech(1, 0) = "1or???" : Tech(1, 1) = "1or0" : Tech(2, 1) = level
         f.RadioButton3.Checked = True
         Dim r As Integer = AddDir("neo.myhost", "neo", "pass", "False", "False", "neo", "откл", "", "", "", "3")
         f.Test_Run(3, r)
