@@ -46,7 +46,7 @@ Partial Public Class Form9
         ARRAY_IT(4) = CheckBox3.Checked
         ARRAY_IT(5) = CheckBox4.Checked
         ARRAY_IT(6) = CheckBox5.Checked
-        ARRAY_IT(7) = CInt(NumericUpDown1.Value.ToString)
+        ARRAY_IT(7) = CInt(NumericUpDown1.Value)
         For i = 1 To 7
             ' Items 4 to 6 hold "True" or "False" and item 7 holds a number, so only the three
             ' text boxes can trigger this message, before any size or password is changed.
@@ -56,7 +56,7 @@ Partial Public Class Form9
         ' new size; when the new size does not fit, the old one is booked again. A False result
         ' ends the save before any row is written.
         If HDD_rec("-" & FtpSize) = False Then Exit Sub
-        If HDD_rec("+" & CInt(NumericUpDown1.Value.ToString)) = False Then HDD_rec("+" & FtpSize) : Exit Sub
+        If HDD_rec("+" & CInt(NumericUpDown1.Value)) = False Then HDD_rec("+" & FtpSize) : Exit Sub
         addpasswd(ARRAY_IT(2), ARRAY_IT(3))
         ' Cell 1 gets the "ftp-" name. Fields 2 to 7 go to table 2 columns 1 to 6, so the size in
         ' item 7 lands in column 6.

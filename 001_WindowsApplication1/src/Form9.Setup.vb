@@ -190,7 +190,7 @@ Partial Public Class Form9
     array(4) = CheckBox3.Checked
     array(5) = CheckBox4.Checked
     array(6) = CheckBox5.Checked
-    array(7) = CInt(NumericUpDown1.Value.ToString)
+    array(7) = CInt(NumericUpDown1.Value)
     ' Index 0 is never filled or checked. Only items 1 to 7 must be non-empty, and nothing
     ' is charged or stored before they are.
     For i = 1 To 7
@@ -201,7 +201,7 @@ Partial Public Class Form9
     Next
     ' The quota is charged as "+N"; for example, 50 gives "+50". The same amount is kept in
     ' FtpSize when the entry is selected and released on delete.
-    If HDD_rec("+" & CInt(NumericUpDown1.Value.ToString)) = False Then Exit Sub
+    If HDD_rec("+" & CInt(NumericUpDown1.Value)) = False Then Exit Sub
     addpasswd(array(2), array(3))
     i = EditCell("", 1, 0, "ftp-" & array(1))
     For f = 2 To 7
@@ -227,7 +227,7 @@ Partial Public Class Form9
       NumericUpDown1.Value = ReadTab("", 2, i, 6)
       ' FtpSize holds the quota of the last selected FTP entry, which LinkLabel8 releases from
       ' the disk.
-      FtpSize = CInt(NumericUpDown1.Value.ToString)
+      FtpSize = CInt(NumericUpDown1.Value)
       LinkLabel14.Visible = True
     End If
   End Sub

@@ -338,7 +338,7 @@ Module Module1
                 '''''''''''''''''''''''''''''''''''''''''''' USER PARAM ''''''''''''''''''''''''''''''''''''''''''''''''''
                 Dim txt As String = "<big><big><big><pre>"
                 For i = 1 To 30
-                    txt = txt & "" & Mid(MD0(i), 1, 2) & "  " & Mid(MD0(i), 4, 2) & "  " & Mid(MD0(i), 7, 2) & "  " & Mid(MD0(i), 9, 2) & "  " & Mid(MD0(i), 11, 2) & "  " & Mid(MD0(i), 13, 2) & "  " & Mid(MD0(i), 15, 2) & "  " & Mid(MD0(i), 17, 2) & "  " & Mid(MD0(i), 19, 2) & "  " & Mid(MD0(i), 21, 2) & "  " & Mid(MD0(i), 24, 2) & "  " & Mid(MD0(i), 26, 2) & "<br>"
+                    txt = txt & Mid(MD0(i), 1, 2) & "  " & Mid(MD0(i), 4, 2) & "  " & Mid(MD0(i), 7, 2) & "  " & Mid(MD0(i), 9, 2) & "  " & Mid(MD0(i), 11, 2) & "  " & Mid(MD0(i), 13, 2) & "  " & Mid(MD0(i), 15, 2) & "  " & Mid(MD0(i), 17, 2) & "  " & Mid(MD0(i), 19, 2) & "  " & Mid(MD0(i), 21, 2) & "  " & Mid(MD0(i), 24, 2) & "  " & Mid(MD0(i), 26, 2) & "<br>"
                 Next
                 ret = txt
             Case 14
