@@ -1,4 +1,3 @@
-Imports WindowsApplication1.MiveLix
 Partial Public Class Form3
     Inherits System.Windows.Forms.Form
 
