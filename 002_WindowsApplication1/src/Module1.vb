@@ -169,11 +169,11 @@ Module Module1
         Next
         Exploid_Put = Redy_ + 1
     End Function
-    Function Create_DB(ByRef Command_Renamed As String, ByRef Path As String, ByVal lo As String, ByVal pa As String) As String
+    Function Create_DB(ByRef Commands As String, ByRef Path As String, ByVal lo As String, ByVal pa As String) As String
 
         Dim NoteBd As String
         Dim NotePut As String
-        If Command_Renamed = "" Then Create_DB = "" : Exit Function
+        If Commands = "" Then Create_DB = "" : Exit Function
         Path = Replace(Path, "/", "\")
         ' Path is ByRef, so the caller gets back the normalised path with a trailing backslash.
         If Mid(Path, Len(Path)) <> "\" Then Path = Path & "\"
@@ -181,12 +181,12 @@ Module Module1
         If MiveLix.DirectoryE(Path) = False Then MsgBox("Не верно указан путь, где должен быть создана база данных. Пример: C:\db\", MsgBoxStyle.Exclamation, ("")) : Create_DB = "" : Exit Function
         NoteBd = ""
         For X = 1 To 1000
-            ' Command_Renamed is ByRef and gets consumed here. Example: "a, b" becomes
+            ' Commands is ByRef and gets consumed here. Example: "a, b" becomes
             ' "a","b","endbilding" after spaces are removed, and the caller's variable is left
             ' holding "b".
-            If InStr(Command_Renamed, ",") = 0 Then NoteBd = NoteBd & """" & Command_Renamed & """,""endbilding""" : Exit For
-            NoteBd = NoteBd & """" & Mid(Command_Renamed, 1, InStr(Command_Renamed, ",") - 1) & ""","
-            Command_Renamed = Right(Command_Renamed, Len(Command_Renamed) - InStr(Command_Renamed, ","))
+            If InStr(Commands, ",") = 0 Then NoteBd = NoteBd & """" & Commands & """,""endbilding""" : Exit For
+            NoteBd = NoteBd & """" & Mid(Commands, 1, InStr(Commands, ",") - 1) & ""","
+            Commands = Right(Commands, Len(Commands) - InStr(Commands, ","))
         Next
         ' The file name is built from Now() with dots, colons and slashes removed.
         NotePut = Replace(Replace(Replace(Now(), ".", ""), ":", ""), "/", "") & ".txt"
