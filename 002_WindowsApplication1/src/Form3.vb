@@ -2,7 +2,7 @@ Partial Public Class Form3
     Inherits System.Windows.Forms.Form
 
     Sub SLK(ByVal a As Integer)
-        Dim XmlNode As Integer
+        Dim StatPos As Integer
         Dim i As Integer
         Dim j As Integer
         Dim Tmp As String
@@ -73,36 +73,36 @@ Partial Public Class Form3
         ListDo(1) = MiveLix.ReadTab("", 2, j, 14)
 
 
-        XmlNode = 1
+        StatPos = 1
         i = 0
 
         ' Each total is the base value plus the same position from all five slots. For example,
         ' base 10 with 2, 0, 1, 0, 3 gives 16.
-        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), XmlNode)) + CInt(Exploid(":", tmpStr(1), XmlNode)) + CInt(Exploid(":", tmpStr(2), XmlNode)) + CInt(Exploid(":", tmpStr(3), XmlNode)) + CInt(Exploid(":", tmpStr(4), XmlNode))
-        XmlNode = 2
+        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), StatPos)) + CInt(Exploid(":", tmpStr(1), StatPos)) + CInt(Exploid(":", tmpStr(2), StatPos)) + CInt(Exploid(":", tmpStr(3), StatPos)) + CInt(Exploid(":", tmpStr(4), StatPos))
+        StatPos = 2
         i = 1
 
-        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), XmlNode)) + CInt(Exploid(":", tmpStr(1), XmlNode)) + CInt(Exploid(":", tmpStr(2), XmlNode)) + CInt(Exploid(":", tmpStr(3), XmlNode)) + CInt(Exploid(":", tmpStr(4), XmlNode))
-        XmlNode = 3
+        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), StatPos)) + CInt(Exploid(":", tmpStr(1), StatPos)) + CInt(Exploid(":", tmpStr(2), StatPos)) + CInt(Exploid(":", tmpStr(3), StatPos)) + CInt(Exploid(":", tmpStr(4), StatPos))
+        StatPos = 3
         i = 2
 
-        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), XmlNode)) + CInt(Exploid(":", tmpStr(1), XmlNode)) + CInt(Exploid(":", tmpStr(2), XmlNode)) + CInt(Exploid(":", tmpStr(3), XmlNode)) + CInt(Exploid(":", tmpStr(4), XmlNode))
-        XmlNode = 4
+        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), StatPos)) + CInt(Exploid(":", tmpStr(1), StatPos)) + CInt(Exploid(":", tmpStr(2), StatPos)) + CInt(Exploid(":", tmpStr(3), StatPos)) + CInt(Exploid(":", tmpStr(4), StatPos))
+        StatPos = 4
         i = 3
 
-        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), XmlNode)) + CInt(Exploid(":", tmpStr(1), XmlNode)) + CInt(Exploid(":", tmpStr(2), XmlNode)) + CInt(Exploid(":", tmpStr(3), XmlNode)) + CInt(Exploid(":", tmpStr(4), XmlNode))
-        XmlNode = 5
+        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), StatPos)) + CInt(Exploid(":", tmpStr(1), StatPos)) + CInt(Exploid(":", tmpStr(2), StatPos)) + CInt(Exploid(":", tmpStr(3), StatPos)) + CInt(Exploid(":", tmpStr(4), StatPos))
+        StatPos = 5
         i = 4
 
-        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), XmlNode)) + CInt(Exploid(":", tmpStr(1), XmlNode)) + CInt(Exploid(":", tmpStr(2), XmlNode)) + CInt(Exploid(":", tmpStr(3), XmlNode)) + CInt(Exploid(":", tmpStr(4), XmlNode))
-        XmlNode = 6
+        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), StatPos)) + CInt(Exploid(":", tmpStr(1), StatPos)) + CInt(Exploid(":", tmpStr(2), StatPos)) + CInt(Exploid(":", tmpStr(3), StatPos)) + CInt(Exploid(":", tmpStr(4), StatPos))
+        StatPos = 6
         i = 5
 
-        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), XmlNode)) + CInt(Exploid(":", tmpStr(1), XmlNode)) + CInt(Exploid(":", tmpStr(2), XmlNode)) + CInt(Exploid(":", tmpStr(3), XmlNode)) + CInt(Exploid(":", tmpStr(4), XmlNode))
-        XmlNode = 7
+        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), StatPos)) + CInt(Exploid(":", tmpStr(1), StatPos)) + CInt(Exploid(":", tmpStr(2), StatPos)) + CInt(Exploid(":", tmpStr(3), StatPos)) + CInt(Exploid(":", tmpStr(4), StatPos))
+        StatPos = 7
         i = 6
 
-        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), XmlNode)) + CInt(Exploid(":", tmpStr(1), XmlNode)) + CInt(Exploid(":", tmpStr(2), XmlNode)) + CInt(Exploid(":", tmpStr(3), XmlNode)) + CInt(Exploid(":", tmpStr(4), XmlNode))
+        ListDo(i) = CInt(ListDo(i)) + CInt(Exploid(":", tmpStr(0), StatPos)) + CInt(Exploid(":", tmpStr(1), StatPos)) + CInt(Exploid(":", tmpStr(2), StatPos)) + CInt(Exploid(":", tmpStr(3), StatPos)) + CInt(Exploid(":", tmpStr(4), StatPos))
 
 
         i = 0
@@ -134,7 +134,7 @@ Partial Public Class Form3
         bot.BackColor = Color.DodgerBlue
 
         Dim mySplit As String
-        Dim XmlStart As Integer
+        Dim ItemRow As Integer
 
 
         ' At most 101 names fit in ListArmor.
@@ -148,7 +148,7 @@ Partial Public Class Form3
         ' Only one loop runs. Slot 1 falls into the attack loop, and the other slots jump to their
         ' own. Each loop leaves for Next5 when FindCell returns 0 or -1, so i ends as the number
         ' of names found.
-        If a = 1 Then XmlStart = 0 'атакующее
+        If a = 1 Then ItemRow = 0 'атакующее
         If a = 2 Then GoTo Next1 'дополнительное
         If a = 3 Then GoTo Next2 'двигательное
         If a = 4 Then GoTo Next3  'доп силовые
@@ -159,57 +159,57 @@ Partial Public Class Form3
             sLine = 0
             mySplit = "атака"
 
-            XmlStart = MiveLix.FindCell(txt, sLine, mySplit, XmlStart)
-            If XmlStart = 0 Or XmlStart = -1 Then GoTo Next5
-            ListArmor(i) = MiveLix.ReadCell("", 1, XmlStart)
+            ItemRow = MiveLix.FindCell(txt, sLine, mySplit, ItemRow)
+            If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
+            ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
         End While
 Next1: i = 0
-        XmlStart = 0 'доп
+        ItemRow = 0 'доп
         While 1 = 1
             txt = "type"
             sLine = 0
             mySplit = "дополнение"
 
-            XmlStart = MiveLix.FindCell(txt, sLine, mySplit, XmlStart)
-            If XmlStart = 0 Or XmlStart = -1 Then GoTo Next5
-            ListArmor(i) = MiveLix.ReadCell("", 1, XmlStart)
+            ItemRow = MiveLix.FindCell(txt, sLine, mySplit, ItemRow)
+            If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
+            ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
         End While
 Next2: i = 0
-        XmlStart = 0 'двигательное
+        ItemRow = 0 'двигательное
         While 1 = 1
             txt = "type"
             sLine = 0
             mySplit = "перемещение"
 
-            XmlStart = MiveLix.FindCell(txt, sLine, mySplit, XmlStart)
-            If XmlStart = 0 Or XmlStart = -1 Then GoTo Next5
-            ListArmor(i) = MiveLix.ReadCell("", 1, XmlStart)
+            ItemRow = MiveLix.FindCell(txt, sLine, mySplit, ItemRow)
+            If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
+            ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
         End While
 Next3: i = 0
-        XmlStart = 0 'доп силовые 
+        ItemRow = 0 'доп силовые 
         While 1 = 1
             txt = "type"
             sLine = 0
             mySplit = "модули"
 
-            XmlStart = MiveLix.FindCell(txt, sLine, mySplit, XmlStart)
-            If XmlStart = 0 Or XmlStart = -1 Then GoTo Next5
-            ListArmor(i) = MiveLix.ReadCell("", 1, XmlStart)
+            ItemRow = MiveLix.FindCell(txt, sLine, mySplit, ItemRow)
+            If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
+            ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
         End While
 Next4: i = 0
-        XmlStart = 0 'защитный
+        ItemRow = 0 'защитный
         While 1 = 1
             txt = "type"
             sLine = 0
             mySplit = "защита"
 
-            XmlStart = MiveLix.FindCell(txt, sLine, mySplit, XmlStart)
-            If XmlStart = 0 Or XmlStart = -1 Then GoTo Next5
-            ListArmor(i) = MiveLix.ReadCell("", 1, XmlStart)
+            ItemRow = MiveLix.FindCell(txt, sLine, mySplit, ItemRow)
+            If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
+            ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
         End While
 
@@ -223,7 +223,7 @@ Next5:  MiveLix.OffConnect()
         ProgressBar1.Value = 1
         ProgressBar1.Maximum = i
 
-        Dim XmlLine As Integer
+        Dim FileRow As Integer
 
 
         Tmp = ""
@@ -240,17 +240,17 @@ Next5:  MiveLix.OffConnect()
             While 1 = 1
                 ' Passing the previous match as the start continues the search past it, so every
                 ' row with this name gets listed.
-                XmlLine = MiveLix.FindCell("", 1, ListArmor(j), XmlLine)
+                FileRow = MiveLix.FindCell("", 1, ListArmor(j), FileRow)
                 ' Reset to 0 so the search for the next name starts from the top instead of after
                 ' this name's last match.
-                If XmlLine = 0 Or XmlLine = -1 Then XmlLine = 0 : GoTo End1
+                If FileRow = 0 Or FileRow = -1 Then FileRow = 0 : GoTo End1
 
-                Tmp = MiveLix.ReadCell("", 4, XmlLine)
+                Tmp = MiveLix.ReadCell("", 4, FileRow)
                 ' Field 2 of column 4 holds the owner or "none". A match records the installed
                 ' item in Label34, which LinkLabel9 checks before removing anything.
                 If Exploid("*", Tmp, 2) = UserName Then
-                    Label33.Text = "У этого игрока установлено : " & MiveLix.ReadCell("", 1, XmlLine)
-                    Label34.Text = MiveLix.ReadCell("", 1, XmlLine)
+                    Label33.Text = "У этого игрока установлено : " & MiveLix.ReadCell("", 1, FileRow)
+                    Label34.Text = MiveLix.ReadCell("", 1, FileRow)
                 End If
 
 
@@ -273,7 +273,7 @@ Next5:  MiveLix.OffConnect()
                 ' The name is cut to 20 characters and padded to 21 columns so the stats start at
                 ' a fixed column. The handlers recover the name with RTrim(Mid(..., 1, 20)), so
                 ' only the first 20 characters serve as the lookup key.
-                ListBox2.Items.Add(Mid(MiveLix.ReadCell("", 1, XmlLine), 1, 20) & Space(21 - Len(Mid(MiveLix.ReadCell("", 1, XmlLine), 1, 20))) & "" & HelpText)
+                ListBox2.Items.Add(Mid(MiveLix.ReadCell("", 1, FileRow), 1, 20) & Space(21 - Len(Mid(MiveLix.ReadCell("", 1, FileRow), 1, 20))) & "" & HelpText)
             End While
 End1:       ProgressBar1.Value = j
         Next
@@ -292,41 +292,41 @@ fin:    MiveLix.OffConnect()
         Dim Del As MsgBoxResult
 
 
-        Dim XmlStart As Integer
+        Dim Row As Integer
         Dim Tmp As String
         Dim ZamStr As String
 
-        Dim XmlNode As Integer
+        Dim RowCount As Integer
 
         Del = MsgBox("Убрать из списка игрока " & UserName, MsgBoxStyle.YesNo, "Del User")
         If Del = MsgBoxResult.No Then Exit Sub
         Call Activ("player_t")
-        XmlStart = MiveLix.FindCell("", 1, UserName, 0)
+        Row = MiveLix.FindCell("", 1, UserName, 0)
         ' When the player is missing, the flow still reaches fin, so the name is also removed from
         ' Grup and UserName is cleared.
-        If XmlStart = 0 Or XmlStart = -1 Then LogError("Нет такого выражения ошибка #5123 UserName=" & UserName) : GoTo fin
-        MiveLix.DelCell(XmlStart)
+        If Row = 0 Or Row = -1 Then LogError("Нет такого выражения ошибка #5123 UserName=" & UserName) : GoTo fin
+        MiveLix.DelCell(Row)
 
         MiveLix.OffConnect()
 
         Call Activ("files_t")
 
-        XmlNode = MiveLix.Status(7)
+        RowCount = MiveLix.Status(7)
         ProgressBar1.Visible = True
         ProgressBar1.Value = 1
-        ProgressBar1.Maximum = XmlNode
-        For XmlStart = 1 To XmlNode
-            If MiveLix.ReadCell("", 3, XmlStart) = "bin" Then
-                Tmp = MiveLix.ReadCell("", 4, XmlStart)
+        ProgressBar1.Maximum = RowCount
+        For Row = 1 To RowCount
+            If MiveLix.ReadCell("", 3, Row) = "bin" Then
+                Tmp = MiveLix.ReadCell("", 4, Row)
                 If Exploid("*", Tmp, 2) = UserName Then
                     ' Only the owner field is cleared. The stats and the third field are kept, so
                     ' the item returns to the free list.
                     ZamStr = Exploid("*", Tmp, 1) & "*none*" & Exploid("*", Tmp, 3)
-                    Call MiveLix.EditCell("", 4, XmlStart, ZamStr)
+                    Call MiveLix.EditCell("", 4, Row, ZamStr)
                 End If
             End If
 
-            ProgressBar1.Value = XmlStart
+            ProgressBar1.Value = Row
         Next
 
         ProgressBar1.Visible = False
@@ -336,8 +336,8 @@ fin:    MiveLix.OffConnect()
 
         ' This compares against UserName before it is cleared below. Grup holds six entries, 0 to
         ' 5.
-        For XmlStart = 0 To 5
-            If Grup(XmlStart) = UserName Then Grup(XmlStart) = ""
+        For Row = 0 To 5
+            If Grup(Row) = UserName Then Grup(Row) = ""
         Next
         UserName = ""
     End Sub
@@ -462,9 +462,9 @@ fin:    MiveLix.OffConnect()
             Label33.Text = "Используется другим игроком"
             Label30.Text = ""
         End Try
-        Call subsub()
+        Call CompareStats()
     End Sub
-    Sub subsub()
+    Sub CompareStats()
         Dim para As Integer
         Dim B() As String
         Dim B1() As String
