@@ -149,7 +149,7 @@ Partial Public Class Form7
             com(8) -= 62
             AddPain("hp plus", "com")
         End If
-        ' Refreshes only the short view. Timer1 redraws the full stats on its next tick when bilko
+        ' Refreshes only the short view. Timer1 redraws the full stats on its next tick when fullView
         ' is set.
         Label3.Text = "" & gam(0) & vbCr & "Воля:: " & gam(2) & "/" & gam(1) & vbCr & "Спас:: " & gam(9) & "/" & gam(8)
         Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1)
@@ -263,9 +263,9 @@ Partial Public Class Form7
         Label3.ForeColor = Color.Black
         Label3.Text = "" & gam(0) & vbCr & "Воля:: " & gam(2) & "/" & gam(1) & vbCr & "Спас:: " & gam(9) & "/" & gam(8)
         Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1)
-        ' When bilko is set, the extended view replaces the short one and adds the stat slots 3 to
+        ' When fullView is set, the extended view replaces the short one and adds the stat slots 3 to
         ' 7 for both sides.
-        If bilko = True Then
+        If fullView = True Then
             Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1) & vbCr & "Спас:: " & com(9) & "/" & com(8) & vbCr & "Логика:: " & com(3) & vbCr & "Знание ПК:: " & com(4) & vbCr & "Математика:: " & com(5) & vbCr & "Активность:: " & com(6) & vbCr & "Пасивность:: " & com(7)
             Label3.Text = "" & gam(0) & vbCr & "Воля:: " & gam(2) & "/" & gam(1) & vbCr & "Спас:: " & gam(9) & "/" & gam(8) & vbCr & "Логика:: " & gam(3) & vbCr & "Знание ПК:: " & gam(4) & vbCr & "Математика:: " & gam(5) & vbCr & "Активность:: " & gam(6) & vbCr & "Пасивность:: " & gam(7)
         End If

@@ -6,7 +6,7 @@ Partial Public Class Form7
     Dim PainCom(8) As String
     Dim gam(10) As String
     Dim com(9) As String
-    Dim bilko As Boolean
+    Dim fullView As Boolean
     Dim ATKUP_YOU As Integer
     Dim ATKUP_com As Integer
 
@@ -32,7 +32,7 @@ Partial Public Class Form7
                 Case "111_Опознание I"
                     Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1) & vbCr & "Спас:: " & com(9) & "/" & com(8) & vbCr & "Логика:: " & com(3) & vbCr & "Знание ПК:: " & com(4) & "" & vbCr & "Математика:: " & com(5) & "" & vbCr & "Активность:: " & com(6) & vbCr & "Пасивность:: " & com(7)
                 Case "22_ОпознаниеII"
-                    bilko = True
+                    fullView = True
                     Label4.Text = "" & com(0) & vbCr & "Воля:: " & com(2) & "/" & com(1) & vbCr & "Спас:: " & com(9) & "/" & com(8) & vbCr & "Логика:: " & com(3) & vbCr & "Знание ПК:: " & com(4) & "" & vbCr & "Математика:: " & com(5) & "" & vbCr & "Активность:: " & com(6) & vbCr & "Пасивность:: " & com(7)
                     Label3.Text = "" & gam(0) & vbCr & "Воля:: " & gam(2) & "/" & gam(1) & vbCr & "Спас:: " & gam(9) & "/" & gam(8) & vbCr & "Логика:: " & gam(3) & vbCr & "Знание ПК:: " & gam(4) & "" & vbCr & "Математика:: " & gam(5) & "" & vbCr & "Активность:: " & gam(6) & vbCr & "Пасивность:: " & gam(7)
                 Case "15_УменьшитьАКТ"

@@ -13,7 +13,7 @@ Partial Public Class Form7
     Friend WithEvents RadioButton14 As System.Windows.Forms.RadioButton
 
     Sub GTatak(ByVal a As Boolean)
-        Dim vred_com, vered_you, obverona_im_u, oboroma_im_com As Integer
+        Dim vred_com, oborona_im_u, vred_you, oboroma_im_com As Integer
         Dim vred_u As Integer = 8
         vred_com = (CInt(com(6)) + ATKUP_com) * 3
         ' The computer's hit is reduced by a roll from gam(7)+def_you to 2*gam(7)-1+def_you. With
@@ -26,10 +26,10 @@ Partial Public Class Form7
         ' stays as it is.
         If vred_com < oboroma_im_com Then potik_u = gam(1)
         '______________________________________________________________________________________
-        obverona_im_u = (CInt(gam(6)) + ATKUP_YOU) * 3
-        vered_you = Int(Rnd() * CInt(com(7))) + (CInt(com(7)) + def_com)
-        Dim Potik As Integer = CInt(com(1)) - (obverona_im_u + vred_u - vered_you)
-        If obverona_im_u < vered_you Then Potik = com(1)
+        vred_you = (CInt(gam(6)) + ATKUP_YOU) * 3
+        oborona_im_u = Int(Rnd() * CInt(com(7))) + (CInt(com(7)) + def_com)
+        Dim Potik As Integer = CInt(com(1)) - (vred_you + vred_u - oborona_im_u)
+        If vred_you < oborona_im_u Then Potik = com(1)
         'atak_def y_=0 c=1
         'com  c_=0 y=1
         Dim vibor_atak(5) As Boolean
