@@ -11,7 +11,7 @@ Public Class Form9
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
     End Sub
-    Dim lox(100) As String
+    Dim slotTags(100) As String
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ProgressBar1.Value += 1
@@ -42,11 +42,11 @@ Public Class Form9
         fixMessages(9) = "Удалены странные ключи доступа"
         fixMessages(10) = "Фарсирование индексации файлов"
         ' Value is 1 to 100 here; an untagged slot adds no line and changes no counter.
-        If lox(ProgressBar1.Value) <> "" Then
-            If lox(ProgressBar1.Value) = "disk" Then
+        If slotTags(ProgressBar1.Value) <> "" Then
+            If slotTags(ProgressBar1.Value) = "disk" Then
                 Label2.Text = diskMessages(Int(Rnd() * 11) + 0) & vbCr & Label2.Text
                 DiskError -= 1
-            ElseIf lox(ProgressBar1.Value) = "fix" Then
+            ElseIf slotTags(ProgressBar1.Value) = "fix" Then
                 Label2.Text = fixMessages(Int(Rnd() * 11) + 0) & vbCr & Label2.Text
                 fixError -= 1
             End If
@@ -63,15 +63,15 @@ Public Class Form9
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         ' A run tags only the errors left now; the last run's tags are already counted.
-        ReDim lox(100)
+        ReDim slotTags(100)
         For i As Integer = 1 To fixError
             ' Slots 1 to 100 match the values the timer reads; a repeated slot is overwritten, so
             ' fewer tags than fixError may land.
-            lox(Int(Rnd() * 100) + 1) = "fix"
+            slotTags(Int(Rnd() * 100) + 1) = "fix"
         Next
         For i As Integer = 1 To DiskError
             ' Runs after the fix loop, so a disk tag replaces a fix tag in the same slot.
-            lox(Int(Rnd() * 100) + 1) = "disk"
+            slotTags(Int(Rnd() * 100) + 1) = "disk"
         Next
         ' Stays disabled until the run ends, so the timer cannot be started twice.
         Button1.Enabled = False
