@@ -25,9 +25,7 @@ Partial Public Class Form3
         Next
 
         Dim txt As String
-        Dim sLine, XmlSn As Integer
-
-        Dim ArmorListBot() As String
+        Dim sLine As Integer
 
         Dim HelpText As String
 
@@ -40,12 +38,6 @@ Partial Public Class Form3
 
         Dim ListDo() As String
         ReDim ListDo(10)
-
-        txt = ""
-        sLine = 2
-        ' Slots 1..5 map to player columns 17..21, the same columns that are read into tmpStr.
-        XmlSn = 16 + SKD_Step
-        ArmorListBot = Split(Exploid("*", MiveLix.ReadTab(txt, sLine, j, XmlSn), 1), ":")
 
 
         Label26.Text = ""
@@ -506,7 +498,7 @@ fin:    MiveLix.OffConnect()
 
     Private Sub LinkLabel9_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel9.LinkClicked
         ' SLK fills Label34 only when this player owns a listed item for the current slot.
-        If Label34.Text = "" Then Dim Rez As String : Rez = Mid(ListBox2.Text, 40) : Label33.Text = "У этого игрока ничего не установлено" : Exit Sub
+        If Label34.Text = "" Then Label33.Text = "У этого игрока ничего не установлено" : Exit Sub
         If ListBox2.Text = "" Then
             Label33.Text = "Выберете из списка любой элемент !"
             Exit Sub

@@ -385,12 +385,9 @@ dd:
 
             ListBox7.Items.Clear()
             Activ("player_t")
-            Dim str As String
-            Dim buf(9) As String
 
             Dim a, i As Integer
             a = Status(7)
-            str = ""
             For i = 1 To a
                 ListBox7.Items.Add(ReadCell("", 1, i))
             Next
@@ -413,12 +410,9 @@ dd:
         ListBox7.Items.Clear()
 
         Activ("player_t")
-        Dim str As String
-        Dim buf(9) As String
 
         Dim a, i As Integer
         a = Status(7)
-        str = ""
         For i = 1 To a
             ListBox7.Items.Add(ReadCell("", 1, i))
         Next
