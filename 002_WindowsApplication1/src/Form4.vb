@@ -208,7 +208,7 @@ en:
         ' Four random digits, each 0 to 8, joined as text. For example 3, 7, 0 and 8 give "3708",
         ' so the file is named "<item>_3708". The same suffix is reused in the player slot and in
         ' the file owner entry.
-        ip = Int(Rnd() * 9) + 0 & Int(Rnd() * 9) + 0 & Int(Rnd() * 9) + 0 & Int(Rnd() * 9) + 0
+        ip = Int(Rnd() * 9) & Int(Rnd() * 9) & Int(Rnd() * 9) & Int(Rnd() * 9)
 
         Dim r As Integer
         r = EditCell("", 1, 0, strSend(1) & "_" & ip)

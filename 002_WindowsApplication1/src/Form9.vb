@@ -44,10 +44,10 @@ Public Class Form9
         ' Value is 1 to 100 here; an untagged slot adds no line and changes no counter.
         If slotTags(ProgressBar1.Value) <> "" Then
             If slotTags(ProgressBar1.Value) = "disk" Then
-                Label2.Text = diskMessages(Int(Rnd() * 11) + 0) & vbCr & Label2.Text
+                Label2.Text = diskMessages(Int(Rnd() * 11)) & vbCr & Label2.Text
                 DiskError -= 1
             ElseIf slotTags(ProgressBar1.Value) = "fix" Then
-                Label2.Text = fixMessages(Int(Rnd() * 11) + 0) & vbCr & Label2.Text
+                Label2.Text = fixMessages(Int(Rnd() * 11)) & vbCr & Label2.Text
                 fixError -= 1
             End If
         End If
