@@ -125,7 +125,7 @@ Partial Public Class Form3
         bot = Choose(a, Button7, Button8, Button9, Button11, Button10)
         bot.BackColor = Color.DodgerBlue
 
-        Dim mySplit As String
+        Dim itemType As String
         Dim ItemRow As Integer
 
 
@@ -149,9 +149,9 @@ Partial Public Class Form3
         While 1 = 1
             txt = "type"
             sLine = 0
-            mySplit = "атака"
+            itemType = "атака"
 
-            ItemRow = MiveLix.FindCell(txt, sLine, mySplit, ItemRow)
+            ItemRow = MiveLix.FindCell(txt, sLine, itemType, ItemRow)
             If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
             ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
@@ -161,9 +161,9 @@ Next1: i = 0
         While 1 = 1
             txt = "type"
             sLine = 0
-            mySplit = "дополнение"
+            itemType = "дополнение"
 
-            ItemRow = MiveLix.FindCell(txt, sLine, mySplit, ItemRow)
+            ItemRow = MiveLix.FindCell(txt, sLine, itemType, ItemRow)
             If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
             ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
@@ -173,9 +173,9 @@ Next2: i = 0
         While 1 = 1
             txt = "type"
             sLine = 0
-            mySplit = "перемещение"
+            itemType = "перемещение"
 
-            ItemRow = MiveLix.FindCell(txt, sLine, mySplit, ItemRow)
+            ItemRow = MiveLix.FindCell(txt, sLine, itemType, ItemRow)
             If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
             ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
@@ -185,9 +185,9 @@ Next3: i = 0
         While 1 = 1
             txt = "type"
             sLine = 0
-            mySplit = "модули"
+            itemType = "модули"
 
-            ItemRow = MiveLix.FindCell(txt, sLine, mySplit, ItemRow)
+            ItemRow = MiveLix.FindCell(txt, sLine, itemType, ItemRow)
             If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
             ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
@@ -197,9 +197,9 @@ Next4: i = 0
         While 1 = 1
             txt = "type"
             sLine = 0
-            mySplit = "защита"
+            itemType = "защита"
 
-            ItemRow = MiveLix.FindCell(txt, sLine, mySplit, ItemRow)
+            ItemRow = MiveLix.FindCell(txt, sLine, itemType, ItemRow)
             If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
             ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1

@@ -203,15 +203,15 @@ en:
         Dim str2 As String
         str2 = ""
 
-        Dim ip As String
+        Dim suffix As String
         Activ("files_t")
         ' Four random digits, each 0 to 8, joined as text. For example 3, 7, 0 and 8 give "3708",
         ' so the file is named "<item>_3708". The same suffix is reused in the player slot and in
         ' the file owner entry.
-        ip = Int(Rnd() * 9) & Int(Rnd() * 9) & Int(Rnd() * 9) & Int(Rnd() * 9)
+        suffix = Int(Rnd() * 9) & Int(Rnd() * 9) & Int(Rnd() * 9) & Int(Rnd() * 9)
 
         Dim r As Integer
-        r = EditCell("", 1, 0, strSend(1) & "_" & ip)
+        r = EditCell("", 1, 0, strSend(1) & "_" & suffix)
 
         ' The file size is the price divided by 16, rounded down. A price of 100 gives 6.
         EditCell("", 2, r, Int(CInt(strSend(2)) / 16))
@@ -219,7 +219,7 @@ en:
 
         If CheckBox1.Checked = True Then
 
-            EditCell("", 4, r, strSend(4) & "*" & userData & "*" & strSend(1) & "_" & ip)
+            EditCell("", 4, r, strSend(4) & "*" & userData & "*" & strSend(1) & "_" & suffix)
             OffConnect()
             Activ("player_t")
             Dim x As Integer
@@ -235,7 +235,7 @@ en:
             ' Only then does the cleanup after dd run.
             If Exploid("*", str2, 3) <> "" Then str = str2
 
-            EditTab("", 2, x, 16 + intSam, strSend(4) & "*" & userData & "*" & strSend(1) & "_" & ip)
+            EditTab("", 2, x, 16 + intSam, strSend(4) & "*" & userData & "*" & strSend(1) & "_" & suffix)
 
         Else
             EditCell("", 4, r, strSend(4) & "*none*")
