@@ -19,15 +19,12 @@ Partial Public Class Form3
 
         Dim a() As Integer
         Dim i, j, k2, h As Integer
-        Dim fk As String
-        fk = ""
-        k2 = FindCell(fk, 1, UserName, 0)
+        k2 = FindCell("", 1, UserName, 0)
         ' A result of 0 or -1 means no record for UserName, and then nothing is written.
         If k2 = 0 Or k2 = -1 Then
             LogError("Нет такого выражения ошибка #51d3 a=" & UserName)
         Else
-            fk = ""
-            h = CInt(ReadTab(fk, 2, k2, 7))
+            h = CInt(ReadTab("", 2, k2, 7))
 
             ReDim a(10)
 

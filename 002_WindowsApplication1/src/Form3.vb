@@ -24,14 +24,9 @@ Partial Public Class Form3
             CType(Choose(j + 1, La1, La2, La3, La4, La5, La6, La7), Label).Visible = False
         Next
 
-        Dim txt As String
-        Dim sLine As Integer
-
         Dim HelpText As String
 
-        txt = ""
-        sLine = 1
-        j = MiveLix.FindCell(txt, sLine, UserName, 0)
+        j = MiveLix.FindCell("", 1, UserName, 0)
 
         ' A result of 0 or -1 means no match; fin still closes the connection.
         If j = 0 Or j = -1 Then GoTo fin
@@ -125,7 +120,6 @@ Partial Public Class Form3
         bot = Choose(a, Button7, Button8, Button9, Button11, Button10)
         bot.BackColor = Color.DodgerBlue
 
-        Dim itemType As String
         Dim ItemRow As Integer
 
 
@@ -147,11 +141,7 @@ Partial Public Class Form3
         If a = 5 Then GoTo Next4 'защитный
 
         While 1 = 1
-            txt = "type"
-            sLine = 0
-            itemType = "атака"
-
-            ItemRow = MiveLix.FindCell(txt, sLine, itemType, ItemRow)
+            ItemRow = MiveLix.FindCell("type", 0, "атака", ItemRow)
             If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
             ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
@@ -159,11 +149,7 @@ Partial Public Class Form3
 Next1: i = 0
         ItemRow = 0 'доп
         While 1 = 1
-            txt = "type"
-            sLine = 0
-            itemType = "дополнение"
-
-            ItemRow = MiveLix.FindCell(txt, sLine, itemType, ItemRow)
+            ItemRow = MiveLix.FindCell("type", 0, "дополнение", ItemRow)
             If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
             ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
@@ -171,11 +157,7 @@ Next1: i = 0
 Next2: i = 0
         ItemRow = 0 'двигательное
         While 1 = 1
-            txt = "type"
-            sLine = 0
-            itemType = "перемещение"
-
-            ItemRow = MiveLix.FindCell(txt, sLine, itemType, ItemRow)
+            ItemRow = MiveLix.FindCell("type", 0, "перемещение", ItemRow)
             If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
             ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
@@ -183,11 +165,7 @@ Next2: i = 0
 Next3: i = 0
         ItemRow = 0 'доп силовые 
         While 1 = 1
-            txt = "type"
-            sLine = 0
-            itemType = "модули"
-
-            ItemRow = MiveLix.FindCell(txt, sLine, itemType, ItemRow)
+            ItemRow = MiveLix.FindCell("type", 0, "модули", ItemRow)
             If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
             ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
@@ -195,11 +173,7 @@ Next3: i = 0
 Next4: i = 0
         ItemRow = 0 'защитный
         While 1 = 1
-            txt = "type"
-            sLine = 0
-            itemType = "защита"
-
-            ItemRow = MiveLix.FindCell(txt, sLine, itemType, ItemRow)
+            ItemRow = MiveLix.FindCell("type", 0, "защита", ItemRow)
             If ItemRow = 0 Or ItemRow = -1 Then GoTo Next5
             ListArmor(i) = MiveLix.ReadCell("", 1, ItemRow)
             i += 1
@@ -358,8 +332,7 @@ fin:    MiveLix.OffConnect()
             Exit Sub
         End If
 
-        a1 = ""
-        UAD_Player = MiveLix.ReadCell(a1, 4, sida)
+        UAD_Player = MiveLix.ReadCell("", 4, sida)
 
         ' An item owned by anyone, including this player, is refused.
         If Exploid("*", UAD_Player, 2) <> "none" Then
@@ -508,7 +481,6 @@ fin:    MiveLix.OffConnect()
 
         Dim UAD_Server As String
         Dim UAD_Player As String
-        Dim a1 As String
         Dim sp As Integer
 
         ' The item removed is the one installed in this slot (Label34), whichever row is selected.
@@ -522,8 +494,7 @@ fin:    MiveLix.OffConnect()
             Exit Sub
         End If
 
-        a1 = ""
-        UAD_Player = MiveLix.ReadCell(a1, 4, sida)
+        UAD_Player = MiveLix.ReadCell("", 4, sida)
 
         ' An item that already has no owner cannot be removed.
         If Exploid("*", UAD_Player, 2) = "none" Then

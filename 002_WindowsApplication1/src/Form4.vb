@@ -51,7 +51,6 @@ Public Class Form4
         Activ("item")
         Dim sz As String
         sz = "                    "
-        Dim str As String
         Dim i, d As Integer
         i = 0
         d = 0
@@ -65,9 +64,8 @@ Public Class Form4
 
 attak:
         Do
-            str = "type"
             ' d is passed back on each round. The loop ends when it returns 0 or -1.
-            d = FindCell(str, 0, "атака", d)
+            d = FindCell("type", 0, "атака", d)
             If d = 0 Or d = -1 Then Exit Do
             ' Row i of ttc follows the list box item index, so SelectedIndex later finds the
             ' item's parameters. The placeholder line is cleared before loading, which keeps them
@@ -84,8 +82,7 @@ dop:
         i = 0
         d = 0
         Do
-            str = "type"
-            d = FindCell(str, 0, "дополнение", d)
+            d = FindCell("type", 0, "дополнение", d)
             If d = 0 Or d = -1 Then Exit Do
             ttc(2, i) = ReadCell("param", 1, d)
             ListBox2.Items.Add(ReadCell("", 1, d) & Mid(sz, Len(ReadCell("", 1, d))) & ReadCell("", 2, d))
@@ -97,8 +94,7 @@ move:
         i = 0
         d = 0
         Do
-            str = "type"
-            d = FindCell(str, 0, "перемещение", d)
+            d = FindCell("type", 0, "перемещение", d)
             If d = 0 Or d = -1 Then Exit Do
             ttc(3, i) = ReadCell("param", 1, d)
             ListBox3.Items.Add(ReadCell("", 1, d) & Mid(sz, Len(ReadCell("", 1, d))) & ReadCell("", 2, d))
@@ -110,8 +106,7 @@ module_:
         i = 0
         d = 0
         Do
-            str = "type"
-            d = FindCell(str, 0, "модули", d)
+            d = FindCell("type", 0, "модули", d)
             If d = 0 Or d = -1 Then Exit Do
             ttc(4, i) = ReadCell("param", 1, d)
             ListBox4.Items.Add(ReadCell("", 1, d) & Mid(sz, Len(ReadCell("", 1, d))) & ReadCell("", 2, d))
@@ -123,8 +118,7 @@ sdef:
         i = 0
         d = 0
         Do
-            str = "type"
-            d = FindCell(str, 0, "защита", d)
+            d = FindCell("type", 0, "защита", d)
 
             If d = 0 Or d = -1 Then Exit Do
             ttc(5, i) = ReadCell("param", 1, d)
