@@ -140,7 +140,7 @@ en:
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' With no account chosen, the purchase is replaced by the account list.
-        If StaticX = "" Then
+        If Account = "" Then
             LS()
             Exit Sub
         End If
@@ -169,12 +169,12 @@ en:
         ' Each Activ is closed with OffConnect before the next table is opened.
         OffConnect()
         Activ("bank")
-        d = FindCell("", 3, StaticX)
+        d = FindCell("", 3, Account)
         If d = 0 Or d = -1 Then OffConnect() : Exit Sub
 
-        ' For a frozen account StaticX is cleared, so the next purchase asks for a login again.
+        ' For a frozen account, Account is cleared, so the next purchase asks for a login again.
         If ReadTab("store", 0, d, 1) = "frize" Then MsgBox("Это счёт заморожен !") _
-        : StaticX = "" : OffConnect() : Exit Sub
+        : Account = "" : OffConnect() : Exit Sub
 
         Try
             s = ReadCell("", 4, d)
@@ -265,8 +265,8 @@ dd:
         ' Column 2 holds the login and password joined with no separator. Login "ab" with password
         ' "12" must match "ab12". An empty login cancels, but an empty password is accepted.
         If ReadCell("", 2, a) = str & str2 Then
-            ' StaticX keeps the account number (column 3), which later purchases look up.
-            StaticX = ReadCell("", 3, a)
+            ' Account keeps the account number (column 3), which later purchases look up.
+            Account = ReadCell("", 3, a)
             ListBox6.Items.Clear()
             Panel3.Visible = False
         Else
@@ -291,13 +291,13 @@ dd:
 
     Private Sub Button1_MouseMove(sender As Object, e As MouseEventArgs) Handles Button1.MouseMove
 
-        If StaticX = "" Then Exit Sub
+        If Account = "" Then Exit Sub
         Panel5.Visible = True
-        TextBox1.Text = StaticX
+        TextBox1.Text = Account
 
         Activ("bank")
         ' The balance is re-read from the bank on every mouse move over the buy button.
-        TextBox2.Text = ReadCell("", 4, FindCell("", 3, StaticX))
+        TextBox2.Text = ReadCell("", 4, FindCell("", 3, Account))
         OffConnect()
 
     End Sub

@@ -6,7 +6,7 @@ Module Module1
     Dim logTxt As String = ""
     Public Mag(3, 15)
     Public Tec As String = "0.0.0.0.0"
-    Public StaticX As String = ""
+    Public Account As String = ""
     Public Grup(5) As String
     Public Soft_OK(5) As Boolean
     Public REgina As Integer = 0

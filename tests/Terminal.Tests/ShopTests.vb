@@ -4,7 +4,7 @@ Public Class ShopTests
 
     Public Sub New()
         GameFolder.Fresh()
-        StaticX = ""
+        Account = ""
         shop = New Form4()
         shop.Show()
     End Sub
@@ -31,15 +31,15 @@ Public Class ShopTests
         shop.ListBox6.SelectedIndex = 1
         Dim seen = Answer(Sub() Mouse(shop.ListBox6, "OnMouseClick"), "petr", "000")
         Assert.Equal("логин или пароль неверны !", seen.Last())
-        Assert.Equal("", StaticX)
+        Assert.Equal("", Account)
         Answer(Sub() Mouse(shop.ListBox6, "OnMouseClick"), "petr", "777")
-        Assert.Equal("40817-0002", StaticX)
+        Assert.Equal("40817-0002", Account)
         Assert.False(shop.Panel3.Visible)
     End Sub
 
     <Fact>
     Public Sub BuyChargesTheAccountAndInstallsTheFileForAMember()
-        StaticX = "40817-0001"
+        Account = "40817-0001"
         shop.ListBox1.SelectedIndex = 0
         shop.ListBox1.SelectedIndex = 0
         shop.CheckBox1.Checked = True
@@ -60,19 +60,19 @@ Public Class ShopTests
     Public Sub PurchaseIsRefusedWithoutMoneyAndOnAFrozenAccount()
         shop.ListBox1.SelectedIndex = 0
         shop.ListBox1.SelectedIndex = 2
-        StaticX = "40817-0002"
+        Account = "40817-0002"
         Assert.Equal({"У вас нехватает денег чтобы оплатить товар"}, Answer(Sub() shop.Button1.PerformClick()))
         Assert.Equal("1200", Cell("bank", 4, 2))
-        StaticX = "40817-0003"
+        Account = "40817-0003"
         Assert.Equal({"Это счёт заморожен !"}, Answer(Sub() shop.Button1.PerformClick()))
-        Assert.Equal("", StaticX)
+        Assert.Equal("", Account)
         Activ("files_t")
         Assert.Equal("0", MiveLix_IV.Status(7))
     End Sub
 
     <Fact>
     Public Sub PurchaseForNoMemberIsRefusedBeforeTheCharge()
-        StaticX = "40817-0001"
+        Account = "40817-0001"
         shop.ListBox1.SelectedIndex = 0
         shop.ListBox1.SelectedIndex = 0
         shop.CheckBox1.Checked = True
