@@ -192,7 +192,7 @@ Q6:
         ' Experience is one tenth of the opponent's max memory, rounded to an Integer: 1230 gives
         ' 123.
         a = a / 10
-        MsgBox("****** Взят силой ******" & Chr(13) & "Получено EXP: " & a & " " & Chr(13) & "HP          : " & gam(1))
+        MsgBox("****** Взят силой ******" & vbCr & "Получено EXP: " & a & " " & vbCr & "HP          : " & gam(1))
         ' Mid passes at most the first 8 characters of the experience value.
         Form8.Level_UP(gam(0), Mid(a, 1, 8), gam(1), gam(6))
         If com(0) = "kernel" Then Form8.kernel()
