@@ -102,10 +102,10 @@ Partial Public Class Form9
   Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
     Dim i As Integer
     activ(17)
-    ' The name is refused if a row with the name given to Label6 below already exists. Label6
-    ' then keeps its previous value.
+    ' The name is refused if a row with the name given to Label6 below already exists and Label6
+    ' doesn't name it yet (as it does for a directory opened to edit). Label6 then keeps its value.
     i = FindCellIT("", 1, ComboBox1.Text & "." & Exploid("+", Server, 1), 0)
-    If i = 0 Or i = -1 Then
+    If i = 0 Or i = -1 Or ReadCell("", 1, i) = Label6.Text Then
     Else
       MsgBox("Нельзя назначить, так как директория уже существует. Смотри в настройках сервера, директории.", vbInformation, "")
       Exit Sub

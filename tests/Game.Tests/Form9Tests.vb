@@ -222,6 +222,26 @@ Public Class Form9Tests
     End Sub
 
     <Fact>
+    Public Sub DirectoryOpenedForEditingWhileTheListIsOnAnotherWorkerIsNotRefused()
+        Dim f As Form9 = Open("Без принтера")
+        AddDir("trinity.myhost", "trinity1", "pass123456", "False", "False", "trinity", "откл", "", "", "", "12", "", "", "")
+        MiveLix_IV.Connect_db("0", "", "gameplay\player")
+        MiveLix_IV.EditCell("", 6, MiveLix_IV.EditCell("", 1, 0, "morpheus"), "1")
+        Fire(f, "LinkLabel5_LinkClicked")
+        f.ComboBox1.SelectedItem = "morpheus"
+        Fire(f, "Button14_Click")
+        f.ListView1.Items(0).Focused = True
+        Fire(f, "ListView1_MouseDoubleClick")
+        f.TextBox10.Text = "trinity1" : f.TextBox11.Text = "pass123456"
+        Using a As New Answers("")
+            Fire(f, "Button10_Click")
+            Assert.Empty(a.Said)
+        End Using
+        Assert.Equal("trinity.myhost", f.Label6.Text)
+        Assert.Equal("trinity", f.ComboBox1.Text)
+    End Sub
+
+    <Fact>
     Public Sub MailBoxIsLinkedOnlyByItsOwnNameAndPassword()
         Dim f As Form9 = Open("Без принтера")
         Using New Answers("boss", "mailpass", "mike", "mikepass")
